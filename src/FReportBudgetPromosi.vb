@@ -1,0 +1,94 @@
+Imports CrystalDecisions.CrystalReports.Engine
+
+Public Class FReportBudgetPromosi
+
+    Private Sub FReportStock_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        DTP1B.Value = New Date(Now.Year, Now.Month, 1)
+        Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypea, "F")
+        Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypeb, "F")
+        Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypec, "F")
+    End Sub
+
+    Private Shared Function SqlText(value As String) As String
+        If value Is Nothing Then Return value
+        ' Doubling backslashes and quotes keeps each value inside its single-quoted argument, so
+        ' O'Neil is sent as O''Neil; Nothing passes through unchanged.
+        Return value.Replace("\", "\\").Replace("'", "''")
+    End Function
+
+    Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
+        Dim date_from As String = Format(DTP1A.Value, "yyyy-MM-dd 00:00:00")
+        ' The end time of 23:59:59 includes the whole last day, while the start of 00:00:00 covers
+        ' the first day from midnight.
+        Dim date_to As String = Format(DTP2A.Value, "yyyy-MM-dd 23:59:59")
+        Dim titleDate As String = Format(DTP1A.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2A.Value, "dd / MM / yyyy")
+        Dim Kategori As String = cbsearchcusttypea.Text
+        Dim Keyword As String = tbsearcha.Text
+
+        Dim DS As New DataTable
+        ' Only the text values go through SqlText; the dates come from Format and hold no quotes.
+        Dim Query As String = "call report_bp ('SUMMARY','" + SqlText(Kategori) + "','" + SqlText(Keyword) + "','" + date_from + "','" + date_to + "')"
+        Call MConnJSON.JsonSpecial(Query, DS)
+
+        Dim CR As New CRRepBPSummary
+        CR.SetDataSource(DS)
+        ' Each parameter name must match one defined in the report, or SetParameterValue throws.
+        CR.SetParameterValue("RepTitle", "Laporan Budget Promosi")
+        CR.SetParameterValue("Kategori", Kategori)
+        CR.SetParameterValue("Keyword", Keyword)
+        CR.SetParameterValue("periode", titleDate)
+        CRV1.ReportSource = CR
+
+    End Sub
+
+    Private Sub BtnProsesB_Click(sender As Object, e As EventArgs) Handles BtnProsesB.Click
+        Dim date_from As String = Format(DTP1B.Value, "yyyy-MM-dd 00:00:00")
+        Dim date_to As String = Format(DTP2B.Value, "yyyy-MM-dd 23:59:59")
+        Dim titleDate As String = Format(DTP1B.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2B.Value, "dd / MM / yyyy")
+        Dim Kategori As String = cbsearchcusttypeb.Text
+        Dim Keyword As String = tbsearchb.Text
+
+        Dim DS As New DataTable
+        Dim Query As String = "call report_bp ('DETAIL','" + SqlText(Kategori) + "','" + SqlText(Keyword) + "','" + date_from + "','" + date_to + "')"
+        Call MConnJSON.JsonSpecial(Query, DS)
+
+        Dim CR As New CRRepBPDetail
+        CR.SetDataSource(DS)
+        CR.SetParameterValue("RepTitle", "Laporan Budget Promosi Detail")
+        CR.SetParameterValue("Kategori", Kategori)
+        CR.SetParameterValue("Keyword", Keyword)
+        CR.SetParameterValue("Periode", titleDate)
+        CRV1.ReportSource = CR
+    End Sub
+
+    Private Sub GroupBox3_Enter(sender As Object, e As EventArgs) Handles GroupBox3.Enter
+
+    End Sub
+
+    Private Sub cbsearchcusttypec_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cbsearchcusttypec.KeyPress
+        ' Typed characters are discarded, so this category can only be picked from the list.
+        e.Handled = True
+    End Sub
+
+    Private Sub cbsearchcusttypec_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbsearchcusttypec.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub BtnProsesC_Click(sender As Object, e As EventArgs) Handles BtnProsesC.Click
+        Dim Kategori As String = cbsearchcusttypec.Text
+        Dim Keyword As String = tbsearchc.Text
+
+        Dim DS As New DataTable
+        ' This group has no date pickers, so the two date arguments are fixed to keep the same
+        ' five-argument call.
+        Dim Query As String = "call report_bp ('SISASALDO','" + SqlText(Kategori) + "','" + SqlText(Keyword) + "','1900-01-01','1900-01-01')"
+        Call MConnJSON.JsonSpecial(Query, DS)
+
+        Dim CR As New CRRepBPSisaSaldo
+        CR.SetDataSource(DS)
+        CR.SetParameterValue("RepTitle", "Laporan Sisa Saldo Budget Promosi")
+        CR.SetParameterValue("Kategori", Kategori)
+        CR.SetParameterValue("Keyword", Keyword)
+        CRV1.ReportSource = CR
+    End Sub
+End Class

@@ -1,0 +1,34 @@
+Imports CrystalDecisions.Shared
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.CrystalReports
+Imports CrystalDecisions.CrystalReports.Engine
+
+Public Class FReportCustomer
+
+    Private Sub FReportCustomer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        MFunctionControl.Global_GetCustomerType(cbsearchcusttypea, "F")
+    End Sub
+
+    Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
+        Dim type As String = cbsearchcusttypea.Text
+        Dim keyword As String = tbsearcha.Text
+        '====================================
+        '--- Data Query
+        Dim query As String
+        Dim dataArray As New DataTable
+        ' Each value has backslashes and single quotes doubled so that it stays inside its quoted
+        ' literal in the call text.
+        query = "call report_customer ('" & type.Replace("\", "\\").Replace("'", "''") & "','" & keyword.Replace("\", "\\").Replace("'", "''") & "')"
+        MConnJSON.JsonSpecial(query, dataArray)
+        '--- Report Crystal
+        Dim repoC As New CRRepCustomer
+        repoC.SetDataSource(dataArray)
+        repoC.SetParameterValue("RepTitle", "Laporan Customer")
+        ' The parameters get the unescaped text, so the printed heading shows exactly what the
+        ' user picked and typed.
+        repoC.SetParameterValue("Kategori", type)
+        repoC.SetParameterValue("Keyword", keyword)
+        CRV1.ReportSource = repoC
+    End Sub
+
+End Class

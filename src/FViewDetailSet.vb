@@ -1,0 +1,129 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+Imports Telerik.WinControls.UI
+Imports Newtonsoft.Json
+Imports Newtonsoft.Json.Linq
+
+Public Class FViewDetailSet
+    ''' <summary>
+    ''' Creates the grid columns whose names the fill loops address cell by cell, so it runs before
+    ''' any row is added.
+    ''' </summary>
+    Sub PreformatDGVB()
+        With DGV2
+            Dim ColDelbox As New DataGridViewImageColumn
+            ColDelbox.HeaderText = "DEL"
+            ColDelbox.Name = "ColDelb"
+            ColDelbox.Image = My.Resources.delete_16_gray
+
+            ColDelbox.ImageLayout = DataGridViewImageCellLayout.NotSet
+
+            .Columns.Add("typeb", "Typeb")
+            .Columns.Add("prodidb", "ID")
+            .Columns.Add("prodnameb", "Product")
+            .Columns.Add("qtyb", "Qty")
+
+            .Columns("typeb").Visible = False
+            .Columns("prodidb").Visible = False
+
+            .Columns("prodnameb").Width = 300
+            .Columns("qtyb").Width = 60
+
+            .Columns("qtyb").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
+
+            For i = 0 To .Columns.Count - 1 Step 1
+                .Columns(i).ReadOnly = True
+            Next
+
+            ' Must come after the loop, which makes every column read-only; only Qty stays
+            ' editable.
+            .Columns("qtyb").ReadOnly = False
+
+        End With
+
+        DGVAutoSize(DGV2)
+    End Sub
+
+    ''' <summary>
+    ''' Escapes a value for a single-quoted SQL literal: each backslash and each quote is doubled,
+    ''' so O'Neil\A becomes O''Neil\\A.
+    ''' </summary>
+    Private Function SqlText(ByVal Value As String) As String
+        Return Replace(Replace(Value, "\", "\\"), "'", "''")
+    End Function
+
+    Sub ViewDataFromMaster(ByVal VProdSetID As String)
+        PreformatDGVB()
+
+        Dim CbDt As New DataTable
+
+        JsonSpecial("select * from ax_productset a, ax_productset_detail b where (a.prodsetid = b.prodsetid) and (a.prodsetid = '" & SqlText(VProdSetID) & "') and (b.status = '')", CbDt)
+
+
+        ' With no rows, only the message shows; the name box and grid rows are left untouched.
+        If CbDt.Rows.Count = 0 Then
+            SMessage("Error")
+        Else
+
+            ' The join keeps one set ID, so the first row's set name holds for all rows.
+            tbprodsetname.Text = CbDt.Rows(0).Item("prodsetname").ToString
+
+            ' Clearing first keeps grid row Ab aligned with DataTable row Ab as rows are appended.
+            DGV2.Rows.Clear()
+            For Ab = 0 To CbDt.Rows.Count - 1 Step 1
+
+                DGV2.Rows.Add()
+                ' Every row loaded here is tagged OLD in the hidden typeb column.
+                DGV2.Rows(Ab).Cells("typeb").Value = "OLD"
+                DGV2.Rows(Ab).Cells("prodidb").Value = CbDt.Rows(Ab).Item("prodid")
+                DGV2.Rows(Ab).Cells("prodnameb").Value = CbDt.Rows(Ab).Item("prodname")
+                DGV2.Rows(Ab).Cells("qtyb").Value = CbDt.Rows(Ab).Item("qty")
+
+            Next
+        End If
+    End Sub
+
+    Sub ViewDataFromOrder(ByVal VOrderID As String, ByVal VProdSetID As String)
+        PreformatDGVB()
+
+        Dim CbDt As New DataTable
+        JsonSpecial("select * from ax_productset a, ax_productset_detail b where (a.prodsetid = b.prodsetid) and (a.prodsetid = '" & SqlText(VProdSetID) & "') and (b.status = '')", CbDt)
+
+        If CbDt.Rows.Count = 0 Then
+            SMessage("Error")
+        Else
+
+            tbprodsetname.Text = CbDt.Rows(0).Item("prodsetname").ToString
+
+            DGV2.Rows.Clear()
+            For Ab = 0 To CbDt.Rows.Count - 1 Step 1
+
+                DGV2.Rows.Add()
+                DGV2.Rows(Ab).Cells("typeb").Value = "OLD"
+                DGV2.Rows(Ab).Cells("prodidb").Value = CbDt.Rows(Ab).Item("prodid")
+                DGV2.Rows(Ab).Cells("prodnameb").Value = CbDt.Rows(Ab).Item("prodname")
+                DGV2.Rows(Ab).Cells("qtyb").Value = CbDt.Rows(Ab).Item("qty")
+
+            Next
+        End If
+
+    End Sub
+
+    Private Sub lbclose_Click(sender As Object, e As EventArgs) Handles lbclose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub FMasterCustomerTypeEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        DGVView(DGV2, DGV2, DGV2, DGV2)
+    End Sub
+
+    Private Sub Label2_Click(sender As Object, e As EventArgs)
+
+    End Sub
+
+
+    Private Sub DGV2_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV2.CellContentClick
+
+    End Sub
+End Class

@@ -1,0 +1,57 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+Imports System.Drawing.Printing
+Imports System.Windows.Forms
+
+Module MReport
+    Public Sub CreateCSVfile(ByVal dt As DataTable, ByVal strCSVPath As String)
+        Try
+            Dim Dc As String = ""
+            Dim SW As System.IO.StreamWriter 'variable for write outPut data (csv file)
+            SW = IO.File.CreateText(strCSVPath) 'create file in your path .... don't forget add extension .csv
+
+            If System.IO.File.Exists(strCSVPath) = True Then
+                For i As Integer = 0 To dt.Rows.Count - 1
+                    For j As Integer = 0 To dt.Columns.Count - 1
+                        If Not j = dt.Columns.Count - 1 Then
+                            SW.Write(dt.Rows(i)(j).ToString() + ",")  ' write a line of data
+                        Else
+                            SW.Write(dt.Rows(i)(j).ToString() + Environment.NewLine)  ' write a line of data
+                        End If
+
+                    Next
+                Next
+            End If
+
+            SW.Close()
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    Public Sub ExpRep(ByVal objRep As ReportClass, ByVal ExpType As Integer, ByVal path As String)
+        Try
+            Dim DO1 As New DiskFileDestinationOptions
+            Dim EO As ExportOptions
+            Dim EFO As New ExcelFormatOptions
+            Dim PEF As New PdfRtfWordFormatOptions
+
+            DO1.DiskFileName = path
+
+            EO = objRep.ExportOptions
+            If ExpType = 0 Then
+                EO.ExportDestinationType = ExportDestinationType.DiskFile
+                EO.ExportFormatType = ExportFormatType.Excel
+                EO.DestinationOptions = DO1
+                EO.FormatOptions = EFO
+            ElseIf ExpType = 1 Then
+                EO.ExportDestinationType = ExportDestinationType.DiskFile
+                EO.ExportFormatType = ExportFormatType.PortableDocFormat
+                EO.DestinationOptions = DO1
+                EO.FormatOptions = PEF
+            End If
+            objRep.Export(EO)
+        Catch ex As Exception
+        End Try
+    End Sub
+End Module

@@ -1,0 +1,88 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Math
+Imports System.Net
+Public Class MUpdateLauncher
+    Public Sub launcher()
+
+        Dim namehost As String = "host-one.example"
+        Dim MyURL As String = "https://" & namehost & "/syvilor/patch/"
+        Dim MyURLSource As String = "https://" & namehost & "/syvilor/patch/"
+
+        Dim UpdaterFile As String = "Launcher_Syvilor.exe"
+        Dim UpdaterFileName As String = "SyviLor Launcher.exe"
+        Dim VersionFileLauncher As String = "versionlauncher.txt"
+        Dim wClient As New WebClient
+
+        Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
+
+
+        Try
+            If My.Computer.Network.Ping(namehost) Then
+            Else
+                Return
+            End If
+        Catch ex As Exception
+            MsgBox(Err.Description)
+            Return
+        End Try
+
+        Dim LauncherFile As String = AppDomain.CurrentDomain.BaseDirectory & "/" & UpdaterFileName
+        Dim VersionLauncherFile As String = AppDomain.CurrentDomain.BaseDirectory & "/" & VersionFileLauncher
+        If Not File.Exists(VersionLauncherFile) Then
+            Dim objWriter As New System.IO.StreamWriter(VersionLauncherFile)
+            objWriter.Write("200101")
+            objWriter.Close()
+        End If
+
+        Dim PathVersionLauncher As String = MyURL & UpdaterFile
+        Dim PathVersionLauncherSource As String = MyURLSource & VersionFileLauncher
+        wClient.CachePolicy = New Cache.RequestCachePolicy(Cache.RequestCacheLevel.NoCacheNoStore)
+
+        Dim LVersionSource As String = ""
+        Dim LVersionOLD As String = ""
+
+        Dim strFileSize As String = "0"
+        Dim strFileSizeOLD As String = "0"
+
+
+        Try
+            LVersionSource = File.ReadAllText(VersionLauncherFile)
+            Dim fInfoOLD As New FileInfo(LauncherFile)
+            strFileSize = fInfoOLD.Length
+        Catch ex As Exception
+            strFileSize = "."
+        End Try
+
+        Try
+            Dim lastversion As New Random
+            LVersionOLD = wClient.DownloadString(PathVersionLauncherSource & "?" & lastversion.Next.ToString())
+
+            wClient.OpenRead(PathVersionLauncher)
+            strFileSizeOLD = Convert.ToInt64(wClient.ResponseHeaders("Content-Length"))
+        Catch ex As Exception
+            strFileSizeOLD = ".."
+        End Try
+
+        Try
+            If Not LVersionSource = LVersionOLD Or Not strFileSize = strFileSizeOLD Then
+                For Each clsProcess As Process In Process.GetProcesses
+                    If clsProcess.ProcessName = UpdaterFile Then clsProcess.Kill()
+                Next
+                Try
+                    Dim dsfd As String = File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "/" & UpdaterFile)
+                Catch ex As Exception
+
+                End Try
+
+                Dim objRandom As New Random
+                wClient.DownloadFile(MyURLSource & UpdaterFile & "?" & objRandom.Next.ToString(), AppDomain.CurrentDomain.BaseDirectory & "/" & UpdaterFileName)
+
+                wClient.DownloadFile(MyURLSource & VersionFileLauncher & "?" & objRandom.Next.ToString(), AppDomain.CurrentDomain.BaseDirectory & "/" & VersionFileLauncher)
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        wClient.Dispose()
+    End Sub
+End Class
