@@ -24,8 +24,8 @@ Public Class FXUserManage
         DGV1.Columns.Add(ColDel)
 
         DGV1.Columns("id").Visible = False
-        DGV1.Columns("Nama").Width = 100
-        DGV1.Columns("realNama").Width = 100
+        DGV1.Columns("nama").Width = 100
+        DGV1.Columns("realnama").Width = 100
         DGV1.Columns("usertype").Width = 40
         DGV1.Columns("ColSel").Width = 40
         DGV1.Columns("ColDel").Width = 40

@@ -252,6 +252,10 @@ Module MConnJSON
 
     Public Sub JsonSpecial(ByVal QJSON As String, ByRef dtJSON As DataTable)
         JsonExecute("[{""query"":""" & QJSON & ";""}]", "POST", "special", dtJSON)
+        DropBlankRow(dtJSON)
+    End Sub
+    ''' <summary>The API answers "no rows" with one row of blank values; that row is dropped.</summary>
+    Private Sub DropBlankRow(ByVal dtJSON As DataTable)
         Try
             If dtJSON.Rows.Count = 1 Then
                 Dim AllBlank As Boolean = False
@@ -267,6 +271,32 @@ Module MConnJSON
         Catch
         End Try
     End Sub
+    ''' <summary>
+    ''' For new SQL: the values travel beside the query as fields (name, value, name, value, ...)
+    ''' and the API binds each as @name. The rows come back as JsonSpecial gives them.
+    ''' </summary>
+    Public Sub JsonSpecialPrm(ByVal QJSON As String, ByRef dtJSON As DataTable, ByVal ParamArray NameValue() As String)
+        JsonExecute(JsonParamBody(QJSON, NameValue), "POST", "special", dtJSON)
+        DropBlankRow(dtJSON)
+    End Sub
+    Public Function JsonSpecialScalarPrm(ByVal QJSON As String, ByVal ParamArray NameValue() As String) As String
+        Try
+            CLiUploadScalar.Headers(Net.HttpRequestHeader.ContentType) = "application/json"
+            CLiUploadScalar.Encoding = System.Text.Encoding.UTF8
+            Return CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", JsonParamBody(QJSON, NameValue)).Replace(vbLf, "").Replace(vbCr, "")
+        Catch ex As Exception
+            MsgBox(ShowError(Err.Description))
+            Return ""
+        End Try
+    End Function
+    Private Function JsonParamBody(ByVal QJSON As String, ByVal NameValue() As String) As String
+        Dim Body As New Newtonsoft.Json.Linq.JObject
+        Body("query") = QJSON
+        For i = 0 To NameValue.Length - 2 Step 2
+            Body(NameValue(i)) = NameValue(i + 1)
+        Next
+        Return "[" & Body.ToString(Newtonsoft.Json.Formatting.None) & "]"
+    End Function
     Public Function JsonSpecialScalar(ByVal QJSON As String, Optional NumericResult As Boolean = False) As String
         Try
             Dim RdStatus As String

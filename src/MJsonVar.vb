@@ -54,7 +54,20 @@ SetProgramTypes:
         ElseIf CBool(currsett) Then
 
         End If
+        SetApiHost()
 
+    End Sub
+
+    ''' <summary>
+    ''' When the ApiHost setting is set, it replaces the scheme and host of every API path; the
+    ''' paths themselves stay. An empty path stays empty.
+    ''' </summary>
+    Public Sub SetApiHost()
+        Dim VHost As String = My.Settings.ApiHost
+        If VHost = "" Then Exit Sub
+        If PATHJSONWH <> "" Then PATHJSONWH = VHost & New Uri(PATHJSONWH).AbsolutePath
+        If PATHJSONPOS <> "" Then PATHJSONPOS = VHost & New Uri(PATHJSONPOS).AbsolutePath
+        If PATHJSONHRD <> "" Then PATHJSONHRD = VHost & New Uri(PATHJSONHRD).AbsolutePath
     End Sub
 
     Public Sub SetProgramType_switchtosandbox(ByVal currsett As String)

@@ -35,6 +35,10 @@ Module MView
     ''' D3/D4 header. All four arguments must be non-null, because Name is read on each.
     ''' </summary>
     Public Sub DGVView(D1 As DataGridView, D2 As DataGridView, D3 As DataGridView, D4 As DataGridView)
+        For Each D As DataGridView In {D1, D2, D3, D4}
+            RemoveHandler D.CellFormatting, AddressOf ImageCellFormatting
+            AddHandler D.CellFormatting, AddressOf ImageCellFormatting
+        Next
 
         ' Header colours only take effect with header visual styles off; otherwise the system
         ' theme paints the headers.
@@ -159,6 +163,19 @@ Module MView
             D4.RowTemplate.MinimumHeight = 25
         End If
     End Sub
+    ''' <summary>
+    ''' An image cell without a value shows its column's Image, as the grids' select and delete
+    ''' columns expect (Mono would draw its error image instead).
+    ''' </summary>
+    Private Sub ImageCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+        If e.ColumnIndex < 0 Then Exit Sub
+        Dim C As DataGridViewImageColumn = TryCast(CType(sender, DataGridView).Columns(e.ColumnIndex), DataGridViewImageColumn)
+        If C IsNot Nothing AndAlso C.Image IsNot Nothing AndAlso (e.Value Is Nothing OrElse IsDBNull(e.Value)) Then
+            e.Value = C.Image
+            e.FormattingApplied = True
+        End If
+    End Sub
+
     ''' <summary>
     ''' Each name must match an existing column; an unmatched name leaves nothing to style and the
     ''' loop fails there. An empty array changes nothing.

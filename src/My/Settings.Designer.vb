@@ -43,6 +43,19 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ''' <summary>
+        ''' Scheme and host (with port) that take the place of those in the API paths, for example
+        ''' http://127.0.0.1:8085. Empty keeps the hosts the code names.
+        ''' </summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("")> _
+        Public ReadOnly Property ApiHost() As String
+            Get
+                Return CType(Me("ApiHost"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

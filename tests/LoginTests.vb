@@ -1,0 +1,21 @@
+Public Class LoginTests
+    <Fact>
+    Public Sub AdministratorGetsAdminWindowWithUserTab()
+        Dim Main As FXMainAdmin = Screens.AdminWindow()
+        UI.Run(Sub()
+                   Assert.True(Main.Visible)
+                   Assert.Equal("admin", MVariable.VUserName)
+                   Assert.Equal("USER", Main.PVMain.SelectedPage.Text)
+                   Assert.IsType(Of FXUserManage)(Screens.FormInPage(Main.PVMain.SelectedPage))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WrongPasswordAndEmptyFieldsAreRefused()
+        Screens.AdminWindow()
+        Assert.Equal({"Username / Password Salah"}, Screens.Login("admin", "wrong"))
+        Assert.Equal({"Isi UserName"}, Screens.Login(" ", "admin"))
+        Assert.Equal({"Isi Password"}, Screens.Login("admin", ""))
+        UI.Run(Sub() Assert.True(SyviLor.My.MyProject.Forms.FLogin.Visible))
+    End Sub
+End Class

@@ -1,0 +1,173 @@
+Imports System.Net
+Imports System.Threading
+Imports Newtonsoft.Json
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs test steps on one UI thread, as the program runs, and answers the boxes that open
+''' meanwhile (FConfirmation, FPopUpResult, a MsgBox) the way a user clicks them.
+''' </summary>
+Public Module UI
+    Private ReadOnly Ready As New ManualResetEvent(False)
+    Private Marshal As Form
+    Private Started As Boolean
+    Private Unhandled As Exception
+
+    Private Sub Start()
+        If Started Then Exit Sub
+        Started = True
+        Dim T As New Thread(Sub()
+                                AddHandler Application.ThreadException, Sub(sender, e) Unhandled = e.Exception
+                                Marshal = New Form With {.ShowInTaskbar = False, .Opacity = 0}
+                                Dim H = Marshal.Handle
+                                Ready.Set()
+                                Application.Run()
+                            End Sub)
+        T.SetApartmentState(ApartmentState.STA)
+        T.IsBackground = True
+        T.Start()
+        Ready.WaitOne()
+        Run(Sub()
+                SyviLor.My.MySettings.Default("ApiHost") = "http://127.0.0.1:8085"
+                MJsonVar.SetProgramType("")
+            End Sub)
+    End Sub
+
+    ''' <summary>Runs the step on the UI thread; an exception in it fails the test.</summary>
+    Public Sub Run(ByVal StepAction As Action)
+        Start()
+        Dim Failure As Exception = Nothing
+        Marshal.Invoke(New MethodInvoker(Sub()
+                                             Try
+                                                 StepAction()
+                                             Catch ex As Exception
+                                                 Failure = ex
+                                             End Try
+                                         End Sub))
+        If Failure Is Nothing Then Failure = Unhandled
+        Unhandled = Nothing
+        If Failure IsNot Nothing Then Throw New Exception("UI step failed", Failure)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the step and answers each box it opens with the next answer ("YES", "NO"; an
+    ''' information box is closed with its OK). Gives the text of every box in order.
+    ''' </summary>
+    Public Function Answer(ByVal StepAction As Action, ParamArray Answers() As String) As List(Of String)
+        Dim Texts As New List(Of String)
+        Dim Queue As New Queue(Of String)(Answers)
+        Run(Sub()
+                Dim Tm As New Windows.Forms.Timer With {.Interval = 50}
+                AddHandler Tm.Tick, Sub() AnswerOpenBox(Texts, Queue)
+                Tm.Start()
+                Try
+                    StepAction()
+                Finally
+                    Tm.Stop()
+                    Tm.Dispose()
+                End Try
+            End Sub)
+        Return Texts
+    End Function
+
+    Private Sub AnswerOpenBox(ByVal Texts As List(Of String), ByVal Queue As Queue(Of String))
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not F.Visible Then Continue For
+            If TypeOf F Is FConfirmation Then
+                Dim C As FConfirmation = F
+                Texts.Add(C.lbconf.Text)
+                Dim Reply As String = If(Queue.Count > 0 AndAlso C.BtnNo.Visible, Queue.Dequeue(), "YES")
+                If Reply = "NO" Then C.BtnNo.PerformClick() Else C.BtnYes.PerformClick()
+            ElseIf TypeOf F Is FPopUpResult Then
+                Texts.Add(CType(F, FPopUpResult).lbinfo.Text)
+                CType(F, FPopUpResult).BtnYes.PerformClick()
+            ElseIf F.GetType().Name = "MessageBoxForm" Then
+                Texts.Add(F.Text)
+                F.Close()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets the UI thread handle what is waiting, such as a tab's layout.</summary>
+    Public Sub Pump()
+        Run(Sub() Application.DoEvents())
+    End Sub
+End Module
+
+''' <summary>Reads and writes the database through the stand-in API, apart from the program.</summary>
+Public Module Db
+    ''' <summary>The rows of a query; the API's blank row for "no rows" is dropped.</summary>
+    Public Function Rows(ByVal Sql As String, ParamArray NameValue() As String) As DataTable
+        Dim T As DataTable = JsonConvert.DeserializeObject(Of DataTable)(Post("special", Sql, NameValue))
+        If T.Rows.Count = 1 AndAlso T.Rows(0).ItemArray.All(Function(v) Convert.ToString(v) = "") Then T.Rows.RemoveAt(0)
+        Return T
+    End Function
+
+    Public Function Value(ByVal Sql As String, ParamArray NameValue() As String) As String
+        Return Post("specialscalar", Sql, NameValue)
+    End Function
+
+    Private Function Post(ByVal Endpoint As String, ByVal Sql As String, ByVal NameValue() As String) As String
+        Dim Body As New Newtonsoft.Json.Linq.JObject
+        Body("query") = Sql
+        For i = 0 To NameValue.Length - 2 Step 2
+            Body(NameValue(i)) = NameValue(i + 1)
+        Next
+        Using C As New WebClient
+            C.Headers(HttpRequestHeader.ContentType) = "application/json"
+            C.Encoding = Text.Encoding.UTF8
+            Return C.UploadString("http://127.0.0.1:8085/syvilor/release/" & Endpoint, "[" & Body.ToString(Formatting.None) & "]")
+        End Using
+    End Function
+
+    ''' <summary>A name no earlier run has used.</summary>
+    Public Function Unique(ByVal Prefix As String) As String
+        Return Prefix & DateTime.Now.ToString("HHmmssfff")
+    End Function
+End Module
+
+''' <summary>The program's windows as a user reaches them.</summary>
+Public Module Screens
+    ''' <summary>Types into the login window and clicks LOGIN; gives the texts of the boxes shown.</summary>
+    Public Function Login(ByVal UserName As String, ByVal Password As String) As List(Of String)
+        Return UI.Answer(Sub()
+                             Dim F As FLogin = SyviLor.My.MyProject.Forms.FLogin
+                             F.Show()
+                             F.tbusername.Text = UserName
+                             F.tbpassword.Text = Password
+                             F.BtnLogin.PerformClick()
+                         End Sub)
+    End Function
+
+    ''' <summary>FXMainAdmin after the seeded administrator has logged in.</summary>
+    Public Function AdminWindow() As FXMainAdmin
+        Dim Main As FXMainAdmin = Nothing
+        UI.Run(Sub() If SyviLor.My.MyProject.Forms.FXMainAdmin.Visible Then Main = SyviLor.My.MyProject.Forms.FXMainAdmin)
+        If Main Is Nothing Then
+            Login("admin", "admin")
+            UI.Run(Sub() Main = SyviLor.My.MyProject.Forms.FXMainAdmin)
+        End If
+        Return Main
+    End Function
+
+    ''' <summary>The form shown in a tab of a main window's page view.</summary>
+    Public Function FormInPage(ByVal Page As TabPage) As Form
+        Return Page.Controls(0).Controls.OfType(Of Form)().First()
+    End Function
+
+    ''' <summary>Clicks a grid cell as the mouse does: the cell becomes current and CellClick fires.</summary>
+    Public Sub ClickCell(ByVal Grid As DataGridView, ByVal RowIndex As Integer, ByVal ColumnName As String)
+        Dim Col As Integer = Grid.Columns(ColumnName).Index
+        Grid.CurrentCell = Grid.Rows(RowIndex).Cells(Col)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Col, RowIndex)})
+    End Sub
+
+    ''' <summary>The index of the first grid row whose cell holds the value, -1 when none.</summary>
+    Public Function FindRow(ByVal Grid As DataGridView, ByVal ColumnName As String, ByVal Value As String) As Integer
+        For i = 0 To Grid.Rows.Count - 1
+            If Convert.ToString(Grid.Rows(i).Cells(ColumnName).Value) = Value Then Return i
+        Next
+        Return -1
+    End Function
+End Module
