@@ -37,11 +37,11 @@ Public Class FLogin
         MVariable.VarUserCustType = dt.Rows(0)("usertype").ToString
         tbpassword.Text = ""
 
+        Me.Hide()
         If MVariable.VRight.StartsWith("1") Then
-            Me.Hide()
             FXMainAdmin.Show()
         Else
-            MCommon.SMessage("Office window is not yet in the build")
+            FXMainoffice.Show()
         End If
     End Sub
 

@@ -29,6 +29,7 @@ Partial Class FReportTrans
         Me.BtnProsesA = New System.Windows.Forms.Button()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.CRV1 = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+        Me.SFD1 = New System.Windows.Forms.SaveFileDialog()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.rbsummaryb = New System.Windows.Forms.RadioButton()
@@ -362,4 +363,5 @@ Partial Class FReportTrans
     Friend WithEvents rbdetailb As System.Windows.Forms.RadioButton
     Friend WithEvents rbsummaryb As System.Windows.Forms.RadioButton
     Friend WithEvents BtnCSVA As System.Windows.Forms.Button
+    Friend WithEvents SFD1 As System.Windows.Forms.SaveFileDialog
 End Class

@@ -62,23 +62,26 @@ Partial Class FXMainAdmin
         'MenuStrip1
         '
         Me.MenuStrip1.BackColor = System.Drawing.Color.DodgerBlue
-        Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.Right
+        Me.MenuStrip1.AutoSize = False
+        Me.MenuStrip1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.MenuStrip1.Dock = System.Windows.Forms.DockStyle.None
+        Me.MenuStrip1.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MSChangePwd, Me.MSLogOut})
-        Me.MenuStrip1.Location = New System.Drawing.Point(1000, 0)
+        Me.MenuStrip1.Location = New System.Drawing.Point(880, 12)
         Me.MenuStrip1.Name = "MenuStrip1"
-        Me.MenuStrip1.Size = New System.Drawing.Size(280, 50)
+        Me.MenuStrip1.Size = New System.Drawing.Size(400, 28)
         Me.MenuStrip1.TabIndex = 1
         '
         'MSChangePwd
         '
-        Me.MSChangePwd.ForeColor = System.Drawing.Color.White
+        Me.MSChangePwd.ForeColor = System.Drawing.Color.Black
         Me.MSChangePwd.Name = "MSChangePwd"
         Me.MSChangePwd.Size = New System.Drawing.Size(140, 24)
         Me.MSChangePwd.Text = "GANTI PASSWORD"
         '
         'MSLogOut
         '
-        Me.MSLogOut.ForeColor = System.Drawing.Color.White
+        Me.MSLogOut.ForeColor = System.Drawing.Color.Black
         Me.MSLogOut.Name = "MSLogOut"
         Me.MSLogOut.Size = New System.Drawing.Size(80, 24)
         Me.MSLogOut.Text = "LOG OUT"
@@ -86,9 +89,9 @@ Partial Class FXMainAdmin
         'PTop
         '
         Me.PTop.BackColor = System.Drawing.Color.DodgerBlue
+        Me.PTop.Controls.Add(Me.MenuStrip1)
         Me.PTop.Controls.Add(Me.lbuser)
         Me.PTop.Controls.Add(Me.PBLogo)
-        Me.PTop.Controls.Add(Me.MenuStrip1)
         Me.PTop.Dock = System.Windows.Forms.DockStyle.Top
         Me.PTop.Location = New System.Drawing.Point(0, 28)
         Me.PTop.Name = "PTop"

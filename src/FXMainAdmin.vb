@@ -14,7 +14,7 @@ Public Class FXMainAdmin
                 If My.Computer.Network.IsAvailable Then
                     ' Any exception, such as a ping timeout or a blocked ICMP request, is reported
                     ' as offline by the Catch below.
-                    If My.Computer.Network.Ping("8.8.8.8") Then
+                    If My.Computer.Network.Ping(My.Settings.PingHost) Then
                         SetLabelText(Me.lbkoneksi, "Internet Online")
                     Else
                         SetLabelText(Me.lbkoneksi, "Internet Offline")

@@ -14,7 +14,7 @@ Public Class FXMainoffice
                 ' My.Computer.Network.Ping throws when no network is available, so availability is
                 ' checked first. Any other failure falls to the Catch and is shown as offline.
                 If My.Computer.Network.IsAvailable Then
-                    If My.Computer.Network.Ping("8.8.8.8") Then
+                    If My.Computer.Network.Ping(My.Settings.PingHost) Then
                         SetLabelText(lbkoneksi, "Internet Online")
                     Else
                         SetLabelText(lbkoneksi, "Internet Offline")
@@ -88,9 +88,8 @@ Public Class FXMainoffice
     ''' Builds the menu tree from MVariable.VRight, a string of "0"/"1" flags read by zero-based
     ''' character position. Groups use fixed ranges: 1-4 customer, 11-12 product, 21-22 price list,
     ''' 31-36 order, 41-43 transaction, 51 payment, 61-64 stock, 71-72 budget, 101-108 report. Index
-    ''' 0 is never read. The range loops always read up to index 107, so VRight needs at least 108
-    ''' characters. Once any report flag is set it needs 109, or the String indexer throws
-    ''' IndexOutOfRangeException.
+    ''' 0 is never read. The range loops always read up to index 108, so VRight needs at least 109
+    ''' characters, or the String indexer throws IndexOutOfRangeException.
     ''' </summary>
     Sub CreatedTreeView()
 
@@ -418,9 +417,8 @@ Public Class FXMainoffice
         End If
 
         VCheck = False
-        ' Only flag 71 decides whether the budget header appears. Flag 72 is checked only inside,
-        ' so 72 without 71 shows nothing.
-        For Vi = 71 To 71
+        ' Either budget flag, 71 (claim) or 72 (adjust), shows the header.
+        For Vi = 71 To 72
             If VRight(Vi) = "1" Then
                 VCheck = True
             End If
@@ -435,9 +433,8 @@ Public Class FXMainoffice
         End If
 
         VCheck = False
-        ' The range stops at 107. Flag 108 is checked only after another report flag has already
-        ' added the header.
-        For Vi = 101 To 107
+        ' Any report flag from 101 to 108 shows the header.
+        For Vi = 101 To 108
             If VRight(Vi) = "1" Then
                 VCheck = True
             End If
@@ -740,21 +737,21 @@ PassCreateForm:
     Function CloseForm(ByVal PrmText As String) As Form
         Dim Form As New Form
         Select Case PrmText
-            Case "NMasterCompany"
+            Case "NPriceListMaster"
                 Form = FPriceListMaster
-            Case "NMasterCustomerType"
+            Case "NCustomerType"
                 Form = FCustomerType
-            Case "NMasterCustomer"
+            Case "NCustomerMaster"
                 Form = FCustomerMaster
-            Case "NMasterCustomerAuthCode"
+            Case "NCustomerAuthCode"
                 Form = FCustomerAuthCode
-            Case "NMasterCustomerEditCustCode"
+            Case "NCustomerEditCustCode"
                 Form = FCustomerEditCustCode
-            Case "NMasterProduct"
+            Case "NProductMaster"
                 Form = FProductMaster
-            Case "NMasterProductSet"
+            Case "NProductSetMaster"
                 Form = FProductSetMaster
-            Case "NPricelistAddProduct"
+            Case "NPriceListSetPrice"
                 Form = FPricelistSetPrice
             Case "NOrderAdd"
                 Form = FOrderAdd
@@ -767,10 +764,14 @@ PassCreateForm:
 
             Case "NOrderSendOrder"
                 Form = FOrderSendOrder
+            Case "NOrderApproveOrder"
+                Form = FOrderApproveOrder
             Case "NTransactionAdd"
                 Form = FTransactionAdd
             Case "NTransactionAddMultiple"
                 Form = FTransactionAddMultiple
+            Case "NTransactionReprint"
+                Form = FTransactionReprint
             Case "NStockCheck"
                 Form = FStockCheck
             Case "NStockIN"
@@ -779,7 +780,7 @@ PassCreateForm:
                 Form = FStockOUT
             Case "NStockReprint"
                 Form = FStockInOutReprint
-            Case "NPaymentTransCheck"
+            Case "NPaymentCheck"
                 Form = FPaymentTransCheck
             Case "NBPManage"
                 Form = FPromotionalBudget

@@ -5,9 +5,9 @@ Imports System.Net
 Public Class MUpdateLauncher
     Public Sub launcher()
 
-        Dim namehost As String = "host-one.example"
-        Dim MyURL As String = "https://" & namehost & "/syvilor/patch/"
-        Dim MyURLSource As String = "https://" & namehost & "/syvilor/patch/"
+        Dim namehost As String = New Uri(My.Settings.LauncherHost).Host
+        Dim MyURL As String = My.Settings.LauncherHost & "/syvilor/patch/"
+        Dim MyURLSource As String = My.Settings.LauncherHost & "/syvilor/patch/"
 
         Dim UpdaterFile As String = "Launcher_Syvilor.exe"
         Dim UpdaterFileName As String = "SyviLor Launcher.exe"

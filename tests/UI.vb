@@ -29,7 +29,10 @@ Public Module UI
         T.Start()
         Ready.WaitOne()
         Run(Sub()
+                ' The test host reads its own config, so the program's settings are set here.
                 SyviLor.My.MySettings.Default("ApiHost") = "http://127.0.0.1:8085"
+                SyviLor.My.MySettings.Default("PingHost") = "127.0.0.1"
+                SyviLor.My.MySettings.Default("LauncherHost") = "http://127.0.0.1:8085"
                 MJsonVar.SetProgramType("")
             End Sub)
     End Sub
@@ -169,5 +172,41 @@ Public Module Screens
             If Convert.ToString(Grid.Rows(i).Cells(ColumnName).Value) = Value Then Return i
         Next
         Return -1
+    End Function
+End Module
+
+''' <summary>Users and the office window as a user of the given rights sees it.</summary>
+Public Module Office
+    ''' <summary>A new user with the right flags set at the given positions, password "pw".</summary>
+    Public Function NewUser(ParamArray Flags() As Integer) As String
+        Dim Name As String = Db.Unique("u")
+        Dim Right As Char() = New String("0"c, 151).ToCharArray()
+        For Each F In Flags
+            Right(F) = "1"c
+        Next
+        Db.Rows("insert into u_user (username, userpwd, userfirstname, userright, usertype, status) values (@n, sha2('pw', 256), @n, @r, '', '')", "n", Name, "r", New String(Right))
+        Return Name
+    End Function
+
+    ''' <summary>Logs a new user with these rights in and gives the office window it opens.</summary>
+    Public Function Window(ParamArray Flags() As Integer) As FXMainoffice
+        Dim Name As String = NewUser(Flags)
+        UI.Run(Sub() SyviLor.My.MyProject.Forms.FXMainoffice = Nothing)
+        Dim Texts = Screens.Login(Name, "pw")
+        Assert.Empty(Texts)
+        Dim Main As FXMainoffice = Nothing
+        UI.Run(Sub() Main = SyviLor.My.MyProject.Forms.FXMainoffice)
+        Return Main
+    End Function
+
+    ''' <summary>The tree as "GROUP: SCREEN, SCREEN" lines.</summary>
+    Public Function Tree(ByVal Main As FXMainoffice) As String
+        Dim Lines As New List(Of String)
+        UI.Run(Sub()
+                   For Each N As TreeNode In Main.RTV1.Nodes
+                       Lines.Add(N.Text & ": " & String.Join(", ", N.Nodes.Cast(Of TreeNode).Select(Function(c) c.Text)))
+                   Next
+               End Sub)
+        Return String.Join(vbLf, Lines)
     End Function
 End Module

@@ -56,6 +56,26 @@ Namespace My
                 Return CType(Me("ApiHost"), String)
             End Get
         End Property
+
+        ''' <summary>The host the connection label pings; a site sets a public address such as 8.8.8.8.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("8.8.8.8")> _
+        Public ReadOnly Property PingHost() As String
+            Get
+                Return CType(Me("PingHost"), String)
+            End Get
+        End Property
+
+        ''' <summary>Scheme and host of the launcher's patch files, for example http://127.0.0.1:8085.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://host-one.example")> _
+        Public ReadOnly Property LauncherHost() As String
+            Get
+                Return CType(Me("LauncherHost"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,4 @@
+''' <summary>Declared for the menu; the screen itself comes with its own issue.</summary>
+Public Class FStockCheck
+    Inherits System.Windows.Forms.Form
+End Class
