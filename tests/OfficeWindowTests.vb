@@ -75,7 +75,7 @@ Public Class OfficeWindowTests
             UI.Run(Sub()
                        Assert.Equal("SCP - WH", Main.RadTitleBar1.Text)
                        Assert.Equal(Color.DarkOrange.ToArgb(), Main.RadTitleBar1.BackColor.ToArgb())
-                       Assert.Equal("http://127.0.0.1:8085/scutopaintwh/release/", MJsonVar.PATHJSONWH)
+                       Assert.Equal(Db.ApiHost & "/scutopaintwh/release/", MJsonVar.PATHJSONWH)
                    End Sub)
         Finally
             File.Delete(TypesFile)

@@ -30,9 +30,9 @@ Public Module UI
         Ready.WaitOne()
         Run(Sub()
                 ' The test host reads its own config, so the program's settings are set here.
-                SyviLor.My.MySettings.Default("ApiHost") = "http://127.0.0.1:8085"
+                SyviLor.My.MySettings.Default("ApiHost") = Db.ApiHost
                 SyviLor.My.MySettings.Default("PingHost") = "127.0.0.1"
-                SyviLor.My.MySettings.Default("LauncherHost") = "http://127.0.0.1:8085"
+                SyviLor.My.MySettings.Default("LauncherHost") = Db.ApiHost
                 MJsonVar.SetProgramType("")
             End Sub)
     End Sub
@@ -100,6 +100,8 @@ End Module
 
 ''' <summary>Reads and writes the database through the stand-in API, apart from the program.</summary>
 Public Module Db
+    ''' <summary>The stand-in API: 127.0.0.1 on SYVILOR_API_PORT (8085), as .ci/services starts it.</summary>
+    Public ReadOnly ApiHost As String = "http://127.0.0.1:" & If(Environment.GetEnvironmentVariable("SYVILOR_API_PORT"), "8085")
     ''' <summary>The rows of a query; the API's blank row for "no rows" is dropped.</summary>
     Public Function Rows(ByVal Sql As String, ParamArray NameValue() As String) As DataTable
         Dim T As DataTable = JsonConvert.DeserializeObject(Of DataTable)(Post("special", Sql, NameValue))
@@ -120,7 +122,7 @@ Public Module Db
         Using C As New WebClient
             C.Headers(HttpRequestHeader.ContentType) = "application/json"
             C.Encoding = Text.Encoding.UTF8
-            Return C.UploadString("http://127.0.0.1:8085/syvilor/release/" & Endpoint, "[" & Body.ToString(Formatting.None) & "]")
+            Return C.UploadString(ApiHost & "/syvilor/release/" & Endpoint, "[" & Body.ToString(Formatting.None) & "]")
         End Using
     End Function
 
