@@ -86,7 +86,9 @@ Public Module UI
                 Texts.Add(CType(F, FPopUpResult).lbinfo.Text)
                 CType(F, FPopUpResult).BtnYes.PerformClick()
             ElseIf F.GetType().Name = "MessageBoxForm" Then
-                Texts.Add(F.Text)
+                ' Mono's MsgBox keeps its message in a field of its own.
+                Dim Message = F.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Texts.Add(If(Message Is Nothing, F.Text, CStr(Message.GetValue(F))))
                 F.Close()
             End If
         Next
