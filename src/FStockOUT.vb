@@ -1,4 +1,13 @@
-''' <summary>Declared for the menu; the screen itself comes with its own issue.</summary>
+''' <summary>
+''' STOCK - OUT: the stock-in screen writing OUT documents; sx_addstock refuses a document that
+''' takes more than is on hand.
+''' </summary>
 Public Class FStockOUT
-    Inherits System.Windows.Forms.Form
+
+    Protected Overrides ReadOnly Property StockType As String
+        Get
+            Return "OUT"
+        End Get
+    End Property
+
 End Class
