@@ -122,7 +122,7 @@ Public Class FTransactionAdd
         DGV2.Columns("ordercodeb").Width = 160
         DGV2.Columns("custnametypeb").Width = 80
         ' Columns are looked up by name, and these names must match the Add calls above.
-        DGV2.Columns("colSelb").Width = 30
+        DGV2.Columns("ColSelb").Width = 30
     End Sub
 
     Sub SetPLData(ByVal vplid As String, ByVal vplname As String)
@@ -226,7 +226,9 @@ Public Class FTransactionAdd
             Dim vOrderMetod As String = dtx.Rows(0)("orderpayment")
             '------- Cek Status Packing ------------
             Dim dtz As New DataTable
-            JsonSpecial("select packingstatus, date_format(packingdate,'%d/%m/%y %H:%i') as `packingdate`, packingname from cy_orderstatus where orderid = '" & VOrderID & "' and status = ''", dtz)
+            ' orderid is read too: an unpacked order's row is otherwise all blank, and JsonSpecial drops
+            ' such a row as the API's answer for "no rows".
+            JsonSpecial("select packingstatus, date_format(packingdate,'%d/%m/%y %H:%i') as `packingdate`, packingname, orderid from cy_orderstatus where orderid = '" & VOrderID & "' and status = ''", dtz)
             ' Anything other than exactly one active status row stops loading here, before the
             ' customer, invoice and item fields are filled.
             If dtz.Rows.Count = 1 Then
@@ -267,8 +269,8 @@ Public Class FTransactionAdd
             ' The invoice query uses the custid from the order row, not a value from the form.
             JsonSpecial("select custid, addrtoname, addrtoaddress, invtoname, invtoaddress, invtononpwp, invtonoktp from ax_customer where (custid = '" & SqlText(vcustid) & "') and  (status = '') ", dtcust)
 
-            tbaddrtoaddress.Text = dtcust.Rows(0)("addrtoname")
-            tbaddrtoname.Text = dtcust.Rows(0)("addrtoaddress")
+            tbaddrtoname.Text = dtcust.Rows(0)("addrtoname")
+            tbaddrtoaddress.Text = dtcust.Rows(0)("addrtoaddress")
 
             tbinvoicetoname.Text = dtcust.Rows(0)("invtoname")
             tbinvoicetoaddress.Text = dtcust.Rows(0)("invtoaddress")

@@ -60,11 +60,58 @@ Module MFunctionControl
         FillList(cb, "select distinct prodcategory from ax_product where status = '' and prodcategory <> '' order by prodcategory", "prodcategory", NoBlankRow)
     End Sub
 
-    ''' <summary>Shows the invoice (written with the invoice issue).</summary>
+    ''' <summary>
+    ''' The invoice as one table, a row per line: the invoice's header, its customer and the tax it
+    ''' was made with (taxinvoice, the settings' tax then; "0" for an invoice without tax).
+    ''' </summary>
+    Private Function GetInvoice(ByVal VTransID As String, ByVal VCustID As String) As DataTable
+        Dim dt As New DataTable
+        MConnJSON.JsonSpecialPrm("select a.transid, a.transcode, date_format(a.transdate, '%d/%m/%Y') as `transdate`, a.ordercode, a.custid, c.custcode," &
+            " a.custname, a.custtypename, c.custphone, a.orderpayment, a.addrtoname, a.addrtoaddress, a.invoicetoname, a.invoicetoaddress," &
+            " a.invoicetonoktp, a.invoicetonpwp, a.transremarks, a.deliverywith, a.deliveryfee, a.discinvoice, a.subtotal," &
+            " cast(a.taxinvoice as double) as `taxinvoice`, a.taxamount, a.grandtotal, b.prodtranstype," &
+            " if(b.prodtranstype = 'SET', b.prodsetname, b.prodname) as `prodname`, b.qtytrans, b.produnit, b.price, b.discp, b.discn," &
+            " b.subtotal as `linetotal` from cy_transaction a join cy_transactiondetail b on b.transid = a.transid" &
+            " left join ax_customer c on c.custid = @custid where a.transid = @transid and a.status = '' and b.status = '' order by b.id",
+            dt, "transid", VTransID, "custid", VCustID)
+        Return dt
+    End Function
+
+    ''' <summary>Shows the invoice in FTransactionInvoicePrint (CRInvoice, or CRInvoiceNonTax without tax).</summary>
     Public Sub Global_PrintInvoice(ByVal VTransID As String, ByVal VCustID As String)
+        Dim F As New FTransactionInvoicePrint
+        F.InsertData(GetInvoice(VTransID, VCustID))
+        F.ShowDialog()
+        F.Dispose()
     End Sub
 
-    ''' <summary>Mails the invoice to the customer (written with the invoice issue).</summary>
+    ''' <summary>
+    ''' Exports the invoice as FTransactionInvoicePrint builds it and mails the file to the
+    ''' customer's custemail through the settings row's SMTP server. No address, no mail.
+    ''' </summary>
     Public Sub SendEmailInvoice(ByVal VTransID As String, ByVal VCustID As String)
+        Dim VEmail As String = MConnJSON.JsonSpecialScalarPrm("select custemail from ax_customer where custid = @custid", "custid", VCustID).Trim
+        If VEmail = "" Then Exit Sub
+        Dim dt As DataTable = GetInvoice(VTransID, VCustID)
+        If dt.Rows.Count = 0 Then Exit Sub
+        Dim VCode As String = dt.Rows(0)("transcode").ToString
+        Dim VFile As String = IO.Path.Combine(IO.Path.GetTempPath(), VCode & ".pdf")
+        Dim F As New FTransactionInvoicePrint
+        F.InsertData(dt)
+        F.Print()
+        MReport.ExpRep(F.CRV1.ReportSource, 1, VFile)
+        F.Dispose()
+        Dim dts As New DataTable
+        MConnJSON.JsonSpecial("select smtphost, smtpport, smtpfrom from x_settings order by settingid limit 1", dts)
+        Try
+            Using Mail As New Net.Mail.MailMessage(dts.Rows(0)("smtpfrom").ToString, VEmail, "Invoice " & VCode, "Terlampir invoice " & VCode & "." & vbCrLf & GlobalCompanyName)
+                Mail.Attachments.Add(New Net.Mail.Attachment(VFile))
+                Using Smtp As New Net.Mail.SmtpClient(dts.Rows(0)("smtphost").ToString, Val(dts.Rows(0)("smtpport").ToString))
+                    Smtp.Send(Mail)
+                End Using
+            End Using
+        Catch ex As Exception
+            SMessage(ShowError(ex.Message))
+        End Try
     End Sub
 End Module
