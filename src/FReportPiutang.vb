@@ -1,4 +1,20 @@
-''' <summary>Declared for the menu; the screen itself comes with its own issue.</summary>
+''' <summary>REPORT PIUTANG: the unpaid invoices of each customer with their age in days.</summary>
 Public Class FReportPiutang
-    Inherits System.Windows.Forms.Form
+
+    Private Sub FReportPiutang_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        MFunctionControl.Global_GetCustomerType(cbcusttypea, "F")
+        MFunctionControl.Global_CheckCustomerType(cbcusttypea)
+    End Sub
+
+    Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
+        Dim dataArray As New DataTable
+        MConnJSON.JsonSpecialPrm("call report_piutang (@custtype, @keyword)", dataArray, "custtype", cbcusttypea.Text, "keyword", tbsearcha.Text)
+        Dim repoC As New CRRepPiutang
+        repoC.SetDataSource(dataArray)
+        repoC.SetParameterValue("RepTitle", "Laporan Piutang")
+        repoC.SetParameterValue("CustType", cbcusttypea.Text)
+        repoC.SetParameterValue("Keyword", tbsearcha.Text)
+        CRV1.ReportSource = repoC
+    End Sub
+
 End Class

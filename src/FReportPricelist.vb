@@ -1,4 +1,19 @@
-''' <summary>Declared for the menu; the screen itself comes with its own issue.</summary>
+''' <summary>REPORT. PRICELIST: the items of a price list (blank: all) with their prices.</summary>
 Public Class FReportPricelist
-    Inherits System.Windows.Forms.Form
+
+    Private Sub FReportPricelist_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        MFunctionControl.Global_GetPriceList(cbpricelista, "F")
+    End Sub
+
+    Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
+        Dim dataArray As New DataTable
+        MConnJSON.JsonSpecialPrm("call report_pricelist (@plname, @keyword)", dataArray, "plname", cbpricelista.Text, "keyword", tbsearcha.Text)
+        Dim repoC As New CRRepPricelist
+        repoC.SetDataSource(dataArray)
+        repoC.SetParameterValue("RepTitle", "Laporan Price List")
+        repoC.SetParameterValue("PriceList", cbpricelista.Text)
+        repoC.SetParameterValue("Keyword", tbsearcha.Text)
+        CRV1.ReportSource = repoC
+    End Sub
+
 End Class

@@ -1,0 +1,96 @@
+'''<summary>
+'''The report class.
+'''</summary>
+Public Class CRRepStock
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "CRRepStock.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "SyviLor.CRRepStock.rpt"
+        End Get
+        Set(ByVal value As String)
+            'do nothing
+        End Set
+    End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Section1() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+      Return Me.ReportDefinition.Sections(0)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Section2() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+      Return Me.ReportDefinition.Sections(1)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Section3() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+      Return Me.ReportDefinition.Sections(2)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Section4() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+      Return Me.ReportDefinition.Sections(3)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Section5() As CrystalDecisions.CrystalReports.Engine.Section
+    Get
+      Return Me.ReportDefinition.Sections(4)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Parameter_RepTitle() As CrystalDecisions.Shared.IParameterField
+    Get
+      Return Me.DataDefinition.ParameterFields(0)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Parameter_Periode() As CrystalDecisions.Shared.IParameterField
+    Get
+      Return Me.DataDefinition.ParameterFields(1)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Parameter_Kategori() As CrystalDecisions.Shared.IParameterField
+    Get
+      Return Me.DataDefinition.ParameterFields(2)
+    End Get
+  End Property
+
+  <Global.System.ComponentModel.BrowsableAttribute(False), Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+  Public ReadOnly Property Parameter_Keyword() As CrystalDecisions.Shared.IParameterField
+    Get
+      Return Me.DataDefinition.ParameterFields(3)
+    End Get
+  End Property
+End Class
