@@ -97,7 +97,6 @@ Partial Class FReportCustomer
         Me.tbsearcha.Location = New System.Drawing.Point(10, 96)
         Me.tbsearcha.MaxLength = 45
         Me.tbsearcha.Name = "tbsearcha"
-        Me.tbsearcha.ReadOnly = True
         Me.tbsearcha.Size = New System.Drawing.Size(170, 25)
         Me.tbsearcha.TabIndex = 3
         '

@@ -117,7 +117,8 @@ Public Class OfficeWindowTests
             Assert.True(P.HasExited)
             Assert.NotEqual("", WaitWindow("SYVILOR - LOGIN"))
         Finally
-            Process.Start("pkill", "-f ""mono.*SyviLor\.exe""").WaitForExit()
+            ' Only the copies started from this test's own folder (the first and the restarted one).
+            Process.Start("pkill", "-f """ & Exe & """").WaitForExit()
         End Try
     End Sub
 
