@@ -255,7 +255,7 @@ Module MConnJSON
         DropBlankRow(dtJSON)
     End Sub
     ''' <summary>The API answers "no rows" with one row of blank values; that row is dropped.</summary>
-    Private Sub DropBlankRow(ByVal dtJSON As DataTable)
+    Public Sub DropBlankRow(ByVal dtJSON As DataTable)
         Try
             If dtJSON.Rows.Count = 1 Then
                 Dim AllBlank As Boolean = False
@@ -289,7 +289,7 @@ Module MConnJSON
             Return ""
         End Try
     End Function
-    Private Function JsonParamBody(ByVal QJSON As String, ByVal NameValue() As String) As String
+    Public Function JsonParamBody(ByVal QJSON As String, ByVal NameValue() As String) As String
         Dim Body As New Newtonsoft.Json.Linq.JObject
         Body("query") = QJSON
         For i = 0 To NameValue.Length - 2 Step 2

@@ -90,6 +90,12 @@ Module MConnJSONPOS
 
     End Sub
 
+    ''' <summary>JsonSpecial_POS for new SQL: the values are bound as @name, as in MConnJSON.JsonSpecialPrm.</summary>
+    Public Sub JsonSpecialPrm_POS(ByVal QJSON As String, ByRef dtJSON As DataTable, ByVal ParamArray NameValue() As String)
+        JsonExecute_POS(MConnJSON.JsonParamBody(QJSON, NameValue), "POST", "special", dtJSON)
+        MConnJSON.DropBlankRow(dtJSON)
+    End Sub
+
     Public Function JsonSpecialScalar_POS(ByVal QJSON As String, Optional ByVal NumericResult As Boolean = False) As String
         Dim arr As String
         Try
