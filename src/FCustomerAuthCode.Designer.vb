@@ -41,41 +41,29 @@ Partial Class FCustomerAuthCode
         '
         Me.tbsearch.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsearch.Location = New System.Drawing.Point(13, 30)
-        Me.tbsearch.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsearch.MaxLength = 90
         Me.tbsearch.Name = "tbsearch"
         Me.tbsearch.Size = New System.Drawing.Size(161, 27)
         Me.tbsearch.TabIndex = 0
         '
         'btnSearch
         '
-        Me.btnSearch.AllowShowFocusCues = False
-        Me.btnSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.btnSearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnSearch.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSearch.ForeColor = System.Drawing.Color.Navy
-        Me.btnSearch.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnSearch.Location = New System.Drawing.Point(179, 31)
-        Me.btnSearch.Margin = New System.Windows.Forms.Padding(4)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(71, 22)
         Me.btnSearch.TabIndex = 1
-        Me.btnSearch.TabStop = False
         Me.btnSearch.Text = "SEARCH"
         '
         'DGV1
         '
         Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AllowUserToDeleteRows = False
-        Me.DGV1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
-        Me.DGV1.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(620, 561)
+        Me.DGV1.Size = New System.Drawing.Size(480, 561)
         Me.DGV1.TabIndex = 2
-        Me.DGV1.TabStop = False
         '
         'GroupBox1
         '
@@ -83,17 +71,15 @@ Partial Class FCustomerAuthCode
         Me.GroupBox1.Controls.Add(Me.tbcustname)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.tboutletcode)
-        Me.GroupBox1.Location = New System.Drawing.Point(650, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(505, 25)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(400, 115)
         Me.GroupBox1.TabIndex = 3
-        Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Link ke POS"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 23)
@@ -104,8 +90,6 @@ Partial Class FCustomerAuthCode
         '
         Me.tbcustname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbcustname.Location = New System.Drawing.Point(146, 28)
-        Me.tbcustname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbcustname.MaxLength = 90
         Me.tbcustname.Name = "tbcustname"
         Me.tbcustname.ReadOnly = True
         Me.tbcustname.Size = New System.Drawing.Size(220, 27)
@@ -114,7 +98,6 @@ Partial Class FCustomerAuthCode
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(6, 66)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(130, 23)
@@ -125,26 +108,18 @@ Partial Class FCustomerAuthCode
         '
         Me.tboutletcode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tboutletcode.Location = New System.Drawing.Point(146, 63)
-        Me.tboutletcode.Margin = New System.Windows.Forms.Padding(4)
-        Me.tboutletcode.MaxLength = 90
         Me.tboutletcode.Name = "tboutletcode"
         Me.tboutletcode.Size = New System.Drawing.Size(220, 27)
         Me.tboutletcode.TabIndex = 3
         '
         'BtnLink
         '
-        Me.BtnLink.AllowShowFocusCues = False
-        Me.BtnLink.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnLink.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnLink.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnLink.ForeColor = System.Drawing.Color.Navy
-        Me.BtnLink.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnLink.Location = New System.Drawing.Point(945, 150)
-        Me.BtnLink.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnLink.Location = New System.Drawing.Point(800, 150)
         Me.BtnLink.Name = "BtnLink"
         Me.BtnLink.Size = New System.Drawing.Size(105, 28)
         Me.BtnLink.TabIndex = 4
-        Me.BtnLink.TabStop = False
         Me.BtnLink.Text = "LINK"
         '
         'FCustomerAuthCode
@@ -160,13 +135,8 @@ Partial Class FCustomerAuthCode
         Me.Controls.Add(Me.BtnLink)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "FCustomerAuthCode"
-        Me.ShowIcon = False
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "CUSTOMER - LINK ke POS"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.btnSearch, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)

@@ -17,8 +17,10 @@ Public Class FCustomerAuthCode
         AddImageColumn(DGV1, "ColDel")
 
         DGV1.Columns("custid").Visible = False
-        DGV1.Columns("custname").Width = 150
-        DGV1.Columns("legacyname").Width = 150
+        DGV1.Columns("custname").Width = 120
+        DGV1.Columns("custtypename").Width = 70
+        DGV1.Columns("legacycode").Width = 80
+        DGV1.Columns("legacyname").Width = 120
     End Sub
 
     Sub GetCustomer(ByVal vkeyword As String)

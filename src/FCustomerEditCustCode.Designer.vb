@@ -41,41 +41,29 @@ Partial Class FCustomerEditCustCode
         '
         Me.tbsearch.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsearch.Location = New System.Drawing.Point(13, 30)
-        Me.tbsearch.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsearch.MaxLength = 90
         Me.tbsearch.Name = "tbsearch"
         Me.tbsearch.Size = New System.Drawing.Size(161, 27)
         Me.tbsearch.TabIndex = 0
         '
         'btnSearch
         '
-        Me.btnSearch.AllowShowFocusCues = False
-        Me.btnSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.btnSearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnSearch.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSearch.ForeColor = System.Drawing.Color.Navy
-        Me.btnSearch.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnSearch.Location = New System.Drawing.Point(179, 31)
-        Me.btnSearch.Margin = New System.Windows.Forms.Padding(4)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(71, 22)
         Me.btnSearch.TabIndex = 1
-        Me.btnSearch.TabStop = False
         Me.btnSearch.Text = "SEARCH"
         '
         'DGV1
         '
         Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AllowUserToDeleteRows = False
-        Me.DGV1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
-        Me.DGV1.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(560, 561)
+        Me.DGV1.Size = New System.Drawing.Size(480, 561)
         Me.DGV1.TabIndex = 2
-        Me.DGV1.TabStop = False
         '
         'GroupBox1
         '
@@ -83,17 +71,15 @@ Partial Class FCustomerEditCustCode
         Me.GroupBox1.Controls.Add(Me.tbcustname)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.tbcustcode)
-        Me.GroupBox1.Location = New System.Drawing.Point(590, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(505, 25)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(400, 115)
         Me.GroupBox1.TabIndex = 3
-        Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Edit Kode"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 23)
@@ -104,8 +90,6 @@ Partial Class FCustomerEditCustCode
         '
         Me.tbcustname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbcustname.Location = New System.Drawing.Point(146, 28)
-        Me.tbcustname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbcustname.MaxLength = 90
         Me.tbcustname.Name = "tbcustname"
         Me.tbcustname.ReadOnly = True
         Me.tbcustname.Size = New System.Drawing.Size(220, 27)
@@ -114,7 +98,6 @@ Partial Class FCustomerEditCustCode
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(6, 66)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(130, 23)
@@ -125,26 +108,18 @@ Partial Class FCustomerEditCustCode
         '
         Me.tbcustcode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbcustcode.Location = New System.Drawing.Point(146, 63)
-        Me.tbcustcode.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbcustcode.MaxLength = 90
         Me.tbcustcode.Name = "tbcustcode"
         Me.tbcustcode.Size = New System.Drawing.Size(220, 27)
         Me.tbcustcode.TabIndex = 3
         '
         'BtnEdit
         '
-        Me.BtnEdit.AllowShowFocusCues = False
-        Me.BtnEdit.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnEdit.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnEdit.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnEdit.ForeColor = System.Drawing.Color.Navy
-        Me.BtnEdit.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnEdit.Location = New System.Drawing.Point(885, 150)
-        Me.BtnEdit.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnEdit.Location = New System.Drawing.Point(800, 150)
         Me.BtnEdit.Name = "BtnEdit"
         Me.BtnEdit.Size = New System.Drawing.Size(105, 28)
         Me.BtnEdit.TabIndex = 4
-        Me.BtnEdit.TabStop = False
         Me.BtnEdit.Text = "UBAH"
         '
         'FCustomerEditCustCode
@@ -160,13 +135,8 @@ Partial Class FCustomerEditCustCode
         Me.Controls.Add(Me.BtnEdit)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "FCustomerEditCustCode"
-        Me.ShowIcon = False
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "CUSTOMER - EDIT KODE"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.btnSearch, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)

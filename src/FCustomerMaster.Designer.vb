@@ -67,41 +67,29 @@ Partial Class FCustomerMaster
         '
         Me.tbsearch.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsearch.Location = New System.Drawing.Point(13, 30)
-        Me.tbsearch.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsearch.MaxLength = 90
         Me.tbsearch.Name = "tbsearch"
         Me.tbsearch.Size = New System.Drawing.Size(161, 27)
         Me.tbsearch.TabIndex = 0
         '
         'btnSearch
         '
-        Me.btnSearch.AllowShowFocusCues = False
-        Me.btnSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.btnSearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnSearch.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSearch.ForeColor = System.Drawing.Color.Navy
-        Me.btnSearch.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnSearch.Location = New System.Drawing.Point(179, 31)
-        Me.btnSearch.Margin = New System.Windows.Forms.Padding(4)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(71, 22)
         Me.btnSearch.TabIndex = 1
-        Me.btnSearch.TabStop = False
         Me.btnSearch.Text = "SEARCH"
         '
         'DGV1
         '
         Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AllowUserToDeleteRows = False
-        Me.DGV1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
-        Me.DGV1.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(560, 561)
+        Me.DGV1.Size = New System.Drawing.Size(380, 561)
         Me.DGV1.TabIndex = 2
-        Me.DGV1.TabStop = False
         '
         'GroupBox1
         '
@@ -133,324 +121,271 @@ Partial Class FCustomerMaster
         Me.GroupBox1.Controls.Add(Me.tbinvtononpwp)
         Me.GroupBox1.Controls.Add(Me.Label14)
         Me.GroupBox1.Controls.Add(Me.tbinvtonoktp)
-        Me.GroupBox1.Location = New System.Drawing.Point(590, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(400, 25)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(760, 330)
+        Me.GroupBox1.Size = New System.Drawing.Size(520, 330)
         Me.GroupBox1.TabIndex = 3
-        Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Data Customer"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(130, 23)
+        Me.Label1.Size = New System.Drawing.Size(105, 23)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "NAMA"
         '
         'tbcustname
         '
         Me.tbcustname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbcustname.Location = New System.Drawing.Point(146, 28)
-        Me.tbcustname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbcustname.MaxLength = 90
+        Me.tbcustname.Location = New System.Drawing.Point(121, 28)
         Me.tbcustname.Name = "tbcustname"
-        Me.tbcustname.Size = New System.Drawing.Size(220, 27)
+        Me.tbcustname.Size = New System.Drawing.Size(135, 27)
         Me.tbcustname.TabIndex = 1
         '
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(6, 66)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(130, 23)
+        Me.Label2.Size = New System.Drawing.Size(105, 23)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "TIPE"
         '
         'cbcusttype
         '
-        Me.cbcusttype.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbcusttype.FormattingEnabled = True
-        Me.cbcusttype.Location = New System.Drawing.Point(146, 63)
+        Me.cbcusttype.Location = New System.Drawing.Point(121, 63)
         Me.cbcusttype.Name = "cbcusttype"
-        Me.cbcusttype.Size = New System.Drawing.Size(220, 28)
+        Me.cbcusttype.Size = New System.Drawing.Size(135, 28)
         Me.cbcusttype.TabIndex = 3
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.Location = New System.Drawing.Point(6, 102)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(130, 23)
+        Me.Label3.Size = New System.Drawing.Size(105, 23)
         Me.Label3.TabIndex = 4
         Me.Label3.Text = "PRICELIST"
         '
         'cbpricelist
         '
-        Me.cbpricelist.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbpricelist.FormattingEnabled = True
-        Me.cbpricelist.Location = New System.Drawing.Point(146, 99)
+        Me.cbpricelist.Location = New System.Drawing.Point(121, 99)
         Me.cbpricelist.Name = "cbpricelist"
-        Me.cbpricelist.Size = New System.Drawing.Size(220, 28)
+        Me.cbpricelist.Size = New System.Drawing.Size(135, 28)
         Me.cbpricelist.TabIndex = 5
         '
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.Location = New System.Drawing.Point(6, 138)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(130, 23)
+        Me.Label4.Size = New System.Drawing.Size(105, 23)
         Me.Label4.TabIndex = 6
         Me.Label4.Text = "PEMBAYARAN"
         '
         'cbpaymenttype
         '
-        Me.cbpaymenttype.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbpaymenttype.FormattingEnabled = True
         Me.cbpaymenttype.Items.AddRange(New Object() {"CASH", "CREDIT"})
-        Me.cbpaymenttype.Location = New System.Drawing.Point(146, 135)
+        Me.cbpaymenttype.Location = New System.Drawing.Point(121, 135)
         Me.cbpaymenttype.Name = "cbpaymenttype"
-        Me.cbpaymenttype.Size = New System.Drawing.Size(220, 28)
+        Me.cbpaymenttype.Size = New System.Drawing.Size(135, 28)
         Me.cbpaymenttype.TabIndex = 7
         Me.cbpaymenttype.Text = "CASH"
         '
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.Location = New System.Drawing.Point(6, 174)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(130, 23)
+        Me.Label5.Size = New System.Drawing.Size(105, 23)
         Me.Label5.TabIndex = 8
         Me.Label5.Text = "PLAFON"
         '
         'tbplafon
         '
         Me.tbplafon.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbplafon.Location = New System.Drawing.Point(146, 171)
-        Me.tbplafon.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbplafon.MaxLength = 90
+        Me.tbplafon.Location = New System.Drawing.Point(121, 171)
         Me.tbplafon.Name = "tbplafon"
-        Me.tbplafon.Size = New System.Drawing.Size(220, 27)
+        Me.tbplafon.Size = New System.Drawing.Size(135, 27)
         Me.tbplafon.TabIndex = 9
         Me.tbplafon.Text = "0"
         '
         'Label6
         '
         Me.Label6.AutoSize = True
-        Me.Label6.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label6.Location = New System.Drawing.Point(6, 209)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(130, 23)
+        Me.Label6.Size = New System.Drawing.Size(105, 23)
         Me.Label6.TabIndex = 10
         Me.Label6.Text = "KATEGORI"
         '
         'cbcustcategory
         '
-        Me.cbcustcategory.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbcustcategory.FormattingEnabled = True
-        Me.cbcustcategory.Location = New System.Drawing.Point(146, 206)
+        Me.cbcustcategory.Location = New System.Drawing.Point(121, 206)
         Me.cbcustcategory.Name = "cbcustcategory"
-        Me.cbcustcategory.Size = New System.Drawing.Size(220, 28)
+        Me.cbcustcategory.Size = New System.Drawing.Size(135, 28)
         Me.cbcustcategory.TabIndex = 11
         '
         'Label7
         '
         Me.Label7.AutoSize = True
-        Me.Label7.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label7.Location = New System.Drawing.Point(6, 245)
         Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(130, 23)
+        Me.Label7.Size = New System.Drawing.Size(105, 23)
         Me.Label7.TabIndex = 12
         Me.Label7.Text = "EMAIL"
         '
         'tbcustemail
         '
-        Me.tbcustemail.Location = New System.Drawing.Point(146, 242)
-        Me.tbcustemail.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbcustemail.MaxLength = 90
+        Me.tbcustemail.Location = New System.Drawing.Point(121, 242)
         Me.tbcustemail.Name = "tbcustemail"
-        Me.tbcustemail.Size = New System.Drawing.Size(220, 27)
+        Me.tbcustemail.Size = New System.Drawing.Size(135, 27)
         Me.tbcustemail.TabIndex = 13
         '
         'Label8
         '
         Me.Label8.AutoSize = True
-        Me.Label8.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.Location = New System.Drawing.Point(6, 280)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(130, 23)
+        Me.Label8.Size = New System.Drawing.Size(105, 23)
         Me.Label8.TabIndex = 14
         Me.Label8.Text = "TELEPON"
         '
         'tbcustphone
         '
         Me.tbcustphone.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbcustphone.Location = New System.Drawing.Point(146, 277)
-        Me.tbcustphone.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbcustphone.MaxLength = 90
+        Me.tbcustphone.Location = New System.Drawing.Point(121, 277)
         Me.tbcustphone.Name = "tbcustphone"
-        Me.tbcustphone.Size = New System.Drawing.Size(220, 27)
+        Me.tbcustphone.Size = New System.Drawing.Size(135, 27)
         Me.tbcustphone.TabIndex = 15
         '
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label9.Location = New System.Drawing.Point(385, 31)
+        Me.Label9.Location = New System.Drawing.Point(262, 31)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(130, 23)
+        Me.Label9.Size = New System.Drawing.Size(120, 23)
         Me.Label9.TabIndex = 16
         Me.Label9.Text = "NAMA KIRIM"
         '
         'tbaddrtoname
         '
         Me.tbaddrtoname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbaddrtoname.Location = New System.Drawing.Point(525, 28)
-        Me.tbaddrtoname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbaddrtoname.MaxLength = 90
+        Me.tbaddrtoname.Location = New System.Drawing.Point(392, 28)
         Me.tbaddrtoname.Name = "tbaddrtoname"
-        Me.tbaddrtoname.Size = New System.Drawing.Size(220, 27)
+        Me.tbaddrtoname.Size = New System.Drawing.Size(122, 27)
         Me.tbaddrtoname.TabIndex = 17
         '
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.Location = New System.Drawing.Point(385, 66)
+        Me.Label10.Location = New System.Drawing.Point(262, 66)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(130, 23)
+        Me.Label10.Size = New System.Drawing.Size(120, 23)
         Me.Label10.TabIndex = 18
         Me.Label10.Text = "ALAMAT KIRIM"
         '
         'tbaddrtoaddress
         '
         Me.tbaddrtoaddress.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbaddrtoaddress.Location = New System.Drawing.Point(525, 63)
-        Me.tbaddrtoaddress.Margin = New System.Windows.Forms.Padding(4)
+        Me.tbaddrtoaddress.Location = New System.Drawing.Point(392, 63)
         Me.tbaddrtoaddress.MaxLength = 450
         Me.tbaddrtoaddress.Multiline = True
         Me.tbaddrtoaddress.Name = "tbaddrtoaddress"
-        Me.tbaddrtoaddress.Size = New System.Drawing.Size(220, 62)
+        Me.tbaddrtoaddress.Size = New System.Drawing.Size(122, 62)
         Me.tbaddrtoaddress.TabIndex = 19
         '
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label11.Location = New System.Drawing.Point(385, 136)
+        Me.Label11.Location = New System.Drawing.Point(262, 136)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(130, 23)
+        Me.Label11.Size = New System.Drawing.Size(120, 23)
         Me.Label11.TabIndex = 20
         Me.Label11.Text = "NAMA INVOICE"
         '
         'tbinvtoname
         '
         Me.tbinvtoname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbinvtoname.Location = New System.Drawing.Point(525, 133)
-        Me.tbinvtoname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbinvtoname.MaxLength = 90
+        Me.tbinvtoname.Location = New System.Drawing.Point(392, 133)
         Me.tbinvtoname.Name = "tbinvtoname"
-        Me.tbinvtoname.Size = New System.Drawing.Size(220, 27)
+        Me.tbinvtoname.Size = New System.Drawing.Size(122, 27)
         Me.tbinvtoname.TabIndex = 21
         '
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label12.Location = New System.Drawing.Point(385, 171)
+        Me.Label12.Location = New System.Drawing.Point(262, 171)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(130, 23)
+        Me.Label12.Size = New System.Drawing.Size(120, 23)
         Me.Label12.TabIndex = 22
         Me.Label12.Text = "ALAMAT INVOICE"
         '
         'tbinvtoaddress
         '
         Me.tbinvtoaddress.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbinvtoaddress.Location = New System.Drawing.Point(525, 168)
-        Me.tbinvtoaddress.Margin = New System.Windows.Forms.Padding(4)
+        Me.tbinvtoaddress.Location = New System.Drawing.Point(392, 168)
         Me.tbinvtoaddress.MaxLength = 450
         Me.tbinvtoaddress.Multiline = True
         Me.tbinvtoaddress.Name = "tbinvtoaddress"
-        Me.tbinvtoaddress.Size = New System.Drawing.Size(220, 62)
+        Me.tbinvtoaddress.Size = New System.Drawing.Size(122, 62)
         Me.tbinvtoaddress.TabIndex = 23
         '
         'Label13
         '
         Me.Label13.AutoSize = True
-        Me.Label13.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label13.Location = New System.Drawing.Point(385, 241)
+        Me.Label13.Location = New System.Drawing.Point(262, 241)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(130, 23)
+        Me.Label13.Size = New System.Drawing.Size(120, 23)
         Me.Label13.TabIndex = 24
         Me.Label13.Text = "NPWP"
         '
         'tbinvtononpwp
         '
         Me.tbinvtononpwp.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbinvtononpwp.Location = New System.Drawing.Point(525, 238)
-        Me.tbinvtononpwp.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbinvtononpwp.MaxLength = 90
+        Me.tbinvtononpwp.Location = New System.Drawing.Point(392, 238)
         Me.tbinvtononpwp.Name = "tbinvtononpwp"
-        Me.tbinvtononpwp.Size = New System.Drawing.Size(220, 27)
+        Me.tbinvtononpwp.Size = New System.Drawing.Size(122, 27)
         Me.tbinvtononpwp.TabIndex = 25
         '
         'Label14
         '
         Me.Label14.AutoSize = True
-        Me.Label14.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label14.Location = New System.Drawing.Point(385, 276)
+        Me.Label14.Location = New System.Drawing.Point(262, 276)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(130, 23)
+        Me.Label14.Size = New System.Drawing.Size(120, 23)
         Me.Label14.TabIndex = 26
         Me.Label14.Text = "KTP"
         '
         'tbinvtonoktp
         '
         Me.tbinvtonoktp.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
-        Me.tbinvtonoktp.Location = New System.Drawing.Point(525, 273)
-        Me.tbinvtonoktp.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbinvtonoktp.MaxLength = 90
+        Me.tbinvtonoktp.Location = New System.Drawing.Point(392, 273)
         Me.tbinvtonoktp.Name = "tbinvtonoktp"
-        Me.tbinvtonoktp.Size = New System.Drawing.Size(220, 27)
+        Me.tbinvtonoktp.Size = New System.Drawing.Size(122, 27)
         Me.tbinvtonoktp.TabIndex = 27
         '
         'BtnEdit
         '
-        Me.BtnEdit.AllowShowFocusCues = False
-        Me.BtnEdit.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnEdit.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnEdit.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnEdit.ForeColor = System.Drawing.Color.Navy
-        Me.BtnEdit.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnEdit.Location = New System.Drawing.Point(1132, 366)
-        Me.BtnEdit.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnEdit.Location = New System.Drawing.Point(702, 366)
         Me.BtnEdit.Name = "BtnEdit"
         Me.BtnEdit.Size = New System.Drawing.Size(105, 28)
         Me.BtnEdit.TabIndex = 4
-        Me.BtnEdit.TabStop = False
         Me.BtnEdit.Text = "UBAH"
         Me.BtnEdit.Visible = False
         '
         'BtnAdd
         '
-        Me.BtnAdd.AllowShowFocusCues = False
-        Me.BtnAdd.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnAdd.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnAdd.ForeColor = System.Drawing.Color.Navy
-        Me.BtnAdd.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnAdd.Location = New System.Drawing.Point(1245, 366)
-        Me.BtnAdd.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnAdd.Location = New System.Drawing.Point(815, 366)
         Me.BtnAdd.Name = "BtnAdd"
         Me.BtnAdd.Size = New System.Drawing.Size(105, 28)
         Me.BtnAdd.TabIndex = 5
-        Me.BtnAdd.TabStop = False
         Me.BtnAdd.Text = "TAMBAH"
         '
         'FCustomerMaster
@@ -467,13 +402,8 @@ Partial Class FCustomerMaster
         Me.Controls.Add(Me.BtnAdd)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "FCustomerMaster"
-        Me.ShowIcon = False
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "CUSTOMER - MASTER"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.btnSearch, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)

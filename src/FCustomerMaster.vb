@@ -12,18 +12,18 @@ Public Class FCustomerMaster
         DGV1.Columns.Add("custname", "Customer")
         DGV1.Columns.Add("custtypename", "Tipe")
         DGV1.Columns.Add("plname", "Pricelist")
-        DGV1.Columns.Add("custpaymenttype", "Pembayaran")
-        DGV1.Columns.Add("custemail", "Email")
         AddImageColumn(DGV1, "ColSel")
         AddImageColumn(DGV1, "ColDel")
 
         DGV1.Columns("custid").Visible = False
-        DGV1.Columns("custname").Width = 150
+        DGV1.Columns("custname").Width = 130
+        DGV1.Columns("custtypename").Width = 80
+        DGV1.Columns("plname").Width = 80
     End Sub
 
     Sub GetCustomer(ByVal vkeyword As String)
         Dim dt As New DataTable
-        MConnJSON.JsonSpecialPrm("select custid, custname, custtypename, plname, custpaymenttype, custemail from ax_customer where (custname like concat('%', @keyword, '%')) and (status = '') order by custname", dt, "keyword", vkeyword)
+        MConnJSON.JsonSpecialPrm("select custid, custname, custtypename, plname from ax_customer where (custname like concat('%', @keyword, '%')) and (status = '') order by custname", dt, "keyword", vkeyword)
         FillGrid(DGV1, dt)
     End Sub
 

@@ -45,41 +45,29 @@ Partial Class FCustomerType
         '
         Me.tbsearch.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsearch.Location = New System.Drawing.Point(13, 30)
-        Me.tbsearch.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsearch.MaxLength = 90
         Me.tbsearch.Name = "tbsearch"
         Me.tbsearch.Size = New System.Drawing.Size(161, 27)
         Me.tbsearch.TabIndex = 0
         '
         'btnSearch
         '
-        Me.btnSearch.AllowShowFocusCues = False
-        Me.btnSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.btnSearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnSearch.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSearch.ForeColor = System.Drawing.Color.Navy
-        Me.btnSearch.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnSearch.Location = New System.Drawing.Point(179, 31)
-        Me.btnSearch.Margin = New System.Windows.Forms.Padding(4)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(71, 22)
         Me.btnSearch.TabIndex = 1
-        Me.btnSearch.TabStop = False
         Me.btnSearch.Text = "SEARCH"
         '
         'DGV1
         '
         Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AllowUserToDeleteRows = False
-        Me.DGV1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
-        Me.DGV1.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(620, 561)
+        Me.DGV1.Size = New System.Drawing.Size(480, 561)
         Me.DGV1.TabIndex = 2
-        Me.DGV1.TabStop = False
         '
         'GroupBox1
         '
@@ -91,17 +79,15 @@ Partial Class FCustomerType
         Me.GroupBox1.Controls.Add(Me.cbpaymenttype)
         Me.GroupBox1.Controls.Add(Me.Label4)
         Me.GroupBox1.Controls.Add(Me.tbplafon)
-        Me.GroupBox1.Location = New System.Drawing.Point(650, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(505, 25)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(400, 185)
         Me.GroupBox1.TabIndex = 3
-        Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Tambah Data"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 23)
@@ -112,8 +98,6 @@ Partial Class FCustomerType
         '
         Me.tbcusttype.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbcusttype.Location = New System.Drawing.Point(146, 28)
-        Me.tbcusttype.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbcusttype.MaxLength = 90
         Me.tbcusttype.Name = "tbcusttype"
         Me.tbcusttype.Size = New System.Drawing.Size(220, 27)
         Me.tbcusttype.TabIndex = 1
@@ -121,7 +105,6 @@ Partial Class FCustomerType
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(6, 66)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(130, 23)
@@ -130,8 +113,6 @@ Partial Class FCustomerType
         '
         'cbpricelist
         '
-        Me.cbpricelist.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbpricelist.FormattingEnabled = True
         Me.cbpricelist.Location = New System.Drawing.Point(146, 63)
         Me.cbpricelist.Name = "cbpricelist"
         Me.cbpricelist.Size = New System.Drawing.Size(220, 28)
@@ -140,7 +121,6 @@ Partial Class FCustomerType
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.Location = New System.Drawing.Point(6, 102)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(130, 23)
@@ -149,8 +129,6 @@ Partial Class FCustomerType
         '
         'cbpaymenttype
         '
-        Me.cbpaymenttype.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbpaymenttype.FormattingEnabled = True
         Me.cbpaymenttype.Items.AddRange(New Object() {"CASH", "CREDIT"})
         Me.cbpaymenttype.Location = New System.Drawing.Point(146, 99)
         Me.cbpaymenttype.Name = "cbpaymenttype"
@@ -161,7 +139,6 @@ Partial Class FCustomerType
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.Location = New System.Drawing.Point(6, 138)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(130, 23)
@@ -172,8 +149,6 @@ Partial Class FCustomerType
         '
         Me.tbplafon.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbplafon.Location = New System.Drawing.Point(146, 135)
-        Me.tbplafon.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbplafon.MaxLength = 90
         Me.tbplafon.Name = "tbplafon"
         Me.tbplafon.Size = New System.Drawing.Size(220, 27)
         Me.tbplafon.TabIndex = 7
@@ -181,18 +156,12 @@ Partial Class FCustomerType
         '
         'BtnAdd
         '
-        Me.BtnAdd.AllowShowFocusCues = False
-        Me.BtnAdd.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnAdd.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnAdd.ForeColor = System.Drawing.Color.Navy
-        Me.BtnAdd.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnAdd.Location = New System.Drawing.Point(945, 222)
-        Me.BtnAdd.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnAdd.Location = New System.Drawing.Point(800, 222)
         Me.BtnAdd.Name = "BtnAdd"
         Me.BtnAdd.Size = New System.Drawing.Size(105, 28)
         Me.BtnAdd.TabIndex = 4
-        Me.BtnAdd.TabStop = False
         Me.BtnAdd.Text = "TAMBAH"
         '
         'FCustomerType
@@ -208,13 +177,8 @@ Partial Class FCustomerType
         Me.Controls.Add(Me.BtnAdd)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "FCustomerType"
-        Me.ShowIcon = False
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "CUSTOMER - TIPE"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.btnSearch, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)

@@ -15,8 +15,10 @@ Public Class FCustomerType
         AddImageColumn(DGV1, "ColDel")
 
         DGV1.Columns("custtypeid").Visible = False
-        DGV1.Columns("custtypename").Width = 150
-        DGV1.Columns("defpricelistname").Width = 130
+        DGV1.Columns("custtypename").Width = 120
+        DGV1.Columns("defpricelistname").Width = 110
+        DGV1.Columns("defpaymenttype").Width = 80
+        DGV1.Columns("defplafon").Width = 80
         DGV1.Columns("defplafon").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
     End Sub
 

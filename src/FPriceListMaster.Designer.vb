@@ -42,41 +42,29 @@ Partial Class FPriceListMaster
         '
         Me.tbsearch.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsearch.Location = New System.Drawing.Point(13, 30)
-        Me.tbsearch.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsearch.MaxLength = 90
         Me.tbsearch.Name = "tbsearch"
         Me.tbsearch.Size = New System.Drawing.Size(161, 27)
         Me.tbsearch.TabIndex = 0
         '
         'btnSearch
         '
-        Me.btnSearch.AllowShowFocusCues = False
-        Me.btnSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.btnSearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnSearch.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSearch.ForeColor = System.Drawing.Color.Navy
-        Me.btnSearch.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnSearch.Location = New System.Drawing.Point(179, 31)
-        Me.btnSearch.Margin = New System.Windows.Forms.Padding(4)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(71, 22)
         Me.btnSearch.TabIndex = 1
-        Me.btnSearch.TabStop = False
         Me.btnSearch.Text = "SEARCH"
         '
         'DGV1
         '
         Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AllowUserToDeleteRows = False
-        Me.DGV1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
-        Me.DGV1.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(500, 561)
+        Me.DGV1.Size = New System.Drawing.Size(480, 561)
         Me.DGV1.TabIndex = 2
-        Me.DGV1.TabStop = False
         '
         'GroupBox1
         '
@@ -85,17 +73,15 @@ Partial Class FPriceListMaster
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.rbyes)
         Me.GroupBox1.Controls.Add(Me.rbno)
-        Me.GroupBox1.Location = New System.Drawing.Point(530, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(505, 25)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(400, 115)
         Me.GroupBox1.TabIndex = 3
-        Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Tambah Data"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 23)
@@ -106,8 +92,6 @@ Partial Class FPriceListMaster
         '
         Me.tbplname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbplname.Location = New System.Drawing.Point(146, 28)
-        Me.tbplname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbplname.MaxLength = 90
         Me.tbplname.Name = "tbplname"
         Me.tbplname.Size = New System.Drawing.Size(220, 27)
         Me.tbplname.TabIndex = 1
@@ -115,7 +99,6 @@ Partial Class FPriceListMaster
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(6, 71)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(130, 23)
@@ -130,7 +113,6 @@ Partial Class FPriceListMaster
         Me.rbyes.Size = New System.Drawing.Size(45, 24)
         Me.rbyes.TabIndex = 3
         Me.rbyes.Text = "Ya"
-        Me.rbyes.UseVisualStyleBackColor = True
         '
         'rbno
         '
@@ -140,24 +122,16 @@ Partial Class FPriceListMaster
         Me.rbno.Name = "rbno"
         Me.rbno.Size = New System.Drawing.Size(66, 24)
         Me.rbno.TabIndex = 4
-        Me.rbno.TabStop = True
         Me.rbno.Text = "Tidak"
-        Me.rbno.UseVisualStyleBackColor = True
         '
         'BtnAdd
         '
-        Me.BtnAdd.AllowShowFocusCues = False
-        Me.BtnAdd.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnAdd.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnAdd.ForeColor = System.Drawing.Color.Navy
-        Me.BtnAdd.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnAdd.Location = New System.Drawing.Point(825, 150)
-        Me.BtnAdd.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnAdd.Location = New System.Drawing.Point(800, 150)
         Me.BtnAdd.Name = "BtnAdd"
         Me.BtnAdd.Size = New System.Drawing.Size(105, 28)
         Me.BtnAdd.TabIndex = 4
-        Me.BtnAdd.TabStop = False
         Me.BtnAdd.Text = "TAMBAH"
         '
         'FPriceListMaster
@@ -173,13 +147,8 @@ Partial Class FPriceListMaster
         Me.Controls.Add(Me.BtnAdd)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "FPriceListMaster"
-        Me.ShowIcon = False
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "PRICELIST - MASTER"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.btnSearch, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)

@@ -306,7 +306,7 @@ Public Class FPricelistSetPrice
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
         If (SelectData(3) <> "") And (SelectData(3) <> "0") And (PLData(2) <> "") And (PLData(2) <> "0") Then
 
-            If tbmultiplier.Text <= 0 Then
+            If Val(tbmultiplier.Text) <= 0 Then
                 MCommon.SMessage("Cek Data Keliapatan")
                 Exit Sub
             End If

@@ -45,41 +45,29 @@ Partial Class FProductMaster
         '
         Me.tbsearch.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsearch.Location = New System.Drawing.Point(13, 30)
-        Me.tbsearch.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsearch.MaxLength = 90
         Me.tbsearch.Name = "tbsearch"
         Me.tbsearch.Size = New System.Drawing.Size(161, 27)
         Me.tbsearch.TabIndex = 0
         '
         'btnSearch
         '
-        Me.btnSearch.AllowShowFocusCues = False
-        Me.btnSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.btnSearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnSearch.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSearch.ForeColor = System.Drawing.Color.Navy
-        Me.btnSearch.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnSearch.Location = New System.Drawing.Point(179, 31)
-        Me.btnSearch.Margin = New System.Windows.Forms.Padding(4)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(71, 22)
         Me.btnSearch.TabIndex = 1
-        Me.btnSearch.TabStop = False
         Me.btnSearch.Text = "SEARCH"
         '
         'DGV1
         '
         Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AllowUserToDeleteRows = False
-        Me.DGV1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
-        Me.DGV1.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(560, 561)
+        Me.DGV1.Size = New System.Drawing.Size(480, 561)
         Me.DGV1.TabIndex = 2
-        Me.DGV1.TabStop = False
         '
         'GroupBox1
         '
@@ -89,17 +77,15 @@ Partial Class FProductMaster
         Me.GroupBox1.Controls.Add(Me.tbprodunit)
         Me.GroupBox1.Controls.Add(Me.Label3)
         Me.GroupBox1.Controls.Add(Me.cbprodcategory)
-        Me.GroupBox1.Location = New System.Drawing.Point(590, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(505, 25)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(400, 150)
         Me.GroupBox1.TabIndex = 3
-        Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Tambah Data"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 23)
@@ -110,8 +96,6 @@ Partial Class FProductMaster
         '
         Me.tbprodname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbprodname.Location = New System.Drawing.Point(146, 28)
-        Me.tbprodname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbprodname.MaxLength = 90
         Me.tbprodname.Name = "tbprodname"
         Me.tbprodname.Size = New System.Drawing.Size(220, 27)
         Me.tbprodname.TabIndex = 1
@@ -119,7 +103,6 @@ Partial Class FProductMaster
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(6, 66)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(130, 23)
@@ -130,7 +113,6 @@ Partial Class FProductMaster
         '
         Me.tbprodunit.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbprodunit.Location = New System.Drawing.Point(146, 63)
-        Me.tbprodunit.Margin = New System.Windows.Forms.Padding(4)
         Me.tbprodunit.MaxLength = 20
         Me.tbprodunit.Name = "tbprodunit"
         Me.tbprodunit.Size = New System.Drawing.Size(220, 27)
@@ -139,7 +121,6 @@ Partial Class FProductMaster
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.Location = New System.Drawing.Point(6, 101)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(130, 23)
@@ -148,8 +129,6 @@ Partial Class FProductMaster
         '
         'cbprodcategory
         '
-        Me.cbprodcategory.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbprodcategory.FormattingEnabled = True
         Me.cbprodcategory.Location = New System.Drawing.Point(146, 98)
         Me.cbprodcategory.Name = "cbprodcategory"
         Me.cbprodcategory.Size = New System.Drawing.Size(220, 28)
@@ -157,35 +136,23 @@ Partial Class FProductMaster
         '
         'BtnEdit
         '
-        Me.BtnEdit.AllowShowFocusCues = False
-        Me.BtnEdit.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnEdit.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnEdit.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnEdit.ForeColor = System.Drawing.Color.Navy
-        Me.BtnEdit.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnEdit.Location = New System.Drawing.Point(772, 185)
-        Me.BtnEdit.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnEdit.Location = New System.Drawing.Point(687, 185)
         Me.BtnEdit.Name = "BtnEdit"
         Me.BtnEdit.Size = New System.Drawing.Size(105, 28)
         Me.BtnEdit.TabIndex = 4
-        Me.BtnEdit.TabStop = False
         Me.BtnEdit.Text = "UBAH"
         Me.BtnEdit.Visible = False
         '
         'BtnAdd
         '
-        Me.BtnAdd.AllowShowFocusCues = False
-        Me.BtnAdd.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnAdd.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnAdd.ForeColor = System.Drawing.Color.Navy
-        Me.BtnAdd.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
-        Me.BtnAdd.Location = New System.Drawing.Point(885, 185)
-        Me.BtnAdd.Margin = New System.Windows.Forms.Padding(4)
+        Me.BtnAdd.Location = New System.Drawing.Point(800, 185)
         Me.BtnAdd.Name = "BtnAdd"
         Me.BtnAdd.Size = New System.Drawing.Size(105, 28)
         Me.BtnAdd.TabIndex = 5
-        Me.BtnAdd.TabStop = False
         Me.BtnAdd.Text = "TAMBAH"
         '
         'FProductMaster
@@ -202,13 +169,8 @@ Partial Class FProductMaster
         Me.Controls.Add(Me.BtnAdd)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "FProductMaster"
-        Me.ShowIcon = False
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "PRODUCT MASTER"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.btnSearch, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)

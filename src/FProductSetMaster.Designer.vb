@@ -55,41 +55,29 @@ Partial Class FProductSetMaster
         '
         Me.tbsearch.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsearch.Location = New System.Drawing.Point(13, 30)
-        Me.tbsearch.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsearch.MaxLength = 90
         Me.tbsearch.Name = "tbsearch"
         Me.tbsearch.Size = New System.Drawing.Size(161, 27)
         Me.tbsearch.TabIndex = 0
         '
         'btnSearch
         '
-        Me.btnSearch.AllowShowFocusCues = False
-        Me.btnSearch.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.btnSearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnSearch.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnSearch.ForeColor = System.Drawing.Color.Navy
-        Me.btnSearch.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.btnSearch.Location = New System.Drawing.Point(179, 31)
-        Me.btnSearch.Margin = New System.Windows.Forms.Padding(4)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(71, 22)
         Me.btnSearch.TabIndex = 1
-        Me.btnSearch.TabStop = False
         Me.btnSearch.Text = "SEARCH"
         '
         'DGV1
         '
         Me.DGV1.AllowUserToAddRows = False
         Me.DGV1.AllowUserToDeleteRows = False
-        Me.DGV1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
-        Me.DGV1.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
         Me.DGV1.Size = New System.Drawing.Size(430, 561)
         Me.DGV1.TabIndex = 2
-        Me.DGV1.TabStop = False
         '
         'GroupBox1
         '
@@ -101,13 +89,11 @@ Partial Class FProductSetMaster
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(400, 115)
         Me.GroupBox1.TabIndex = 3
-        Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Tambah Paket"
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(130, 23)
@@ -118,8 +104,6 @@ Partial Class FProductSetMaster
         '
         Me.tbprodsetname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbprodsetname.Location = New System.Drawing.Point(146, 28)
-        Me.tbprodsetname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbprodsetname.MaxLength = 90
         Me.tbprodsetname.Name = "tbprodsetname"
         Me.tbprodsetname.Size = New System.Drawing.Size(220, 27)
         Me.tbprodsetname.TabIndex = 1
@@ -127,7 +111,6 @@ Partial Class FProductSetMaster
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(6, 66)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(130, 23)
@@ -136,8 +119,6 @@ Partial Class FProductSetMaster
         '
         'cbprodcategory
         '
-        Me.cbprodcategory.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbprodcategory.FormattingEnabled = True
         Me.cbprodcategory.Location = New System.Drawing.Point(146, 63)
         Me.cbprodcategory.Name = "cbprodcategory"
         Me.cbprodcategory.Size = New System.Drawing.Size(220, 28)
@@ -145,18 +126,12 @@ Partial Class FProductSetMaster
         '
         'BtnAdd
         '
-        Me.BtnAdd.AllowShowFocusCues = False
-        Me.BtnAdd.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnAdd.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnAdd.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnAdd.ForeColor = System.Drawing.Color.Navy
-        Me.BtnAdd.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.BtnAdd.Location = New System.Drawing.Point(755, 148)
-        Me.BtnAdd.Margin = New System.Windows.Forms.Padding(4)
         Me.BtnAdd.Name = "BtnAdd"
         Me.BtnAdd.Size = New System.Drawing.Size(105, 28)
         Me.BtnAdd.TabIndex = 4
-        Me.BtnAdd.TabStop = False
         Me.BtnAdd.Text = "TAMBAH"
         '
         'GroupBox2
@@ -171,13 +146,11 @@ Partial Class FProductSetMaster
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(400, 150)
         Me.GroupBox2.TabIndex = 5
-        Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Isi Paket"
         '
         'Label3
         '
         Me.Label3.AutoSize = True
-        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.Location = New System.Drawing.Point(6, 31)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(130, 23)
@@ -188,8 +161,6 @@ Partial Class FProductSetMaster
         '
         Me.tbsetname.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbsetname.Location = New System.Drawing.Point(146, 28)
-        Me.tbsetname.Margin = New System.Windows.Forms.Padding(4)
-        Me.tbsetname.MaxLength = 90
         Me.tbsetname.Name = "tbsetname"
         Me.tbsetname.ReadOnly = True
         Me.tbsetname.Size = New System.Drawing.Size(220, 27)
@@ -198,7 +169,6 @@ Partial Class FProductSetMaster
         'Label4
         '
         Me.Label4.AutoSize = True
-        Me.Label4.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.Location = New System.Drawing.Point(6, 66)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(130, 23)
@@ -207,8 +177,6 @@ Partial Class FProductSetMaster
         '
         'cbproduct
         '
-        Me.cbproduct.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbproduct.FormattingEnabled = True
         Me.cbproduct.Location = New System.Drawing.Point(146, 63)
         Me.cbproduct.Name = "cbproduct"
         Me.cbproduct.Size = New System.Drawing.Size(220, 28)
@@ -217,7 +185,6 @@ Partial Class FProductSetMaster
         'Label5
         '
         Me.Label5.AutoSize = True
-        Me.Label5.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.Location = New System.Drawing.Point(6, 102)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(130, 23)
@@ -228,7 +195,6 @@ Partial Class FProductSetMaster
         '
         Me.tbqty.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbqty.Location = New System.Drawing.Point(146, 99)
-        Me.tbqty.Margin = New System.Windows.Forms.Padding(4)
         Me.tbqty.MaxLength = 10
         Me.tbqty.Name = "tbqty"
         Me.tbqty.Size = New System.Drawing.Size(220, 27)
@@ -237,49 +203,33 @@ Partial Class FProductSetMaster
         '
         'BtnView
         '
-        Me.BtnView.AllowShowFocusCues = False
-        Me.BtnView.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnView.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnView.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnView.ForeColor = System.Drawing.Color.Navy
-        Me.BtnView.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.BtnView.Location = New System.Drawing.Point(590, 343)
-        Me.BtnView.Margin = New System.Windows.Forms.Padding(4)
         Me.BtnView.Name = "BtnView"
         Me.BtnView.Size = New System.Drawing.Size(130, 28)
         Me.BtnView.TabIndex = 6
-        Me.BtnView.TabStop = False
         Me.BtnView.Text = "LIHAT ISI"
         '
         'BtnAddItem
         '
-        Me.BtnAddItem.AllowShowFocusCues = False
-        Me.BtnAddItem.BackColor = System.Drawing.Color.FromArgb(CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer), CType(CType(238, Byte), Integer))
-        Me.BtnAddItem.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.BtnAddItem.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnAddItem.ForeColor = System.Drawing.Color.Navy
-        Me.BtnAddItem.ImageAlignment = System.Drawing.ContentAlignment.MiddleCenter
         Me.BtnAddItem.Location = New System.Drawing.Point(730, 343)
-        Me.BtnAddItem.Margin = New System.Windows.Forms.Padding(4)
         Me.BtnAddItem.Name = "BtnAddItem"
         Me.BtnAddItem.Size = New System.Drawing.Size(130, 28)
         Me.BtnAddItem.TabIndex = 7
-        Me.BtnAddItem.TabStop = False
         Me.BtnAddItem.Text = "TAMBAH ISI"
         '
         'DGV2
         '
         Me.DGV2.AllowUserToAddRows = False
         Me.DGV2.AllowUserToDeleteRows = False
-        Me.DGV2.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DGV2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV2.Location = New System.Drawing.Point(460, 380)
-        Me.DGV2.Margin = New System.Windows.Forms.Padding(4)
         Me.DGV2.Name = "DGV2"
         Me.DGV2.ReadOnly = True
         Me.DGV2.Size = New System.Drawing.Size(400, 239)
         Me.DGV2.TabIndex = 8
-        Me.DGV2.TabStop = False
         '
         'FProductSetMaster
         '
@@ -298,13 +248,8 @@ Partial Class FProductSetMaster
         Me.Controls.Add(Me.DGV2)
         Me.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "FProductSetMaster"
-        Me.ShowIcon = False
-        Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "PRODUCT SET MASTER"
-        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         CType(Me.btnSearch, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.DGV1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.GroupBox1.ResumeLayout(False)

@@ -308,16 +308,18 @@ Public Class MasterDataTests
                    F.BtnSearch.PerformClick()
                    Assert.Equal(2, F.DGV1.Rows.Count)
                End Sub)
-        Dim SetPrice = Function(Item As String, Price As String, Unset As Boolean) UI.Answer(Sub()
+        Dim SetPrice = Function(Item As String, Price As String, Multiplier As String, Unset As Boolean) UI.Answer(Sub()
                                                                                                  ClickContent(F.DGV1, Screens.FindRow(F.DGV1, "prodname", Item & U), "ColSel")
                                                                                                  F.tbproddefprice.Text = Price
                                                                                                  F.tbproddiscp.Text = "5"
-                                                                                                 F.tbmultiplier.Text = "2"
+                                                                                                 F.tbmultiplier.Text = Multiplier
                                                                                                  If Unset Then F.BtnUnset.PerformClick() Else F.BtnAdd.PerformClick()
                                                                                              End Sub)
-        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "25000", False))
-        Assert.Equal({"Data Disimpan"}, SetPrice("PAKET KOPI ", "48000", False))
-        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "26000", False))
+        ' An item without a price yet comes with an empty multiple, which is refused.
+        Assert.Equal({"Cek Data Keliapatan"}, SetPrice("KOPI 200G ", "25000", "", False))
+        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "25000", "2", False))
+        Assert.Equal({"Data Disimpan"}, SetPrice("PAKET KOPI ", "48000", "2", False))
+        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "26000", "2", False))
 
         Dim Row As String = "select concat_ws('|', pltype, prodid, prodname, prodsetid, prodsetname, plname, defprice, defdiscp, prodmultiplier, isactive) from pl_pricelist where plid = @pl and status = '' and pltype = @t"
         Assert.Equal("1", Db.Value("select count(*) from pl_pricelist where plid = @pl and pltype = 'PRODUCT'", "pl", PLID))
@@ -325,7 +327,7 @@ Public Class MasterDataTests
         Assert.Equal("SET|0||" & SetID & "|PAKET KOPI " & U & "|" & PL & "|48000.00|5.00|2|T", Db.Value(Row, "pl", PLID, "t", "SET"))
         UI.Run(Sub() Assert.Equal("26,000", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI 200G " & U)).Cells("defprice").Value))
 
-        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "26000", True))
+        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "26000", "2", True))
         Assert.Equal("F", Db.Value("select isactive from pl_pricelist where plid = @pl and pltype = 'PRODUCT'", "pl", PLID))
         UI.Run(Sub()
                    Assert.Equal("TIDAK AKTIF", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI 200G " & U)).Cells("isactive").Value)
