@@ -1,6 +1,7 @@
 Public Class LoginTests
     <Fact>
     Public Sub AdministratorGetsAdminWindowWithUserTab()
+        Assert.Empty(Screens.Login("admin", "admin"))
         Dim Main As FXMainAdmin = Screens.AdminWindow()
         UI.Run(Sub()
                    Assert.True(Main.Visible)
