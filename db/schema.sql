@@ -254,7 +254,8 @@ CREATE TABLE IF NOT EXISTS cy_orderreqdetail (
   status VARCHAR(1) NOT NULL DEFAULT ''
 );
 
--- Order templates: slots 1-5 per user, customer and price list (FOrderAdd).
+-- Order templates: slots 1-5 per user, customer and price list (FOrderAdd); prodplid is the
+-- pl_pricelist row, qty counts multiples of its prodmultiplier (as AddProductData takes it).
 CREATE TABLE IF NOT EXISTS x_templateorder (
   id INT AUTO_INCREMENT PRIMARY KEY,
   tempnumber VARCHAR(5) NOT NULL,
