@@ -1,4 +1,41 @@
-''' <summary>Declared for the menu; the screen itself comes with its own issue.</summary>
+''' <summary>
+''' ORDER - KIRIM: the taken orders not yet packed. SLCT sends one: packingstatus 'DONE' with
+''' packingdate and packingname, which a CREDIT order needs to be invoiced (FTransactionAdd).
+''' </summary>
 Public Class FOrderSendOrder
-    Inherits System.Windows.Forms.Form
+
+    Private Const State As String = "(b.takeorderstatus = 'DONE') and (b.packingstatus = '')"
+
+    Private Sub FOrderSendOrder_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        MView.DGVView(DGV1, DGV1, DGV1, DGV1)
+        PreformatOrderList(DGV1)
+        AddImageColumn(DGV1, "ColSel")
+        GetOrderList(DGV1, State, tbsearch.Text)
+    End Sub
+
+    Private Sub DGV1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV1.CellClick
+        If e.RowIndex = -1 Then Exit Sub
+        If DGV1.Columns(e.ColumnIndex).Name = "ColSel" Then
+            SDialog("Kirim Order " & DGV1.Rows(e.RowIndex).Cells("ordercode").Value & "?")
+            If ResConf <> "1" Then Exit Sub
+            Dim VDone As Integer = SetOrderState(DGV1.Rows(e.RowIndex).Cells("orderid").Value, State,
+                "b.packingstatus = 'DONE', b.packingdate = now(), b.packingname = @user")
+            GetOrderList(DGV1, State, tbsearch.Text)
+            If VDone = 0 Then
+                SMessage("Order Tidak Dapat Dikirim")
+            Else
+                ShowPopUpResult(Color.Green, "Order Dikirim")
+            End If
+        End If
+    End Sub
+
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
+        GetOrderList(DGV1, State, tbsearch.Text)
+    End Sub
+
+    Private Sub tbsearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbsearch.KeyPress
+        If e.KeyChar = Chr(13) Then
+            btnSearch.PerformClick()
+        End If
+    End Sub
 End Class

@@ -1,4 +1,42 @@
-''' <summary>Declared for the menu; the screen itself comes with its own issue.</summary>
+''' <summary>
+''' ORDER - PEMBATALAN TERIMA ORDER: the taken orders not yet invoiced. DEL cancels a take: the
+''' order is back as before it was taken (take and packing cleared), so it leaves the invoice
+''' screen's list and can be edited again. An order invoiced meanwhile is refused.
+''' </summary>
 Public Class FOrderTakeOrderCancellation
-    Inherits System.Windows.Forms.Form
+
+    Private Const State As String = "(b.takeorderstatus = 'DONE') and (a.invoicestatus = '')"
+
+    Private Sub FOrderTakeOrderCancellation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        MView.DGVView(DGV1, DGV1, DGV1, DGV1)
+        PreformatOrderList(DGV1)
+        AddImageColumn(DGV1, "ColDel")
+        GetOrderList(DGV1, State, tbsearch.Text)
+    End Sub
+
+    Private Sub DGV1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV1.CellClick
+        If e.RowIndex = -1 Then Exit Sub
+        If DGV1.Columns(e.ColumnIndex).Name = "ColDel" Then
+            SDialog("Batalkan Terima Order " & DGV1.Rows(e.RowIndex).Cells("ordercode").Value & "?")
+            If ResConf <> "1" Then Exit Sub
+            Dim VDone As Integer = SetOrderState(DGV1.Rows(e.RowIndex).Cells("orderid").Value, State,
+                "b.takeorderstatus = '', b.takeorderdate = null, b.takeordername = '', b.packingstatus = '', b.packingdate = null, b.packingname = ''")
+            GetOrderList(DGV1, State, tbsearch.Text)
+            If VDone = 0 Then
+                SMessage("Order Sudah Di-Invoice / Tidak Dapat Dibatalkan")
+            Else
+                ShowPopUpResult(Color.Green, "Terima Order Dibatalkan")
+            End If
+        End If
+    End Sub
+
+    Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
+        GetOrderList(DGV1, State, tbsearch.Text)
+    End Sub
+
+    Private Sub tbsearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tbsearch.KeyPress
+        If e.KeyChar = Chr(13) Then
+            btnSearch.PerformClick()
+        End If
+    End Sub
 End Class
