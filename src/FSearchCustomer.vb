@@ -10,6 +10,7 @@ Public Class FSearchCustomer
         btn.Image = My.Resources.Resources.arrow_16
         btn.ImageLayout = DataGridViewImageCellLayout.NotSet
         Me.DGV1.Columns.Add(btn)
+        AddHandler DGV1.CellFormatting, AddressOf MView.ImageCellFormatting
         DGV1.Columns.Add("custid", "Empid")
         DGV1.Columns.Add("custname", "Customer")
         DGV1.Columns.Add("custtype", "Type Cust")

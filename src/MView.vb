@@ -167,7 +167,7 @@ Module MView
     ''' An image cell without a value shows its column's Image, as the grids' select and delete
     ''' columns expect (Mono would draw its error image instead).
     ''' </summary>
-    Private Sub ImageCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+    Public Sub ImageCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
         If e.ColumnIndex < 0 Then Exit Sub
         Dim C As DataGridViewImageColumn = TryCast(CType(sender, DataGridView).Columns(e.ColumnIndex), DataGridViewImageColumn)
         If C IsNot Nothing AndAlso C.Image IsNot Nothing AndAlso (e.Value Is Nothing OrElse IsDBNull(e.Value)) Then
