@@ -19,15 +19,21 @@ Public Module UI
         Started = True
         Dim T As New Thread(Sub()
                                 AddHandler Application.ThreadException, Sub(sender, e) Unhandled = e.Exception
-                                Marshal = New Form With {.ShowInTaskbar = False, .Opacity = 0}
-                                Dim H = Marshal.Handle
+                                Try
+                                    Marshal = New Form With {.ShowInTaskbar = False, .Opacity = 0}
+                                    Dim H = Marshal.Handle
+                                Catch ex As Exception
+                                    Unhandled = ex
+                                    Marshal = Nothing
+                                End Try
                                 Ready.Set()
-                                Application.Run()
+                                If Marshal IsNot Nothing Then Application.Run()
                             End Sub)
         T.SetApartmentState(ApartmentState.STA)
         T.IsBackground = True
         T.Start()
-        Ready.WaitOne()
+        ' No display (DISPLAY unset, or no X server on it) fails the tests instead of waiting.
+        If Not Ready.WaitOne(60000) OrElse Marshal Is Nothing Then Throw New Exception("No window on DISPLAY " & Environment.GetEnvironmentVariable("DISPLAY"), Unhandled)
         Run(Sub()
                 ' The test host reads its own config, so the program's settings are set here.
                 SyviLor.My.MySettings.Default("ApiHost") = Db.ApiHost
