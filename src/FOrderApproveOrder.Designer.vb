@@ -60,24 +60,24 @@ Partial Class FOrderApproveOrder
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(660, 561)
+        Me.DGV1.Size = New System.Drawing.Size(500, 561)
         Me.DGV1.TabIndex = 2
         '
         'DGV2
         '
         Me.DGV2.AllowUserToAddRows = False
         Me.DGV2.AllowUserToDeleteRows = False
-        Me.DGV2.Location = New System.Drawing.Point(690, 58)
+        Me.DGV2.Location = New System.Drawing.Point(525, 58)
         Me.DGV2.Name = "DGV2"
         Me.DGV2.ReadOnly = True
-        Me.DGV2.Size = New System.Drawing.Size(560, 561)
+        Me.DGV2.Size = New System.Drawing.Size(390, 561)
         Me.DGV2.TabIndex = 3
         '
         'BtnApprove
         '
         Me.BtnApprove.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnApprove.ForeColor = System.Drawing.Color.Navy
-        Me.BtnApprove.Location = New System.Drawing.Point(1035, 629)
+        Me.BtnApprove.Location = New System.Drawing.Point(700, 629)
         Me.BtnApprove.Name = "BtnApprove"
         Me.BtnApprove.Size = New System.Drawing.Size(105, 28)
         Me.BtnApprove.TabIndex = 4
@@ -87,7 +87,7 @@ Partial Class FOrderApproveOrder
         '
         Me.BtnReject.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnReject.ForeColor = System.Drawing.Color.Maroon
-        Me.BtnReject.Location = New System.Drawing.Point(1145, 629)
+        Me.BtnReject.Location = New System.Drawing.Point(810, 629)
         Me.BtnReject.Name = "BtnReject"
         Me.BtnReject.Size = New System.Drawing.Size(105, 28)
         Me.BtnReject.TabIndex = 5

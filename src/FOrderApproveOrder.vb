@@ -15,17 +15,22 @@ Public Class FOrderApproveOrder
         DGV1.Columns.Add("createdname", "Oleh")
         DGV1.Columns.Add("reqremarks", "Alasan")
         DGV1.Columns("reqid").Visible = False
-        DGV1.Columns("reqdate").Width = 80
-        DGV1.Columns("custname").Width = 160
-        DGV1.Columns("reqremarks").Width = 240
+        DGV1.Columns("reqdate").Width = 70
+        DGV1.Columns("custname").Width = 130
+        DGV1.Columns("orderpayment").Width = 70
+        DGV1.Columns("createdname").Width = 70
+        DGV1.Columns("reqremarks").Width = 300
 
         DGV2.Columns.Add("prodname", "Product")
         DGV2.Columns.Add("qty", "Qty")
         DGV2.Columns.Add("produnit", "Unit")
         DGV2.Columns.Add("price", "Harga")
         DGV2.Columns.Add("discp", "Disc (%)")
-        DGV2.Columns("prodname").Width = 220
-        DGV2.Columns("qty").Width = 60
+        DGV2.Columns("prodname").Width = 140
+        DGV2.Columns("qty").Width = 50
+        DGV2.Columns("produnit").Width = 50
+        DGV2.Columns("price").Width = 70
+        DGV2.Columns("discp").Width = 60
     End Sub
 
     ''' <summary>The waiting requests whose customer holds the keyword, oldest first.</summary>

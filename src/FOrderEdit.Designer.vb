@@ -64,7 +64,7 @@ Partial Class FOrderEdit
         Me.DGV1.Location = New System.Drawing.Point(13, 58)
         Me.DGV1.Name = "DGV1"
         Me.DGV1.ReadOnly = True
-        Me.DGV1.Size = New System.Drawing.Size(600, 561)
+        Me.DGV1.Size = New System.Drawing.Size(500, 561)
         Me.DGV1.TabIndex = 2
         '
         'GroupBox1
@@ -73,9 +73,9 @@ Partial Class FOrderEdit
         Me.GroupBox1.Controls.Add(Me.tbordercode)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.tbcustname)
-        Me.GroupBox1.Location = New System.Drawing.Point(625, 25)
+        Me.GroupBox1.Location = New System.Drawing.Point(525, 25)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(480, 100)
+        Me.GroupBox1.Size = New System.Drawing.Size(390, 100)
         Me.GroupBox1.TabIndex = 3
         Me.GroupBox1.Text = "Edit Order"
         '
@@ -84,16 +84,16 @@ Partial Class FOrderEdit
         Me.Label1.AutoSize = True
         Me.Label1.Location = New System.Drawing.Point(6, 31)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(130, 23)
+        Me.Label1.Size = New System.Drawing.Size(110, 23)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "KODE ORDER"
         '
         'tbordercode
         '
-        Me.tbordercode.Location = New System.Drawing.Point(146, 28)
+        Me.tbordercode.Location = New System.Drawing.Point(120, 28)
         Me.tbordercode.Name = "tbordercode"
         Me.tbordercode.ReadOnly = True
-        Me.tbordercode.Size = New System.Drawing.Size(320, 27)
+        Me.tbordercode.Size = New System.Drawing.Size(260, 27)
         Me.tbordercode.TabIndex = 1
         '
         'Label2
@@ -101,32 +101,32 @@ Partial Class FOrderEdit
         Me.Label2.AutoSize = True
         Me.Label2.Location = New System.Drawing.Point(6, 66)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(130, 23)
+        Me.Label2.Size = New System.Drawing.Size(110, 23)
         Me.Label2.TabIndex = 2
         Me.Label2.Text = "CUSTOMER"
         '
         'tbcustname
         '
-        Me.tbcustname.Location = New System.Drawing.Point(146, 63)
+        Me.tbcustname.Location = New System.Drawing.Point(120, 63)
         Me.tbcustname.Name = "tbcustname"
         Me.tbcustname.ReadOnly = True
-        Me.tbcustname.Size = New System.Drawing.Size(320, 27)
+        Me.tbcustname.Size = New System.Drawing.Size(260, 27)
         Me.tbcustname.TabIndex = 3
         '
         'DGV2
         '
         Me.DGV2.AllowUserToAddRows = False
         Me.DGV2.AllowUserToDeleteRows = False
-        Me.DGV2.Location = New System.Drawing.Point(625, 135)
+        Me.DGV2.Location = New System.Drawing.Point(525, 135)
         Me.DGV2.Name = "DGV2"
-        Me.DGV2.Size = New System.Drawing.Size(480, 444)
+        Me.DGV2.Size = New System.Drawing.Size(390, 444)
         Me.DGV2.TabIndex = 4
         '
         'BtnEdit
         '
         Me.BtnEdit.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnEdit.ForeColor = System.Drawing.Color.Navy
-        Me.BtnEdit.Location = New System.Drawing.Point(1000, 589)
+        Me.BtnEdit.Location = New System.Drawing.Point(810, 589)
         Me.BtnEdit.Name = "BtnEdit"
         Me.BtnEdit.Size = New System.Drawing.Size(105, 28)
         Me.BtnEdit.TabIndex = 5

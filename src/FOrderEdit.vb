@@ -26,9 +26,10 @@ Public Class FOrderEdit
         DGV2.Columns("id").Visible = False
         DGV2.Columns("prodsetid").Visible = False
         DGV2.Columns("prodmultiplier").Visible = False
-        DGV2.Columns("prodname").Width = 220
-        DGV2.Columns("qty").Width = 60
-        DGV2.Columns("produnit").Width = 60
+        DGV2.Columns("prodtype").Width = 70
+        DGV2.Columns("prodname").Width = 130
+        DGV2.Columns("qty").Width = 50
+        DGV2.Columns("produnit").Width = 50
         ' Only qty can be edited.
         For Each C As DataGridViewColumn In DGV2.Columns
             C.ReadOnly = C.Name <> "qty"

@@ -12,9 +12,10 @@ Module MOrderProcess
         DGV.Columns.Add("custname", "Nama Customer")
         DGV.Columns.Add("orderpayment", "Pembayaran")
         DGV.Columns("orderid").Visible = False
-        DGV.Columns("orderdate").Width = 80
-        DGV.Columns("ordercode").Width = 150
-        DGV.Columns("custname").Width = 180
+        DGV.Columns("orderdate").Width = 70
+        DGV.Columns("ordercode").Width = 130
+        DGV.Columns("custname").Width = 130
+        DGV.Columns("orderpayment").Width = 80
     End Sub
 
     ''' <summary>The live orders in the state whose customer or code holds the keyword, oldest first.</summary>
