@@ -16,16 +16,8 @@ Public Class FOrderSendOrder
     Private Sub DGV1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV1.CellClick
         If e.RowIndex = -1 Then Exit Sub
         If DGV1.Columns(e.ColumnIndex).Name = "ColSel" Then
-            SDialog("Kirim Order " & DGV1.Rows(e.RowIndex).Cells("ordercode").Value & "?")
-            If ResConf <> "1" Then Exit Sub
-            Dim VDone As Integer = SetOrderState(DGV1.Rows(e.RowIndex).Cells("orderid").Value, State,
-                "b.packingstatus = 'DONE', b.packingdate = now(), b.packingname = @user")
-            GetOrderList(DGV1, State, tbsearch.Text)
-            If VDone = 0 Then
-                SMessage("Order Tidak Dapat Dikirim")
-            Else
-                ShowPopUpResult(Color.Green, "Order Dikirim")
-            End If
+            MoveOrder(DGV1, e.RowIndex, "Kirim Order", State, "b.packingstatus = 'DONE', b.packingdate = now(), b.packingname = @user",
+                      tbsearch.Text, "Order Dikirim", "Order Tidak Dapat Dikirim")
         End If
     End Sub
 

@@ -17,16 +17,9 @@ Public Class FOrderTakeOrderCancellation
     Private Sub DGV1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DGV1.CellClick
         If e.RowIndex = -1 Then Exit Sub
         If DGV1.Columns(e.ColumnIndex).Name = "ColDel" Then
-            SDialog("Batalkan Terima Order " & DGV1.Rows(e.RowIndex).Cells("ordercode").Value & "?")
-            If ResConf <> "1" Then Exit Sub
-            Dim VDone As Integer = SetOrderState(DGV1.Rows(e.RowIndex).Cells("orderid").Value, State,
-                "b.takeorderstatus = '', b.takeorderdate = null, b.takeordername = '', b.packingstatus = '', b.packingdate = null, b.packingname = ''")
-            GetOrderList(DGV1, State, tbsearch.Text)
-            If VDone = 0 Then
-                SMessage("Order Sudah Di-Invoice / Tidak Dapat Dibatalkan")
-            Else
-                ShowPopUpResult(Color.Green, "Terima Order Dibatalkan")
-            End If
+            MoveOrder(DGV1, e.RowIndex, "Batalkan Terima Order", State,
+                      "b.takeorderstatus = '', b.takeorderdate = null, b.takeordername = '', b.packingstatus = '', b.packingdate = null, b.packingname = ''",
+                      tbsearch.Text, "Terima Order Dibatalkan", "Order Sudah Di-Invoice / Tidak Dapat Dibatalkan")
         End If
     End Sub
 

@@ -36,4 +36,21 @@ Module MOrderProcess
             " where (a.orderid = b.orderid) and (a.status = '') and (b.status = '') and " & VState &
             " and find_in_set(a.orderid, @ids); select row_count()", "ids", VIDs, "user", VUserName))
     End Function
+
+    ''' <summary>
+    ''' Asks the question; on YES sets VSet on the order of the grid row (SetOrderState), lists the
+    ''' state again and says VDone, or VRefused when the order was no longer in the state.
+    ''' </summary>
+    Public Sub MoveOrder(ByVal DGV As DataGridView, ByVal VRow As Integer, ByVal VQuestion As String, ByVal VState As String, ByVal VSet As String,
+                         ByVal VKeyword As String, ByVal VDone As String, ByVal VRefused As String)
+        SDialog(VQuestion & " " & DGV.Rows(VRow).Cells("ordercode").Value & "?")
+        If ResConf <> "1" Then Exit Sub
+        Dim VMoved As Integer = SetOrderState(DGV.Rows(VRow).Cells("orderid").Value, VState, VSet)
+        GetOrderList(DGV, VState, VKeyword)
+        If VMoved = 0 Then
+            SMessage(VRefused)
+        Else
+            ShowPopUpResult(Color.Green, VDone)
+        End If
+    End Sub
 End Module

@@ -26,7 +26,7 @@ Module EndpointsStock
             Next
             If stockType = "OUT" Then
                 Dim noStock = Rows(conn, "select distinct d.prodname from sx_stockdetail d left join v_stockonhand v on v.prodid = d.prodid where d.stockid = @id and ifnull(v.qtyonhand, -1) < 0",
-                                   New Dictionary(Of String, Object) From {{"id", id}}, tx)
+                                   Prm("id", id), tx)
                 If noStock.Count > 0 Then
                     tx.Rollback()
                     Return Answer("0", "stockid", "", "stockcode", "", "itemnostock", String.Join(vbCrLf, noStock.Select(Function(r) r("prodname"))))

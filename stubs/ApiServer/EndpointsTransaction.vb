@@ -22,7 +22,7 @@ Module EndpointsTransaction
         Using tx As MySqlTransaction = conn.BeginTransaction()
             Dim o = Rows(conn, "select o.custid, c.legacysource from cy_order o left join ax_customer c on c.custid = o.custid" &
                          " where o.orderid = @orderid and o.status = '' and o.invoicestatus = '' for update",
-                         New Dictionary(Of String, Object) From {{"orderid", Field(h, "orderid")}}, tx)
+                         Prm("orderid", Field(h, "orderid")), tx)
             If o.Count = 0 Then Return Answer("0")
             Exec(conn, tx, "insert into cy_transaction (transdate, orderid, ordercode, custid, custname, custtypeid, custtypename, custcategory," &
                  " plid, plname, orderpayment, orderremarks, addrtoname, addrtoaddress, invoicetoname, invoicetoaddress, invoicetonoktp," &
