@@ -32,13 +32,7 @@ Public Class InvoiceTests
 
     ''' <summary>The screen as the office window opens it for a new user with these rights.</summary>
     Private Shared Function Open(Of T As Form)(ByVal Key As String, ByVal Tag As String, ByVal Flag As Integer) As T
-        Dim Main As FXMainoffice = Office.Window(Flag)
-        Dim F As T = Nothing
-        UI.Run(Sub()
-                   Main.CreatedForm(Key, Tag)
-                   F = Screens.FormInPage(Main.PVMain.SelectedPage)
-               End Sub)
-        Return F
+        Return Office.Open(Of T)(Office.Window(Flag), Key, Tag)
     End Function
 
     ''' <summary>

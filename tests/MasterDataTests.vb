@@ -25,13 +25,7 @@ Public Class MasterDataTests
 
     ''' <summary>Opens the screen from the menu of a new user with these rights.</summary>
     Private Function Open(Of T As Form)(ByVal Key As String, ByVal Tag As String, ParamArray Flags() As Integer) As T
-        Dim Main As FXMainoffice = Office.Window(Flags)
-        Dim F As T = Nothing
-        UI.Run(Sub()
-                   Main.CreatedForm(Key, Tag)
-                   F = DirectCast(CObj(Screens.FormInPage(Main.PVMain.SelectedPage)), T)
-               End Sub)
-        Return F
+        Return Office.Open(Of T)(Office.Window(Flags), Key, Tag)
     End Function
 
     ''' <summary>

@@ -25,13 +25,8 @@ Public Class OrderEntryTests
     ''' <summary>FOrderAdd as the office window opens it, for a new user with the ORDER - TAMBAH right.</summary>
     Private Function OrderScreen() As FOrderAdd
         Dim Main As FXMainoffice = Office.Window(31)
-        Dim F As FOrderAdd = Nothing
-        UI.Run(Sub()
-                   SyviLor.My.MyProject.Forms.FOrderAdd = Nothing
-                   Main.CreatedForm("NOrderAdd", "ORDER - TAMBAH")
-                   F = Screens.FormInPage(Main.PVMain.SelectedPage)
-               End Sub)
-        Return F
+        UI.Run(Sub() SyviLor.My.MyProject.Forms.FOrderAdd = Nothing)
+        Return Office.Open(Of FOrderAdd)(Main, "NOrderAdd", "ORDER - TAMBAH")
     End Function
 
     ''' <summary>Inside a UI step: runs Open, which shows a modal T, and Drive on it once it shows.</summary>
@@ -53,14 +48,6 @@ Public Class OrderEntryTests
         Open()
         Tm.Dispose()
         If Failure IsNot Nothing Then Throw Failure
-    End Sub
-
-    ''' <summary>Types the value into the cell's editor and ends the edit, as the user does.</summary>
-    Private Sub EditCell(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As String, ByVal Value As String)
-        G.CurrentCell = G.Rows(Row).Cells(Col)
-        Assert.True(G.BeginEdit(True))
-        G.EditingControl.Text = Value
-        G.EndEdit()
     End Sub
 
     Private Sub ContentClick(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As String)
@@ -116,8 +103,8 @@ Public Class OrderEntryTests
                    F.SetCustomerData(D("cust"))
                    F.AddProductData(D("ra"), "PRODUCT", D("a"), "2")
                End Sub)
-        Assert.Equal({"Kelipatan Beli : 6"}, UI.Answer(Sub() EditCell(F.DGV1, 0, "qty", "14")))
-        Assert.Equal({"Disc Error"}, UI.Answer(Sub() EditCell(F.DGV1, 0, "defdiscp", "120")))
+        Assert.Equal({"Kelipatan Beli : 6"}, UI.Answer(Sub() Screens.EditCell(F.DGV1, 0, "qty", "14")))
+        Assert.Equal({"Disc Error"}, UI.Answer(Sub() Screens.EditCell(F.DGV1, 0, "defdiscp", "120")))
         UI.Run(Sub()
                    Assert.Equal(6, CInt(F.DGV1.Rows(0).Cells("qty").Value))
                    Assert.Equal(0, CInt(F.DGV1.Rows(0).Cells("defdiscp").Value))
@@ -125,9 +112,9 @@ Public Class OrderEntryTests
                    ' CalculatePrice's example: 10,000 less 10% less 500, times 3, with GlobalTax 11.
                    F.AddProductData(D("rb"), "PRODUCT", D("b"), "3")
                    F.DGV1.Rows.RemoveAt(0)
-                   EditCell(F.DGV1, 0, "defprice", "10000")
-                   EditCell(F.DGV1, 0, "defdiscp", "10")
-                   EditCell(F.DGV1, 0, "defdiscn", "500")
+                   Screens.EditCell(F.DGV1, 0, "defprice", "10000")
+                   Screens.EditCell(F.DGV1, 0, "defdiscp", "10")
+                   Screens.EditCell(F.DGV1, 0, "defdiscn", "500")
                    Assert.Equal({"25,500", "2,805", "28,305", "PPN 11%"}, {F.tbsubtotal.Text, F.tbppn.Text, F.tbtotal.Text, F.lbppn.Text})
 
                    F.AddProductData(D("rs"), "SET", D("s"), "1")

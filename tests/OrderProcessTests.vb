@@ -28,12 +28,7 @@ Public Class OrderProcessTests
 
     ''' <summary>The screen as that window opens it (an open one is selected again).</summary>
     Private Function Open(Of T As Form)(ByVal Key As String, ByVal Tag As String) As T
-        Dim F As T = Nothing
-        UI.Run(Sub()
-                   Main.CreatedForm(Key, Tag)
-                   F = Screens.FormInPage(Main.PVMain.SelectedPage)
-               End Sub)
-        Return F
+        Return Office.Open(Of T)(Main, Key, Tag)
     End Function
 
     ''' <summary>Searches a screen's list for the keyword and gives the row of the order, -1 when not listed.</summary>
@@ -61,14 +56,6 @@ Public Class OrderProcessTests
         Return Db.Value("select concat(a.status, '|', b.takeorderstatus, '|', b.packingstatus) from cy_order a, cy_orderstatus b where a.orderid = b.orderid and a.orderid = @o", "o", OrderID)
     End Function
 
-    ''' <summary>Types the value into the cell's editor and ends the edit, as the user does.</summary>
-    Private Shared Sub EditCell(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As String, ByVal Value As String)
-        G.CurrentCell = G.Rows(Row).Cells(Col)
-        Assert.True(G.BeginEdit(True))
-        G.EditingControl.Text = Value
-        G.EndEdit()
-    End Sub
-
     <Fact>
     Public Sub EditChangesQtyInMultiplesRemovesALineAndCancelsTheOrder()
         Dim O = NewOrder()
@@ -77,10 +64,10 @@ Public Class OrderProcessTests
         Dim Texts = UI.Answer(Sub()
                                   Screens.ClickCell(F.DGV1, Row, "ColSel")
                                   Assert.Equal({"A" & O(1), "S" & O(1), "B" & O(1)}, F.DGV2.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("prodname").Value)))
-                                  EditCell(F.DGV2, 0, "qty", "7")
+                                  Screens.EditCell(F.DGV2, 0, "qty", "7")
                                   Assert.Equal(6, CInt(F.DGV2.Rows(0).Cells("qty").Value))
-                                  EditCell(F.DGV2, 0, "qty", "12")
-                                  EditCell(F.DGV2, 1, "qty", "2")
+                                  Screens.EditCell(F.DGV2, 0, "qty", "12")
+                                  Screens.EditCell(F.DGV2, 1, "qty", "2")
                                   Screens.ClickCell(F.DGV2, 2, "ColDel")
                                   F.BtnEdit.PerformClick()
                               End Sub)

@@ -4,14 +4,9 @@ Public Class ReportTests
     ''' <summary>A fresh report screen of a menu key in the office window of a new user with the report rights.</summary>
     Private Function Screen(Of T As Form)(ByVal Key As String, ByVal Caption As String) As T
         Dim Main As FXMainoffice = Office.Window(101, 102, 103, 104, 105, 106, 107, 108)
-        Dim F As T = Nothing
-        UI.Run(Sub()
-                   ' The menu opens the default instance of a report screen: a new one loads its pickers again.
-                   SyviLor.My.MyProject.Forms.GetType().GetProperty(GetType(T).Name).SetValue(SyviLor.My.MyProject.Forms, Nothing)
-                   Main.CreatedForm(Key, Caption)
-                   F = Screens.FormInPage(Main.PVMain.SelectedPage)
-               End Sub)
-        Return F
+        ' The menu opens the default instance of a report screen: a new one loads its pickers again.
+        UI.Run(Sub() SyviLor.My.MyProject.Forms.GetType().GetProperty(GetType(T).Name).SetValue(SyviLor.My.MyProject.Forms, Nothing))
+        Return Office.Open(Of T)(Main, Key, Caption)
     End Function
 
     ''' <summary>The report the viewer shows (Nothing when none).</summary>

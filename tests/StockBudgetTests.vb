@@ -1,13 +1,7 @@
 Public Class StockBudgetTests
     ''' <summary>The screen of a menu key in a new office window of a user with all stock and budget rights.</summary>
     Private Function Screen(Of T As Form)(ByVal Key As String, ByVal Caption As String, ParamArray Flags() As Integer) As T
-        Dim Main As FXMainoffice = Office.Window(If(Flags.Length = 0, {61, 62, 63, 64, 71, 72}, Flags))
-        Dim F As T = Nothing
-        UI.Run(Sub()
-                   Main.CreatedForm(Key, Caption)
-                   F = Screens.FormInPage(Main.PVMain.SelectedPage)
-               End Sub)
-        Return F
+        Return Office.Open(Of T)(Office.Window(If(Flags.Length = 0, {61, 62, 63, 64, 71, 72}, Flags)), Key, Caption)
     End Function
 
     ''' <summary>A new product of a new category; gives its id.</summary>

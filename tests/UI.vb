@@ -176,6 +176,14 @@ Public Module Screens
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Col, RowIndex)})
     End Sub
 
+    ''' <summary>Types the value into the cell's editor and ends the edit, as the user does.</summary>
+    Public Sub EditCell(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As String, ByVal Value As String)
+        G.CurrentCell = G.Rows(Row).Cells(Col)
+        Assert.True(G.BeginEdit(True))
+        G.EditingControl.Text = Value
+        G.EndEdit()
+    End Sub
+
     ''' <summary>The index of the first grid row whose cell holds the value, -1 when none.</summary>
     Public Function FindRow(ByVal Grid As DataGridView, ByVal ColumnName As String, ByVal Value As String) As Integer
         For i = 0 To Grid.Rows.Count - 1
@@ -207,6 +215,16 @@ Public Module Office
         Dim Main As FXMainoffice = Nothing
         UI.Run(Sub() Main = SyviLor.My.MyProject.Forms.FXMainoffice)
         Return Main
+    End Function
+
+    ''' <summary>The screen of a menu key as the window opens it (an open one's tab is selected again).</summary>
+    Public Function Open(Of T As Form)(ByVal Main As FXMainoffice, ByVal Key As String, ByVal Tag As String) As T
+        Dim F As T = Nothing
+        UI.Run(Sub()
+                   Main.CreatedForm(Key, Tag)
+                   F = Screens.FormInPage(Main.PVMain.SelectedPage)
+               End Sub)
+        Return F
     End Function
 
     ''' <summary>The tree as "GROUP: SCREEN, SCREEN" lines.</summary>
