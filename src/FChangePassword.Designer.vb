@@ -69,6 +69,7 @@ Partial Class FChangePassword
         '
         'tboldpwd
         '
+        Me.tboldpwd.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tboldpwd.Location = New System.Drawing.Point(150, 67)
         Me.tboldpwd.Name = "tboldpwd"
         Me.tboldpwd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
@@ -86,6 +87,7 @@ Partial Class FChangePassword
         '
         'tbnewpwd
         '
+        Me.tbnewpwd.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbnewpwd.Location = New System.Drawing.Point(150, 102)
         Me.tbnewpwd.Name = "tbnewpwd"
         Me.tbnewpwd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
@@ -103,6 +105,7 @@ Partial Class FChangePassword
         '
         'tbconfirmpwd
         '
+        Me.tbconfirmpwd.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbconfirmpwd.Location = New System.Drawing.Point(150, 137)
         Me.tbconfirmpwd.Name = "tbconfirmpwd"
         Me.tbconfirmpwd.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)

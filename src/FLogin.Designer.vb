@@ -83,6 +83,7 @@ Partial Class FLogin
         '
         'tbpassword
         '
+        Me.tbpassword.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.tbpassword.Location = New System.Drawing.Point(130, 102)
         Me.tbpassword.Name = "tbpassword"
         Me.tbpassword.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)

@@ -224,4 +224,10 @@ SkipCreate:
         ' Closes every form and starts a new process, which returns to the startup form.
         Application.Restart()
     End Sub
+
+    Private Sub MSChangePwd_Click(sender As Object, e As EventArgs) Handles MSChangePwd.Click
+        ' ShowDialog blocks until the password dialog is closed.
+        FChangePassword.ShowDialog()
+        FChangePassword.Activate()
+    End Sub
 End Class

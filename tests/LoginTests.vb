@@ -12,6 +12,18 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub AdministratorsMenuOpensChangePassword()
+        Dim Main As FXMainAdmin = Screens.AdminWindow()
+        Assert.Equal({"Password Baru Tidak Sama"}, UI.Answer(Sub() Screens.Dialog(Of FChangePassword)(Sub() Main.MSChangePwd.PerformClick(),
+                                                                                                  Sub(F)
+                                                                                                      Screens.Type(F.tboldpwd, "admin")
+                                                                                                      Screens.Type(F.tbnewpwd, "baru")
+                                                                                                      Screens.Type(F.tbconfirmpwd, "lain")
+                                                                                                      F.BtnSave.PerformClick()
+                                                                                                  End Sub)))
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordAndEmptyFieldsAreRefused()
         Screens.AdminWindow()
         Assert.Equal({"Username / Password Salah"}, Screens.Login("admin", "wrong"))

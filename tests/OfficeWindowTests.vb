@@ -51,16 +51,16 @@ Public Class OfficeWindowTests
         Dim Change = Function(Old As String, New1 As String, New2 As String) UI.Answer(Sub()
                                                                                            Dim F As New FChangePassword
                                                                                            F.Show()
-                                                                                           F.tboldpwd.Text = Old
-                                                                                           F.tbnewpwd.Text = New1
-                                                                                           F.tbconfirmpwd.Text = New2
+                                                                                           Screens.Type(F.tboldpwd, Old)
+                                                                                           Screens.Type(F.tbnewpwd, New1)
+                                                                                           Screens.Type(F.tbconfirmpwd, New2)
                                                                                            F.BtnSave.PerformClick()
                                                                                        End Sub)
         Assert.Equal({"Password Lama Salah"}, Change("salah", "baru", "baru"))
         Assert.Equal({"Password Baru Tidak Sama"}, Change("pw", "baru", "lain"))
         Assert.Equal({"Password Diubah"}, Change("pw", "baru", "baru"))
         Dim Name As String = MVariable.VUserName
-        Assert.Equal(enkripsi.hash("baru"), Db.Value("select userpwd from u_user where username = @n", "n", Name))
+        Assert.Equal(enkripsi.hash("BARU"), Db.Value("select userpwd from u_user where username = @n", "n", Name))
         Assert.Equal({"Username / Password Salah"}, Screens.Login(Name, "pw"))
         Assert.Empty(Screens.Login(Name, "baru"))
     End Sub

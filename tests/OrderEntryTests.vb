@@ -29,27 +29,6 @@ Public Class OrderEntryTests
         Return Office.Open(Of FOrderAdd)(Main, "NOrderAdd", "ORDER - TAMBAH")
     End Function
 
-    ''' <summary>Inside a UI step: runs Open, which shows a modal T, and Drive on it once it shows.</summary>
-    Private Sub Dialog(Of T As Form)(ByVal Open As Action, ByVal Drive As Action(Of T))
-        Dim Failure As Exception = Nothing
-        Dim Tm As New Windows.Forms.Timer With {.Interval = 50}
-        AddHandler Tm.Tick, Sub()
-                                Dim D As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
-                                If D Is Nothing Then Exit Sub
-                                Tm.Stop()
-                                Try
-                                    Drive(D)
-                                Catch ex As Exception
-                                    Failure = ex
-                                End Try
-                                If D.Visible Then D.Close()
-                            End Sub
-        Tm.Start()
-        Open()
-        Tm.Dispose()
-        If Failure IsNot Nothing Then Throw Failure
-    End Sub
-
     Private Sub ContentClick(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As String)
         G.CurrentCell = G.Rows(Row).Cells(Col)
         GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Col).Index, Row)})
@@ -60,7 +39,7 @@ Public Class OrderEntryTests
         Dim D As DataRow = NewData()
         Dim F As FOrderAdd = OrderScreen()
         UI.Run(Sub()
-                   Dialog(Of FSearchCustomer)(Sub() F.Button1.PerformClick(),
+                   Screens.Dialog(Of FSearchCustomer)(Sub() F.Button1.PerformClick(),
                                               Sub(S)
                                                   S.tbkeyword.Text = D("n")
                                                   S.BtnSearch.PerformClick()
@@ -68,7 +47,7 @@ Public Class OrderEntryTests
                                               End Sub)
                    Assert.Equal({D("n"), "TOKO", "CREDIT", D("n")}, {F.tbcustname.Text, F.tbcusttype.Text, F.tbpaymenttype.Text, F.tbcustpricelist.Text})
 
-                   Dialog(Of FSearchProductPriceList)(Sub() F.Button2.PerformClick(),
+                   Screens.Dialog(Of FSearchProductPriceList)(Sub() F.Button2.PerformClick(),
                                                       Sub(S)
                                                           S.tbkeyword.Text = D("n")
                                                           S.BtnSearch.PerformClick()
@@ -118,7 +97,7 @@ Public Class OrderEntryTests
                    Assert.Equal({"25,500", "2,805", "28,305", "PPN 11%"}, {F.tbsubtotal.Text, F.tbppn.Text, F.tbtotal.Text, F.lbppn.Text})
 
                    F.AddProductData(D("rs"), "SET", D("s"), "1")
-                   Dialog(Of FViewDetailSet)(Sub() ContentClick(F.DGV1, 1, "prodnameview"),
+                   Screens.Dialog(Of FViewDetailSet)(Sub() ContentClick(F.DGV1, 1, "prodnameview"),
                                              Sub(V) Assert.Equal({"A" & D("n") & " 2.00", "B" & D("n") & " 1.00"}, V.DGV2.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("prodnameb").Value & " " & r.Cells("qtyb").Value)))
                    ContentClick(F.DGV1, 1, "ColDel")
                    ContentClick(F.DGV1, 0, "ColDel")

@@ -98,6 +98,8 @@ Public Class ReportTests
         Assert.Contains("Laporan Transaksi Detail", F.CRV1.Heading.Text)
 
         UI.Run(Sub()
+                   ' The user's current cell is in the detail's last column, which the summary lacks.
+                   F.CRV1.Grid.CurrentCell = F.CRV1.Grid.Rows(0).Cells(F.CRV1.Grid.Columns.Count - 1)
                    F.rbsummaryb.Checked = True
                    F.BtnProsesB.PerformClick()
                End Sub)

@@ -142,13 +142,40 @@ End Module
 
 ''' <summary>The program's windows as a user reaches them.</summary>
 Public Module Screens
+    ''' <summary>Inside a UI step: runs Open, which shows a modal T, and Drive on it (the newest T) once it shows.</summary>
+    Public Sub Dialog(Of T As Form)(ByVal Open As Action, ByVal Drive As Action(Of T))
+        Dim Failure As Exception = Nothing
+        Dim Tm As New Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Tm.Tick, Sub()
+                                Dim D As T = Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible)
+                                If D Is Nothing Then Exit Sub
+                                Tm.Stop()
+                                Try
+                                    Drive(D)
+                                Catch ex As Exception
+                                    Failure = ex
+                                End Try
+                                If D.Visible Then D.Close()
+                            End Sub
+        Tm.Start()
+        Open()
+        Tm.Dispose()
+        If Failure IsNot Nothing Then Throw Failure
+    End Sub
+
+    ''' <summary>Types the text into the box as the keyboard does: the box's CharacterCasing applies.</summary>
+    Public Sub Type(ByVal Box As TextBox, ByVal Text As String)
+        Box.Text = ""
+        Box.SelectedText = Text
+    End Sub
+
     ''' <summary>Types into the login window and clicks LOGIN; gives the texts of the boxes shown.</summary>
     Public Function Login(ByVal UserName As String, ByVal Password As String) As List(Of String)
         Return UI.Answer(Sub()
                              Dim F As FLogin = SyviLor.My.MyProject.Forms.FLogin
                              F.Show()
                              F.tbusername.Text = UserName
-                             F.tbpassword.Text = Password
+                             Type(F.tbpassword, Password)
                              F.BtnLogin.PerformClick()
                          End Sub)
     End Function
@@ -195,14 +222,14 @@ End Module
 
 ''' <summary>Users and the office window as a user of the given rights sees it.</summary>
 Public Module Office
-    ''' <summary>A new user with the right flags set at the given positions, password "pw".</summary>
+    ''' <summary>A new user with the right flags set at the given positions, password "pw" (stored as typed: "PW").</summary>
     Public Function NewUser(ParamArray Flags() As Integer) As String
         Dim Name As String = Db.Unique("u")
         Dim Right As Char() = New String("0"c, 151).ToCharArray()
         For Each F In Flags
             Right(F) = "1"c
         Next
-        Db.Rows("insert into u_user (username, userpwd, userfirstname, userright, usertype, status) values (@n, sha2('pw', 256), @n, @r, '', '')", "n", Name, "r", New String(Right))
+        Db.Rows("insert into u_user (username, userpwd, userfirstname, userright, usertype, status) values (@n, sha2('PW', 256), @n, @r, '', '')", "n", Name, "r", New String(Right))
         Return Name
     End Function
 

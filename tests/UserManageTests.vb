@@ -12,8 +12,8 @@ Public Class UserManageTests
     Private Sub AddUser(ByVal F As FXUserManage, ByVal Name As String, ByVal Texts As List(Of String))
         Texts.AddRange(UI.Answer(Sub()
                                      F.ClearData()
-                                     F.tbnama.Text = Name
-                                     F.tbpwd.Text = "k1"
+                                     Screens.Type(F.tbnama, Name)
+                                     Screens.Type(F.tbpwd, "k1")
                                      F.tbfirstname.Text = "Kasir"
                                      F.cborderadd.Checked = True
                                      F.cbrepcustomer.Checked = True
@@ -24,14 +24,16 @@ Public Class UserManageTests
     <Fact>
     Public Sub AddSelectResetAndDeleteUser()
         Dim F As FXUserManage = UserScreen()
-        Dim Name As String = Db.Unique("kasir")
+        Dim Name As String = Db.Unique("KASIR")
         Dim Texts As New List(Of String)
         AddUser(F, Name, Texts)
         Assert.Empty(Texts)
 
         Dim Row As DataTable = Db.Rows("select userpwd, userright, userfirstname from u_user where username = @n and status = ''", "n", Name)
         Assert.Equal(1, Row.Rows.Count)
-        Assert.Equal(enkripsi.hash("k1"), Row.Rows(0)("userpwd"))
+        ' The boxes upper-case what is typed, the login's password box too.
+        Assert.Equal(enkripsi.hash("K1"), Row.Rows(0)("userpwd"))
+        Assert.Empty(Screens.Login(Name.ToLower(), "k1"))
         Dim Right As String = Row.Rows(0)("userright")
         Assert.Equal(151, Right.Length)
         Assert.Equal(New String("0"c, 31) & "1" & New String("0"c, 69) & "1" & New String("0"c, 49), Right)
@@ -48,6 +50,7 @@ Public Class UserManageTests
 
         Assert.Equal({"Reset Pwd?" & vbCrLf & "Password baru = username"}, UI.Answer(Sub() F.BtnResetPWD.PerformClick(), "YES"))
         Assert.Equal(enkripsi.hash(Name), Db.Value("select userpwd from u_user where username = @n and status = ''", "n", Name))
+        Assert.Empty(Screens.Login(Name.ToLower(), Name.ToLower()))
 
         Assert.Equal({"Hapus User?"}, UI.Answer(Sub() Screens.ClickCell(F.DGV1, Screens.FindRow(F.DGV1, "nama", Name), "ColDel"), "YES"))
         Assert.Equal("D", Db.Value("select status from u_user where username = @n", "n", Name))
@@ -57,7 +60,7 @@ Public Class UserManageTests
     <Fact>
     Public Sub DuplicateUserIsRefusedAndRightsCanBeEdited()
         Dim F As FXUserManage = UserScreen()
-        Dim Name As String = Db.Unique("dup")
+        Dim Name As String = Db.Unique("DUP")
         Dim Texts As New List(Of String)
         AddUser(F, Name, Texts)
         AddUser(F, Name, Texts)

@@ -62,6 +62,8 @@ Namespace CrystalDecisions.Windows.Forms
                     lines.Add(p.Key & ": " & Convert.ToString(p.Value))
                 Next
                 Heading.Text = String.Join(vbCrLf, lines)
+                ' Mono's grid keeps its scroll to the current cell's column, out of range in a narrower table.
+                If Grid.CurrentCell IsNot Nothing Then Grid.CurrentCell = Grid.Rows(Grid.CurrentCell.RowIndex).Cells(0)
                 Grid.DataSource = report.Data
             End Set
         End Property
