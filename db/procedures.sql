@@ -112,7 +112,7 @@ BEGIN
   SELECT o.orderid, o.ordercode, o.orderdate, o.custname, o.custtypename, IFNULL(c.custcategory, '') AS custcategory,
          o.orderpayment, o.orderremarks, o.invoicestatus,
          IF(d.prodtype = 'SET', d.prodsetname, d.prodname) AS prodname, d.qtyorder AS qty, d.produnit,
-         d.price, d.discp, d.discn, (d.price - d.price * d.discp / 100 - d.discn) * d.qtyorder AS subtotalitem
+         d.price, d.discp, d.discn, ROUND((d.price - d.price * d.discp / 100 - d.discn) * d.qtyorder, 2) AS subtotalitem
     FROM cy_order o JOIN cy_orderdetail d ON d.orderid = o.orderid
     LEFT JOIN ax_customer c ON c.custid = o.custid
    WHERE o.status = '' AND d.status = '' AND d.prodtype IN ('PRODUCT', 'SET')

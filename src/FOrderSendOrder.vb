@@ -1,10 +1,12 @@
 ''' <summary>
 ''' ORDER - KIRIM: the taken orders not yet packed. SLCT sends one: packingstatus 'DONE' with
 ''' packingdate and packingname, which a CREDIT order needs to be invoiced (FTransactionAdd).
+''' A CASH order is invoiced first and listed once an active invoice of it is PAID (CEK PAYMENT).
 ''' </summary>
 Public Class FOrderSendOrder
 
-    Private Const State As String = "(b.takeorderstatus = 'DONE') and (b.packingstatus = '')"
+    Private Const State As String = "(b.takeorderstatus = 'DONE') and (b.packingstatus = '') and (a.orderpayment <> 'CASH' or exists" &
+        " (select 1 from cy_transaction t where t.orderid = a.orderid and t.status = '' and t.paymentstatus = 'PAID'))"
 
     Private Sub FOrderSendOrder_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MView.DGVView(DGV1, DGV1, DGV1, DGV1)

@@ -40,6 +40,7 @@ Public Class FStockIN
     Public Sub ClearData()
         tbremarks.Text = ""
         cbproduct.SelectedIndex = -1
+        cbproduct.SelectedIndex = -1 ' twice, as in BtnAddLine_Click
         tbqty.Text = ""
         DGV1.Rows.Clear()
     End Sub
@@ -116,6 +117,8 @@ Public Class FStockIN
             tbqty.Focus()
         Else
             DGV1.Rows.Add(cbproduct.SelectedValue.ToString, cbproduct.Text, Val(tbqty.Text).ToString)
+            ' Once more: under Mono the first -1 of a data-bound box returns it to the list's first row.
+            cbproduct.SelectedIndex = -1
             cbproduct.SelectedIndex = -1
             tbqty.Text = ""
         End If

@@ -13,6 +13,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub AdministratorsMenuOpensChangePassword()
+        Assert.Empty(Screens.Login("admin", "admin"))
         Dim Main As FXMainAdmin = Screens.AdminWindow()
         Assert.Equal({"Password Baru Tidak Sama"}, UI.Answer(Sub() Screens.Dialog(Of FChangePassword)(Sub() Main.MSChangePwd.PerformClick(),
                                                                                                   Sub(F)

@@ -118,6 +118,19 @@ Public Class OrderProcessTests
     End Sub
 
     <Fact>
+    Public Sub CashOrderIsSentOnlyOnceAnActiveInvoiceOfItIsPaid()
+        Dim O = NewOrder()
+        Db.Rows("update cy_order set orderpayment = 'CASH' where orderid = @o", "o", O(0))
+        Take(O(0), O(1))
+        Dim S = Open(Of FOrderSendOrder)("NOrderSendOrder", "ORDER - KIRIM")
+        Assert.Equal(-1, Find(S, O(1), O(0)))
+        Db.Rows("insert into cy_transaction (orderid, paymentstatus, status) values (@o, 'PAID', 'D'), (@o, '', '')", "o", O(0))
+        Assert.Equal(-1, Find(S, O(1), O(0)))
+        Db.Rows("update cy_transaction set paymentstatus = 'PAID' where orderid = @o and status = ''", "o", O(0))
+        Assert.True(Find(S, O(1), O(0)) >= 0)
+    End Sub
+
+    <Fact>
     Public Sub NoTakeOfACancelledOrderNoTakeCancelOfAnInvoicedOne()
         Dim O = NewOrder()
         Dim F = Open(Of FOrderTakeOrder)("NOrderTakeOrder", "ORDER - TERIMA")

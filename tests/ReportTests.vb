@@ -234,7 +234,7 @@ Public Class ReportTests
         Assert.IsType(Of CRRepOrderDetail)(R)
         Assert.Equal({Type & "-NOW", Type & "-NOW"}, Col(R, "ordercode"))
         Assert.Equal({"SABUN", "PAKET"}, Col(R, "prodname"))
-        Assert.Equal({1700.0, 5000.0}, Col(R, "subtotalitem").Select(Function(x) Val(x)))
+        Assert.Equal({"1700.00", "5000.00"}, Col(R, "subtotalitem"))
         Assert.Equal({"RepTitle", "Periode", "CustType", "CustCategory", "VKeyword"}, R.ParameterValues.Select(Function(x) x.Key))
         Assert.Equal({"Tidak ada Data"}, UI.Answer(Sub()
                                                        F.tbsearcha.Text = Db.Unique("NOBODY")

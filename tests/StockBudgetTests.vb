@@ -49,6 +49,9 @@ Public Class StockBudgetTests
                            F.cbproduct.SelectedIndex = F.cbproduct.FindStringExact(Product)
                            F.tbqty.Text = Qty
                            F.BtnAddLine.PerformClick()
+                           ' The product box is blank again: a qty alone adds no line.
+                           F.tbqty.Text = Qty
+                           F.BtnAddLine.PerformClick()
                            F.BtnSave.PerformClick()
                        End Sub, Texts)
     End Function
@@ -70,7 +73,7 @@ Public Class StockBudgetTests
         Dim ProdID As String = NewProduct(Product)
         Dim Texts As New List(Of String)
         Dim Doc As DataTable = SaveStock(Screen(Of FStockIN)("NStockIN", "STOCK - IN"), Product, "50", Texts)
-        Assert.Empty(Texts)
+        Assert.Equal({"Pilih Produk"}, Texts)
         Assert.Equal(1, Doc.Rows.Count)
         Assert.Equal(Product, Doc.Rows(0)("prodname"))
         Assert.Equal(50.0, Val(Doc.Rows(0)("qty")))
@@ -93,13 +96,18 @@ Public Class StockBudgetTests
 
         Dim Texts As New List(Of String)
         Assert.Null(SaveStock(F, Product, "45", Texts))
-        Assert.Equal({"STOCK TIDAK CUKUP" & vbCrLf & Product}, Texts)
+        Assert.Equal({"Pilih Produk", "STOCK TIDAK CUKUP" & vbCrLf & Product}, Texts)
         Assert.Equal("0", Db.Value("select count(*) from sx_stockdetail d join sx_stock s on s.stockid = d.stockid where d.prodid = @p and s.stocktype = 'OUT'", "p", ProdID))
 
         Texts.Clear()
-        UI.Run(Sub() F.ClearData())
+        UI.Run(Sub()
+                   F.cbproduct.SelectedIndex = 0
+                   F.ClearData()
+                   Assert.Equal({-1, 0}, {F.cbproduct.SelectedIndex, F.DGV1.Rows.Count})
+                   Assert.Equal("", F.cbproduct.Text)
+               End Sub)
         Dim Doc As DataTable = SaveStock(F, Product, "5", Texts)
-        Assert.Empty(Texts)
+        Assert.Equal({"Pilih Produk"}, Texts)
         Assert.Equal("OUT", Doc.Rows(0)("stocktype"))
         Assert.Equal("35", OnHand(Product))
     End Sub
@@ -121,7 +129,7 @@ Public Class StockBudgetTests
                    F.btnSearch.PerformClick()
                End Sub)
         Dim Again As DataTable = Printed(Sub() Screens.ClickCell(F.DGV1, Screens.FindRow(F.DGV1, "stockcode", Code), "ColSel"), Texts)
-        Assert.Empty(Texts)
+        Assert.Equal({"Pilih Produk"}, Texts)
         Assert.Equal(Doc.Rows(0).ItemArray, Again.Rows(0).ItemArray)
         Assert.Equal(1, Again.Rows.Count)
     End Sub
