@@ -111,8 +111,8 @@ Public Class OfficeWindowTests
             Dim Main As String = WaitWindow("SYVILOR - WH")
             Dim Geometry As String = Xdo("getwindowgeometry --shell " & Main)
             Dim Width As Integer = CInt(Geometry.Split({vbLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("WIDTH=")).Substring(6))
-            ' LOG OUT is the last item of the menu at the top right of the window.
-            Xdo("mousemove --window " & Main & " " & (Width - 140 * Width \ 1280) & " " & (45 * Width \ 1120) & " click 1")
+            ' LOG OUT is the last item of the menu anchored at the top right of the window.
+            Xdo("mousemove --window " & Main & " " & (Width - 140) & " 50 click 1")
             P.WaitForExit(20000)
             Assert.True(P.HasExited)
             Assert.NotEqual("", WaitWindow("SYVILOR - LOGIN"))
