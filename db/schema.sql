@@ -201,14 +201,16 @@ CREATE TABLE IF NOT EXISTS cy_orderdetail (
 );
 
 -- takeorderstatus 'DONE' lets the order be invoiced; packingstatus 'DONE' once it is sent.
+-- The dates are the zero date until then (FTransactionAdd reads an unpacked order's row, which
+-- must not be all blank: the API's answer for no rows is one blank row).
 CREATE TABLE IF NOT EXISTS cy_orderstatus (
   id INT AUTO_INCREMENT PRIMARY KEY,
   orderid INT NOT NULL,
   takeorderstatus VARCHAR(10) NOT NULL DEFAULT '',
-  takeorderdate DATETIME NULL,
+  takeorderdate DATETIME NOT NULL DEFAULT '0000-00-00 00:00:00',
   takeordername VARCHAR(50) NOT NULL DEFAULT '',
   packingstatus VARCHAR(10) NOT NULL DEFAULT '',
-  packingdate DATETIME NULL,
+  packingdate DATETIME NOT NULL DEFAULT '0000-00-00 00:00:00',
   packingname VARCHAR(50) NOT NULL DEFAULT '',
   status VARCHAR(1) NOT NULL DEFAULT '',
   createddate DATETIME NULL,

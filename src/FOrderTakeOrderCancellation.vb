@@ -18,7 +18,7 @@ Public Class FOrderTakeOrderCancellation
         If e.RowIndex = -1 Then Exit Sub
         If DGV1.Columns(e.ColumnIndex).Name = "ColDel" Then
             MoveOrder(DGV1, e.RowIndex, "Batalkan Terima Order", State,
-                      "b.takeorderstatus = '', b.takeorderdate = null, b.takeordername = '', b.packingstatus = '', b.packingdate = null, b.packingname = ''",
+                      "b.takeorderstatus = '', b.takeorderdate = default, b.takeordername = '', b.packingstatus = '', b.packingdate = default, b.packingname = ''",
                       tbsearch.Text, "Terima Order Dibatalkan", "Order Sudah Di-Invoice / Tidak Dapat Dibatalkan")
         End If
     End Sub

@@ -226,9 +226,7 @@ Public Class FTransactionAdd
             Dim vOrderMetod As String = dtx.Rows(0)("orderpayment")
             '------- Cek Status Packing ------------
             Dim dtz As New DataTable
-            ' orderid is read too: an unpacked order's row is otherwise all blank, and JsonSpecial drops
-            ' such a row as the API's answer for "no rows".
-            JsonSpecial("select packingstatus, date_format(packingdate,'%d/%m/%y %H:%i') as `packingdate`, packingname, orderid from cy_orderstatus where orderid = '" & VOrderID & "' and status = ''", dtz)
+            JsonSpecial("select packingstatus, date_format(packingdate,'%d/%m/%y %H:%i') as `packingdate`, packingname from cy_orderstatus where orderid = '" & VOrderID & "' and status = ''", dtz)
             ' Anything other than exactly one active status row stops loading here, before the
             ' customer, invoice and item fields are filled.
             If dtz.Rows.Count = 1 Then

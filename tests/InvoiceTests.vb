@@ -18,7 +18,7 @@ Public Class InvoiceTests
         Db.Rows("insert into cy_orderdetail (orderid, prodtype, prodid, prodname, qtyorder, price, discp, discn, plid, plname, bppercentage, produnit)" &
             " values (@o, 'PRODUCT', @p, @pn, 2, 100000, 10, 5000, '1', 'PL', 2, 'PCS')", "o", OrderID, "p", ProdID, "pn", "P " & Cust)
         Db.Rows("insert into cy_orderstatus (orderid, takeorderstatus, takeorderdate, packingstatus, packingdate, packingname)" &
-            " values (@o, 'DONE', now(), @ps, if(@ps = 'DONE', now(), null), if(@ps = 'DONE', 'PACKER', ''))", "o", OrderID, "ps", If(Packed, "DONE", ""))
+            " values (@o, 'DONE', now(), @ps, if(@ps = 'DONE', now(), default(packingdate)), if(@ps = 'DONE', 'PACKER', ''))", "o", OrderID, "ps", If(Packed, "DONE", ""))
         Return {OrderID, CustID, ProdID}
     End Function
 
