@@ -32,15 +32,10 @@ Public Class FPaymentTransCheck
 
     Sub GetUnpaid()
         Dim dt As New DataTable
-        MConnJSON.JsonSpecialPrm("select transid, date_format(transdate, '%d/%m/%y') as `transdate`, transcode, custname, orderpayment, grandtotal" &
+        MConnJSON.JsonSpecialPrm("select transid, date_format(transdate, '%d/%m/%y') as `transdate`, transcode, custname, orderpayment, format(grandtotal, 0) as `grandtotal`" &
             " from cy_transaction where (paymentstatus = '') and (custname like concat('%', @keyword, '%')) and (status = '') order by transdate, transid",
             dt, "keyword", MQ(tbsearch.Text))
-
-        DGV1.Rows.Clear()
-        For i = 0 To dt.Rows.Count - 1
-            DGV1.Rows.Add(dt.Rows(i)("transid"), dt.Rows(i)("transdate"), dt.Rows(i)("transcode"), dt.Rows(i)("custname"),
-                          dt.Rows(i)("orderpayment"), FNin(dt.Rows(i)("grandtotal"), 0))
-        Next
+        FillGrid(DGV1, dt)
     End Sub
 
     Sub ClearData()

@@ -30,16 +30,11 @@ Public Class FTransactionReprint
 
     Sub GetInvoice()
         Dim dt As New DataTable
-        MConnJSON.JsonSpecialPrm("select transid, custid, date_format(transdate, '%d/%m/%y') as `transdate`, transcode, custname, grandtotal" &
+        MConnJSON.JsonSpecialPrm("select transid, custid, date_format(transdate, '%d/%m/%y') as `transdate`, transcode, custname, format(grandtotal, 0) as `grandtotal`" &
             " from cy_transaction where (date(transdate) between @datefrom and @dateto) and (custname like concat('%', @keyword, '%'))" &
             " and (status = '') order by transdate, transid",
             dt, "datefrom", Format(DTP1A.Value, "yyyy-MM-dd"), "dateto", Format(DTP1B.Value, "yyyy-MM-dd"), "keyword", MQ(tbsearch.Text))
-
-        DGV1.Rows.Clear()
-        For i = 0 To dt.Rows.Count - 1
-            DGV1.Rows.Add(dt.Rows(i)("transid"), dt.Rows(i)("custid"), dt.Rows(i)("transdate"), dt.Rows(i)("transcode"),
-                          dt.Rows(i)("custname"), FNin(dt.Rows(i)("grandtotal"), 0))
-        Next
+        FillGrid(DGV1, dt)
     End Sub
 
     Private Sub FTransactionReprint_Load(sender As Object, e As EventArgs) Handles MyBase.Load

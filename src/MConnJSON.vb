@@ -280,14 +280,7 @@ Module MConnJSON
         DropBlankRow(dtJSON)
     End Sub
     Public Function JsonSpecialScalarPrm(ByVal QJSON As String, ByVal ParamArray NameValue() As String) As String
-        Try
-            CLiUploadScalar.Headers(Net.HttpRequestHeader.ContentType) = "application/json"
-            CLiUploadScalar.Encoding = System.Text.Encoding.UTF8
-            Return CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", JsonParamBody(QJSON, NameValue)).Replace(vbLf, "").Replace(vbCr, "")
-        Catch ex As Exception
-            MsgBox(ShowError(Err.Description))
-            Return ""
-        End Try
+        Return If(JsonSpecialScalar(QJSON, False, JsonParamBody(QJSON, NameValue)), "")
     End Function
     Public Function JsonParamBody(ByVal QJSON As String, ByVal NameValue() As String) As String
         Dim Body As New Newtonsoft.Json.Linq.JObject
@@ -297,7 +290,8 @@ Module MConnJSON
         Next
         Return "[" & Body.ToString(Newtonsoft.Json.Formatting.None) & "]"
     End Function
-    Public Function JsonSpecialScalar(ByVal QJSON As String, Optional NumericResult As Boolean = False) As String
+    ''' <summary>PrmBody, when given, is the request body in place of the one made of QJSON (JsonSpecialScalarPrm).</summary>
+    Public Function JsonSpecialScalar(ByVal QJSON As String, Optional NumericResult As Boolean = False, Optional ByVal PrmBody As String = "") As String
         Try
             Dim RdStatus As String
             System.Net.ServicePointManager.Expect100Continue = True
@@ -307,7 +301,7 @@ Module MConnJSON
             RdStatus = ""
             If QJSON <> "" Then
 
-                RdStatus = CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", "[{""query"":""" & QJSON & ";""}]")
+                RdStatus = CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", If(PrmBody <> "", PrmBody, "[{""query"":""" & QJSON & ";""}]"))
 
             End If
             RdStatus = RdStatus.ToString.Replace(vbLf, "")

@@ -30,11 +30,6 @@ Public Class InvoiceTests
         Return "INV-" & Cust
     End Function
 
-    ''' <summary>The screen as the office window opens it for a new user with these rights.</summary>
-    Private Shared Function Open(Of T As Form)(ByVal Key As String, ByVal Tag As String, ByVal Flag As Integer) As T
-        Return Office.Open(Of T)(Office.Window(Flag), Key, Tag)
-    End Function
-
     ''' <summary>
     ''' Runs the step, answering its boxes (their texts go to Boxes); each invoice window it opens is
     ''' read – report class, the viewer's heading and rows – and closed.
@@ -81,7 +76,7 @@ Public Class InvoiceTests
         Dim Cust As String = Db.Unique("INVOICE ")
         Dim Email As String = Cust.Replace(" ", "").ToLower() & "@example.com"
         Dim Ids = NewOrder(Cust, "CREDIT", True, Email)
-        Dim F = Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
+        Dim F = Office.Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
         UI.Run(Sub()
                    Choose(F, Cust, Ids(0))
                    Assert.Equal(Cust, F.tbcustname.Text)
@@ -135,7 +130,7 @@ Public Class InvoiceTests
         Dim Cust As String = Db.Unique("UNPACKED ")
         Dim Credit = NewOrder(Cust & "A", "CREDIT", False)
         Dim Cash = NewOrder(Cust & "B", "CASH", False)
-        Dim F = Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
+        Dim F = Office.Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
         Assert.Equal({"Order Belum Dipilih"}, UI.Answer(Sub() F.BtnAdd.PerformClick()))
         UI.Run(Sub()
                    F.cboxIsPacking.Checked = False
@@ -157,7 +152,7 @@ Public Class InvoiceTests
         Dim Cust As String = Db.Unique("NEWORDER ")
         Dim Ids = NewOrder(Cust, "CREDIT", True)
         Db.Rows("insert into cy_transaction (transdate, custid, custname, isneworder) values (now() - interval 20 day, @id, @c, 'T')", "id", Ids(1), "c", Cust)
-        Dim F = Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
+        Dim F = Office.Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
         UI.Run(Sub()
                    Choose(F, Cust, Ids(0))
                    F.cbNewOrder.Checked = True
@@ -172,7 +167,7 @@ Public Class InvoiceTests
         Dim Ids = NewOrder(Cust, "CREDIT", True, "", "OUTLET " & Cust)
         Dim SetID As String = Db.Value("insert into ax_productset (prodsetname, prodcategory) values (@s, 'CAT S'); select last_insert_id()", "s", "SET " & Cust)
         Db.Rows("insert into cy_orderdetail (orderid, prodtype, prodsetid, prodsetname, qtyorder, price) values (@o, 'SET', @s, @sn, 3, 50000)", "o", Ids(0), "s", SetID, "sn", "SET " & Cust)
-        Dim F = Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
+        Dim F = Office.Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH", 41)
         UI.Run(Sub() Choose(F, Cust, Ids(0)))
         Assert.Single(Invoices(Sub() F.BtnAdd.PerformClick()))
         Dim TransID As String = Db.Value("select transid from cy_transaction where orderid = @o", "o", Ids(0))
@@ -188,7 +183,7 @@ Public Class InvoiceTests
     Public Sub ReprintFindsTheInvoiceAndShowsItAgain()
         Dim Cust As String = Db.Unique("REPRINT ")
         Dim Code As String = NewInvoice(Cust, "0")
-        Dim F = Open(Of FTransactionReprint)("NTransactionReprint", "REPRINT INVOICE", 42)
+        Dim F = Office.Open(Of FTransactionReprint)("NTransactionReprint", "REPRINT INVOICE", 42)
         Dim Row As Integer
         UI.Run(Sub()
                    F.tbsearch.Text = Cust
@@ -214,7 +209,7 @@ Public Class InvoiceTests
         Dim A = NewOrder(Cust & "A", "CREDIT", True)
         Dim B = NewOrder(Cust & "B", "CASH", False)
         NewOrder(Cust & "C", "CREDIT", False)
-        Dim F = Open(Of FTransactionAddMultiple)("NTransactionAddMultiple", "TRANSAKSI - TAMBAH (MULTIPLE)", 43)
+        Dim F = Office.Open(Of FTransactionAddMultiple)("NTransactionAddMultiple", "TRANSAKSI - TAMBAH (MULTIPLE)", 43)
         UI.Run(Sub()
                    F.tbsearch.Text = Cust
                    F.BtnSearch.PerformClick()
@@ -234,7 +229,7 @@ Public Class InvoiceTests
     Public Sub PaymentCheckListsTheUnpaidInvoiceUntilConfirmed()
         Dim Cust As String = Db.Unique("PAYMENT ")
         Dim Code As String = NewInvoice(Cust, "11")
-        Dim F = Open(Of FPaymentTransCheck)("NPaymentCheck", "PAYMENT - CEK", 51)
+        Dim F = Office.Open(Of FPaymentTransCheck)("NPaymentCheck", "PAYMENT - CEK", 51)
         UI.Run(Sub()
                    F.tbsearch.Text = Cust
                    F.BtnSearch.PerformClick()

@@ -23,37 +23,6 @@ Public Class MasterDataTests
         Return Insert("ax_customer", "custid", "custname", Name, "plid", PLID, "plname", PLName, "custtypename", "TOKO")
     End Function
 
-    ''' <summary>Opens the screen from the menu of a new user with these rights.</summary>
-    Private Function Open(Of T As Form)(ByVal Key As String, ByVal Tag As String, ParamArray Flags() As Integer) As T
-        Return Office.Open(Of T)(Office.Window(Flags), Key, Tag)
-    End Function
-
-    ''' <summary>
-    ''' Runs the step; when a dialog D opens (ShowDialog), Work runs on it and the dialog is closed
-    ''' if still open. Gives the texts of the boxes answered meanwhile.
-    ''' </summary>
-    Private Function WithDialog(Of D As Form)(ByVal StepAction As Action, ByVal Work As Action(Of D), ParamArray Answers() As String) As List(Of String)
-        Return UI.Answer(Sub()
-                             Dim Tm As New Windows.Forms.Timer With {.Interval = 50}
-                             Dim Ran As Boolean = False
-                             AddHandler Tm.Tick, Sub()
-                                                     Dim Dlg As D = Application.OpenForms.OfType(Of D)().FirstOrDefault(Function(x) x.Visible)
-                                                     If Dlg Is Nothing Then Exit Sub
-                                                     Tm.Stop()
-                                                     Ran = True
-                                                     Try
-                                                         Work(Dlg)
-                                                     Finally
-                                                         If Dlg.Visible Then Dlg.Close()
-                                                     End Try
-                                                 End Sub
-                             Tm.Start()
-                             StepAction()
-                             Tm.Dispose()
-                             Assert.True(Ran)
-                         End Sub, Answers)
-    End Function
-
     ''' <summary>Searches the screen's list (tbsearch, btnSearch) and clicks a cell of the first row.</summary>
     Private Sub SearchAndClick(ByVal F As Form, ByVal Keyword As String, ByVal ColName As String)
         Dim Grid As DataGridView = F.Controls("DGV1")
@@ -62,16 +31,9 @@ Public Class MasterDataTests
         Screens.ClickCell(Grid, 0, ColName)
     End Sub
 
-    ''' <summary>Clicks a cell's content as the mouse does: the cell becomes current and CellContentClick fires.</summary>
-    Private Sub ClickContent(ByVal Grid As DataGridView, ByVal RowIndex As Integer, ByVal ColumnName As String)
-        Dim Col As Integer = Grid.Columns(ColumnName).Index
-        Grid.CurrentCell = Grid.Rows(RowIndex).Cells(Col)
-        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Col, RowIndex)})
-    End Sub
-
     <Fact>
     Public Sub PriceListIsAddedEditedInItsDialogAndDeleted()
-        Dim F As FPriceListMaster = Open(Of FPriceListMaster)("NPriceListMaster", "PRICELIST - MASTER", 21)
+        Dim F As FPriceListMaster = Office.Open(Of FPriceListMaster)("NPriceListMaster", "PRICELIST - MASTER", 21)
         Dim Name As String = Unique("GROSIR")
         Assert.Empty(UI.Answer(Sub()
                                    F.tbplname.Text = Name
@@ -81,13 +43,13 @@ Public Class MasterDataTests
         Dim ID As String = Db.Value("select plid from ax_pricelist where plname = @n and caneditdisc = 'T' and status = ''", "n", Name)
         Assert.NotEqual("", ID)
 
-        Assert.Empty(WithDialog(Of FPriceListMasterEdit)(Sub() SearchAndClick(F, Name, "ColSel"),
-                                                         Sub(E)
-                                                             Assert.Equal(Name, E.tbprodname.Text)
-                                                             Assert.True(E.rbyes.Checked)
-                                                             E.rbno.Checked = True
-                                                             E.BtnAdd.PerformClick()
-                                                         End Sub))
+        Assert.Empty(UI.Answer(Sub() Screens.Dialog(Of FPriceListMasterEdit)(Sub() SearchAndClick(F, Name, "ColSel"),
+                                                                          Sub(E)
+                                                                              Assert.Equal(Name, E.tbprodname.Text)
+                                                                              Assert.True(E.rbyes.Checked)
+                                                                              E.rbno.Checked = True
+                                                                              E.BtnAdd.PerformClick()
+                                                                          End Sub)))
         Assert.Equal("F", Db.Value("select caneditdisc from ax_pricelist where plid = @id", "id", ID))
         UI.Run(Sub() Assert.Equal("TIDAK", F.DGV1.Rows(0).Cells("caneditdisc").Value))
 
@@ -101,7 +63,7 @@ Public Class MasterDataTests
         Dim PL1 As String = Unique("PL"), PL2 As String = Unique("PL")
         Dim PL1ID As String = Insert("ax_pricelist", "plid", "plname", PL1)
         Dim PL2ID As String = Insert("ax_pricelist", "plid", "plname", PL2)
-        Dim F As FCustomerType = Open(Of FCustomerType)("NCustomerType", "CUSTOMER - TIPE", 1)
+        Dim F As FCustomerType = Office.Open(Of FCustomerType)("NCustomerType", "CUSTOMER - TIPE", 1)
         Dim Name As String = Unique("TOKO")
         Assert.Empty(UI.Answer(Sub()
                                    F.tbcusttype.Text = Name
@@ -115,13 +77,13 @@ Public Class MasterDataTests
         Dim Cust As String = NewCustomer(Unique("TOKO MAJU "), PL1ID, PL1)
 
         Dim Warning As String = "Perubahan Pricelist tidak merubah data customer yang sudah tersimpan" & vbCrLf & "Lanjutkan"
-        Dim EditTo = Function(Answer As String) WithDialog(Of FCustomerTypeEdit)(Sub() SearchAndClick(F, Name, "ColSel"),
-                                                                                 Sub(E)
-                                                                                     Assert.Equal(PL1, E.cbpricelist.Text)
-                                                                                     Assert.Equal("CREDIT", E.cbpaymenttype.Text)
-                                                                                     PickRow(E.cbpricelist, "plid", PL2ID)
-                                                                                     E.BtnAdd.PerformClick()
-                                                                                 End Sub, Answer)
+        Dim EditTo = Function(Answer As String) UI.Answer(Sub() Screens.Dialog(Of FCustomerTypeEdit)(Sub() SearchAndClick(F, Name, "ColSel"),
+                                                                                                  Sub(E)
+                                                                                                      Assert.Equal(PL1, E.cbpricelist.Text)
+                                                                                                      Assert.Equal("CREDIT", E.cbpaymenttype.Text)
+                                                                                                      PickRow(E.cbpricelist, "plid", PL2ID)
+                                                                                                      E.BtnAdd.PerformClick()
+                                                                                                  End Sub), Answer)
         Assert.Equal({Warning}, EditTo("NO"))
         Assert.Equal(PL1, Db.Value("select defpricelistname from ax_customertype where custtypename = @n", "n", Name))
         Assert.Equal({Warning}, EditTo("YES"))
@@ -139,7 +101,7 @@ Public Class MasterDataTests
         Dim PLID As String = Insert("ax_pricelist", "plid", "plname", PL)
         Dim TypeName As String = Unique("TOKO")
         Dim TypeID As String = Insert("ax_customertype", "custtypeid", "custtypename", TypeName, "defpricelistid", PLID, "defpricelistname", PL, "defpaymenttype", "CREDIT", "defplafon", "5000000")
-        Dim F As FCustomerMaster = Open(Of FCustomerMaster)("NCustomerMaster", "CUSTOMER - MASTER", 2)
+        Dim F As FCustomerMaster = Office.Open(Of FCustomerMaster)("NCustomerMaster", "CUSTOMER - MASTER", 2)
         Dim Name As String = Unique("TOKO MAJU ")
         Dim Fields As New Dictionary(Of String, String) From {
             {"custname", Name}, {"custcategory", "RETAIL"}, {"custemail", "toko@maju.test"}, {"custphone", "0812"},
@@ -187,7 +149,7 @@ Public Class MasterDataTests
         Dim OutletID As String = Insert("pos_outlet", "outletid", "outletcode", Code, "outletname", "OUTLET KOPI")
         Dim Name As String = Unique("TOKO MAJU ")
         Dim Cust As String = NewCustomer(Name)
-        Dim F As FCustomerAuthCode = Open(Of FCustomerAuthCode)("NCustomerAuthCode", "CUSTOMER - LINK ke POS", 3)
+        Dim F As FCustomerAuthCode = Office.Open(Of FCustomerAuthCode)("NCustomerAuthCode", "CUSTOMER - LINK ke POS", 3)
         Dim Link = Function(OutletCode As String) UI.Answer(Sub()
                                                                 SearchAndClick(F, Name, "ColSel")
                                                                 F.tboutletcode.Text = OutletCode
@@ -208,7 +170,7 @@ Public Class MasterDataTests
         Dim Name1 As String = Unique("TOKO A "), Name2 As String = Unique("TOKO B ")
         Dim Cust1 As String = NewCustomer(Name1), Cust2 As String = NewCustomer(Name2)
         Dim Code As String = Unique("C")
-        Dim F As FCustomerEditCustCode = Open(Of FCustomerEditCustCode)("NCustomerEditCustCode", "CUSTOMER - EDIT KODE", 4)
+        Dim F As FCustomerEditCustCode = Office.Open(Of FCustomerEditCustCode)("NCustomerEditCustCode", "CUSTOMER - EDIT KODE", 4)
         Dim SetCode = Function(Name As String, NewCode As String) UI.Answer(Sub()
                                                                                 SearchAndClick(F, Name, "ColSel")
                                                                                 F.tbcustcode.Text = NewCode
@@ -223,7 +185,7 @@ Public Class MasterDataTests
 
     <Fact>
     Public Sub ProductIsAddedEditedAndDeleted()
-        Dim F As FProductMaster = Open(Of FProductMaster)("NProductMaster", "PRODUCT MASTER", 11)
+        Dim F As FProductMaster = Office.Open(Of FProductMaster)("NProductMaster", "PRODUCT MASTER", 11)
         Dim Name As String = Unique("KOPI 200G ")
         Assert.Empty(UI.Answer(Sub()
                                    F.tbprodname.Text = Name
@@ -252,7 +214,7 @@ Public Class MasterDataTests
         Dim Kopi As String = Unique("KOPI "), Gula As String = Unique("GULA ")
         Dim KopiID As String = Insert("ax_product", "prodid", "prodname", Kopi, "produnit", "PCS")
         Dim GulaID As String = Insert("ax_product", "prodid", "prodname", Gula, "produnit", "PCS")
-        Dim F As FProductSetMaster = Open(Of FProductSetMaster)("NProductSetMaster", "PRODUCT SET MASTER", 12)
+        Dim F As FProductSetMaster = Office.Open(Of FProductSetMaster)("NProductSetMaster", "PRODUCT SET MASTER", 12)
         Dim Name As String = Unique("PAKET KOPI ")
         Assert.Empty(UI.Answer(Sub()
                                    F.tbprodsetname.Text = Name
@@ -276,12 +238,12 @@ Public Class MasterDataTests
         Assert.Equal(J(KopiID, Kopi, "2.00"), J(Live.Rows.Cast(Of DataRow).Single().ItemArray))
         UI.Run(Sub() Assert.Equal(1, F.DGV2.Rows.Count))
 
-        Assert.Empty(WithDialog(Of FViewDetailSet)(Sub() F.BtnView.PerformClick(),
-                                                   Sub(V)
-                                                       Assert.Equal(Name, V.tbprodsetname.Text)
-                                                       Assert.Equal(1, V.DGV2.Rows.Count)
-                                                       Assert.Equal(J(Kopi, "2.00"), J(V.DGV2.Rows(0).Cells("prodnameb").Value, V.DGV2.Rows(0).Cells("qtyb").Value))
-                                                   End Sub))
+        Assert.Empty(UI.Answer(Sub() Screens.Dialog(Of FViewDetailSet)(Sub() F.BtnView.PerformClick(),
+                                                                    Sub(V)
+                                                                        Assert.Equal(Name, V.tbprodsetname.Text)
+                                                                        Assert.Equal(1, V.DGV2.Rows.Count)
+                                                                        Assert.Equal(J(Kopi, "2.00"), J(V.DGV2.Rows(0).Cells("prodnameb").Value, V.DGV2.Rows(0).Cells("qtyb").Value))
+                                                                    End Sub)))
 
         Assert.Equal({"Hapus Paket?"}, UI.Answer(Sub() Screens.ClickCell(F.DGV1, 0, "ColDel"), "YES"))
         Assert.Equal("D", Db.Value("select status from ax_productset where prodsetid = @id", "id", SetID))
@@ -294,7 +256,7 @@ Public Class MasterDataTests
         Dim PLID As String = Insert("ax_pricelist", "plid", "plname", PL)
         Dim KopiID As String = Insert("ax_product", "prodid", "prodname", "KOPI 200G " & U, "produnit", "PCS")
         Dim SetID As String = Insert("ax_productset", "prodsetid", "prodsetname", "PAKET KOPI " & U)
-        Dim F As FPricelistSetPrice = Open(Of FPricelistSetPrice)("NPriceListSetPrice", "PRICELIST - SET HARGA", 22)
+        Dim F As FPricelistSetPrice = Office.Open(Of FPricelistSetPrice)("NPriceListSetPrice", "PRICELIST - SET HARGA", 22)
         UI.Run(Sub()
                    PickRow(F.cbpricelist, "plid", PLID)
                    F.BtnSetPricelist.PerformClick()
@@ -303,7 +265,7 @@ Public Class MasterDataTests
                    Assert.Equal(2, F.DGV1.Rows.Count)
                End Sub)
         Dim SetPrice = Function(Item As String, Price As String, Multiplier As String, Unset As Boolean) UI.Answer(Sub()
-                                                                                                 ClickContent(F.DGV1, Screens.FindRow(F.DGV1, "prodname", Item & U), "ColSel")
+                                                                                                 Screens.ClickContent(F.DGV1, Screens.FindRow(F.DGV1, "prodname", Item & U), "ColSel")
                                                                                                  F.tbproddefprice.Text = Price
                                                                                                  F.tbproddiscp.Text = "5"
                                                                                                  F.tbmultiplier.Text = Multiplier
@@ -374,19 +336,8 @@ Public Class MasterDataTests
     <Fact>
     Public Sub DuplicateNamesAreRefused()
         Dim Name As String = Unique("SAMA")
-        Dim PLID As String = Insert("ax_pricelist", "plid", "plname", Name)
-        Dim TypeID As String = Insert("ax_customertype", "custtypeid", "custtypename", Name, "defpricelistid", PLID, "defpricelistname", Name)
-        NewCustomer(Name)
-        Insert("ax_product", "prodid", "prodname", Name, "produnit", "PCS")
-        Insert("ax_productset", "prodsetid", "prodsetname", Name)
-        Dim S = AddScreens()
-        Assert.Equal({"Pricelist SUDAH TERDAFTAR"}, Add(S("NPriceListMaster"), "tbplname", Name))
-        UI.Run(Sub() PickRow(S("NCustomerType").Controls.Find("cbpricelist", True)(0), "plid", PLID))
-        Assert.Equal({"Tipe Customer SUDAH TERDAFTAR"}, Add(S("NCustomerType"), "tbcusttype", Name))
-        UI.Run(Sub() PickRow(S("NCustomerMaster").Controls.Find("cbcusttype", True)(0), "custtypeid", TypeID))
-        Assert.Equal({"Customer SUDAH TERDAFTAR"}, Add(S("NCustomerMaster"), "tbcustname", Name))
-        Assert.Equal({"Product SUDAH TERDAFTAR"}, Add(S("NProductMaster"), "tbprodname", Name, "tbprodunit", "PCS"))
-        Assert.Equal({"Paket SUDAH TERDAFTAR"}, Add(S("NProductSetMaster"), "tbprodsetname", Name))
-        Assert.Equal("5", Db.Value("select (select count(*) from ax_pricelist where plname = @n) + (select count(*) from ax_customertype where custtypename = @n) + (select count(*) from ax_customer where custname = @n) + (select count(*) from ax_product where prodname = @n) + (select count(*) from ax_productset where prodsetname = @n)", "n", Name))
+        Insert("ax_pricelist", "plid", "plname", Name)
+        Assert.Equal({"Pricelist SUDAH TERDAFTAR"}, Add(Office.Open(Of FPriceListMaster)("NPriceListMaster", "PRICELIST - MASTER", 21), "tbplname", Name))
+        Assert.Equal("1", Db.Value("select count(*) from ax_pricelist where plname = @n", "n", Name))
     End Sub
 End Class

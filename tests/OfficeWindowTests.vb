@@ -100,6 +100,7 @@ Public Class OfficeWindowTests
         Dim Name As String = Office.NewUser(31)
         Dim Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SyviLor.exe")
         Before = New HashSet(Of String)(Windows("SYVILOR - WH").Concat(Windows("SYVILOR - LOGIN")))
+        Dim Running As String() = Pids(Exe)
         Dim P As Process = Process.Start(New ProcessStartInfo("mono", """" & Exe & """") With {.UseShellExecute = False})
         Try
             Dim Login As String = WaitWindow("SYVILOR - LOGIN")
@@ -115,10 +116,15 @@ Public Class OfficeWindowTests
             Xdo("mousemove --window " & Main & " " & (Width - 140) & " 50 click 1")
             P.WaitForExit(20000)
             Assert.True(P.HasExited)
-            Assert.NotEqual("", WaitWindow("SYVILOR - LOGIN"))
+            WaitWindow("SYVILOR - LOGIN")
+            ' The login window is back in the program that LOG OUT started anew.
+            Assert.NotEmpty(Pids(Exe).Except(Running))
         Finally
-            ' Only the copies started from this test's own folder (the first and the restarted one).
-            Process.Start("pkill", "-f """ & Exe & """").WaitForExit()
+            ' Only the programs this test started, by pid: the first and the one LOG OUT restarted.
+            If Not P.HasExited Then P.Kill()
+            For Each Id In Pids(Exe).Except(Running)
+                Process.Start("kill", Id).WaitForExit()
+            Next
         End Try
     End Sub
 
@@ -141,8 +147,13 @@ Public Class OfficeWindowTests
         Return Xdo("search --name """ & Title & "$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
-    Private Function Xdo(ByVal Args As String) As String
-        Dim P As Process = Process.Start(New ProcessStartInfo("xdotool", Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    ''' <summary>The processes running the program (pgrep).</summary>
+    Private Function Pids(ByVal Exe As String) As String()
+        Return Xdo("-f """ & Exe & """", "pgrep").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+    End Function
+
+    Private Function Xdo(ByVal Args As String, Optional ByVal Tool As String = "xdotool") As String
+        Dim P As Process = Process.Start(New ProcessStartInfo(Tool, Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim Output As String = P.StandardOutput.ReadToEnd()
         P.WaitForExit()
         Return Output

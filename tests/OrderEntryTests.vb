@@ -29,11 +29,6 @@ Public Class OrderEntryTests
         Return Office.Open(Of FOrderAdd)(Main, "NOrderAdd", "ORDER - TAMBAH")
     End Function
 
-    Private Sub ContentClick(ByVal G As DataGridView, ByVal Row As Integer, ByVal Col As String)
-        G.CurrentCell = G.Rows(Row).Cells(Col)
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(G, {New DataGridViewCellEventArgs(G.Columns(Col).Index, Row)})
-    End Sub
-
     <Fact>
     Public Sub OrderIsEnteredThroughTheSearchesAndFiled()
         Dim D As DataRow = NewData()
@@ -97,10 +92,10 @@ Public Class OrderEntryTests
                    Assert.Equal({"25,500", "2,805", "28,305", "PPN 11%"}, {F.tbsubtotal.Text, F.tbppn.Text, F.tbtotal.Text, F.lbppn.Text})
 
                    F.AddProductData(D("rs"), "SET", D("s"), "1")
-                   Screens.Dialog(Of FViewDetailSet)(Sub() ContentClick(F.DGV1, 1, "prodnameview"),
+                   Screens.Dialog(Of FViewDetailSet)(Sub() Screens.ClickContent(F.DGV1, 1, "prodnameview"),
                                              Sub(V) Assert.Equal({"A" & D("n") & " 2.00", "B" & D("n") & " 1.00"}, V.DGV2.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("prodnameb").Value & " " & r.Cells("qtyb").Value)))
-                   ContentClick(F.DGV1, 1, "ColDel")
-                   ContentClick(F.DGV1, 0, "ColDel")
+                   Screens.ClickContent(F.DGV1, 1, "ColDel")
+                   Screens.ClickContent(F.DGV1, 0, "ColDel")
                    Assert.Equal({0, "0"}, {F.DGV1.Rows.Count, F.tbtotal.Text})
 
                    Assert.False(F.DGV1.Columns("defdiscp").ReadOnly)

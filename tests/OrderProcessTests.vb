@@ -26,11 +26,6 @@ Public Class OrderProcessTests
     ''' <summary>The office window of a new user with every order-processing right, one per test.</summary>
     Private ReadOnly Main As FXMainoffice = Office.Window(32, 33, 34, 35, 36, 41)
 
-    ''' <summary>The screen as that window opens it (an open one is selected again).</summary>
-    Private Function Open(Of T As Form)(ByVal Key As String, ByVal Tag As String) As T
-        Return Office.Open(Of T)(Main, Key, Tag)
-    End Function
-
     ''' <summary>Searches a screen's list for the keyword and gives the row of the order, -1 when not listed.</summary>
     Private Shared Function Find(ByVal F As Form, ByVal Keyword As String, ByVal OrderID As String) As Integer
         Dim Row As Integer = -1
@@ -43,7 +38,7 @@ Public Class OrderProcessTests
     End Function
 
     Private Function Take(ByVal OrderID As String, ByVal Name As String) As List(Of String)
-        Dim F = Open(Of FOrderTakeOrder)("NOrderTakeOrder", "ORDER - TERIMA")
+        Dim F = Office.Open(Of FOrderTakeOrder)(Main, "NOrderTakeOrder", "ORDER - TERIMA")
         Dim Row As Integer = Find(F, Name, OrderID)
         Assert.True(Row >= 0, "order not listed")
         Return UI.Answer(Sub()
@@ -59,7 +54,7 @@ Public Class OrderProcessTests
     <Fact>
     Public Sub EditChangesQtyInMultiplesRemovesALineAndCancelsTheOrder()
         Dim O = NewOrder()
-        Dim F = Open(Of FOrderEdit)("NOrderEdit", "ORDER - EDIT")
+        Dim F = Office.Open(Of FOrderEdit)(Main, "NOrderEdit", "ORDER - EDIT")
         Dim Row As Integer = Find(F, O(1), O(0))
         Dim Texts = UI.Answer(Sub()
                                   Screens.ClickCell(F.DGV1, Row, "ColSel")
@@ -82,7 +77,7 @@ Public Class OrderProcessTests
 
     ''' <summary>The packing status the invoice screen shows for the order; "" when it is not in the pending list.</summary>
     Private Function InvoiceList(ByVal OrderID As String, ByVal Name As String) As String
-        Dim F = Open(Of FTransactionAdd)("NTransactionAdd", "TRANSAKSI - TAMBAH")
+        Dim F = Office.Open(Of FTransactionAdd)(Main, "NTransactionAdd", "TRANSAKSI - TAMBAH")
         Dim Shown As String = ""
         UI.Answer(Sub()
                       F.cboxIsPacking.Checked = False
@@ -103,14 +98,14 @@ Public Class OrderProcessTests
         Assert.Equal("|DONE|", Status(O(0)))
         Assert.StartsWith("Status Packing : BELUM", InvoiceList(O(0), O(1)))
 
-        Dim S = Open(Of FOrderSendOrder)("NOrderSendOrder", "ORDER - KIRIM")
+        Dim S = Office.Open(Of FOrderSendOrder)(Main, "NOrderSendOrder", "ORDER - KIRIM")
         Dim Row As Integer = Find(S, O(1), O(0))
         Assert.Equal({"Kirim Order ORD-" & O(1) & "?", "Order Dikirim"}, UI.Answer(Sub() Screens.ClickCell(S.DGV1, Row, "ColSel"), "YES"))
         Assert.Equal("|DONE|DONE", Status(O(0)))
         Assert.Equal(-1, Find(S, O(1), O(0)))
         Assert.StartsWith("Status Packing : SELESAI DIPACKING", InvoiceList(O(0), O(1)))
 
-        Dim C = Open(Of FOrderTakeOrderCancellation)("NOrderTakeOrderCancellation", "ORDER - PEMBATALAN TERIMA ORDER")
+        Dim C = Office.Open(Of FOrderTakeOrderCancellation)(Main, "NOrderTakeOrderCancellation", "ORDER - PEMBATALAN TERIMA ORDER")
         Row = Find(C, O(1), O(0))
         Assert.Equal("Terima Order Dibatalkan", UI.Answer(Sub() Screens.ClickCell(C.DGV1, Row, "ColDel"), "YES").Last())
         Assert.Equal("||", Status(O(0)))
@@ -122,7 +117,7 @@ Public Class OrderProcessTests
         Dim O = NewOrder()
         Db.Rows("update cy_order set orderpayment = 'CASH' where orderid = @o", "o", O(0))
         Take(O(0), O(1))
-        Dim S = Open(Of FOrderSendOrder)("NOrderSendOrder", "ORDER - KIRIM")
+        Dim S = Office.Open(Of FOrderSendOrder)(Main, "NOrderSendOrder", "ORDER - KIRIM")
         Assert.Equal(-1, Find(S, O(1), O(0)))
         Db.Rows("insert into cy_transaction (orderid, paymentstatus, status) values (@o, 'PAID', 'D'), (@o, '', '')", "o", O(0))
         Assert.Equal(-1, Find(S, O(1), O(0)))
@@ -133,7 +128,7 @@ Public Class OrderProcessTests
     <Fact>
     Public Sub NoTakeOfACancelledOrderNoTakeCancelOfAnInvoicedOne()
         Dim O = NewOrder()
-        Dim F = Open(Of FOrderTakeOrder)("NOrderTakeOrder", "ORDER - TERIMA")
+        Dim F = Office.Open(Of FOrderTakeOrder)(Main, "NOrderTakeOrder", "ORDER - TERIMA")
         Dim Row As Integer = Find(F, O(1), O(0))
         Db.Rows("update cy_order set status = 'D' where orderid = @o", "o", O(0))
         Assert.Equal("1 Order Tidak Dapat Diterima" & vbCrLf & "(Dibatalkan / Sudah Diterima)", UI.Answer(Sub()
@@ -144,7 +139,7 @@ Public Class OrderProcessTests
 
         O = NewOrder()
         Take(O(0), O(1))
-        Dim C = Open(Of FOrderTakeOrderCancellation)("NOrderTakeOrderCancellation", "ORDER - PEMBATALAN TERIMA ORDER")
+        Dim C = Office.Open(Of FOrderTakeOrderCancellation)(Main, "NOrderTakeOrderCancellation", "ORDER - PEMBATALAN TERIMA ORDER")
         Row = Find(C, O(1), O(0))
         Db.Rows("update cy_order set invoicestatus = 'DONE' where orderid = @o", "o", O(0))
         Assert.Equal("Order Sudah Di-Invoice / Tidak Dapat Dibatalkan", UI.Answer(Sub() Screens.ClickCell(C.DGV1, Row, "ColDel"), "YES").Last())
@@ -158,7 +153,7 @@ Public Class OrderProcessTests
             " values (now(), 'TOKO', @pl, @n, @c, @n, 'CREDIT', 'LIMIT PLAFON', 'SALES'); set @r = last_insert_id();" &
             " insert into cy_orderreqdetail (reqid, prodtype, prodid, prodname, qty, price, produnit) values (@r, 'PRODUCT', @a, concat('A', @n), 6, 1000, 'PCS'); select @r",
             "pl", Db.Value("select plid from cy_order where orderid = @o", "o", O(0)), "n", O(1), "a", O(2), "c", O(5))
-        Dim F = Open(Of FOrderApproveOrder)("NOrderApproveOrder", "ORDER - APPROVAL")
+        Dim F = Office.Open(Of FOrderApproveOrder)(Main, "NOrderApproveOrder", "ORDER - APPROVAL")
         Dim Texts = UI.Answer(Sub()
                                   F.tbsearch.Text = O(1)
                                   F.btnSearch.PerformClick()
@@ -173,13 +168,13 @@ Public Class OrderProcessTests
         Assert.Equal({"Approve Request Order?", "Order Dibuat : " & Order("ordercode")}, Texts)
         Assert.Equal({"PRODUCT 6 1000", "SALES"}, {Order("l"), Order("createdname")})
         Assert.Equal("APPROVED " & Order("orderid"), Db.Value("select concat(reqstatus, ' ', orderid) from cy_orderreq where reqid = @r", "r", Req))
-        Assert.True(Find(Open(Of FOrderTakeOrder)("NOrderTakeOrder", "ORDER - TERIMA"), O(1), Order("orderid")) >= 0)
+        Assert.True(Find(Office.Open(Of FOrderTakeOrder)(Main, "NOrderTakeOrder", "ORDER - TERIMA"), O(1), Order("orderid")) >= 0)
 
         Db.Rows("insert into cy_orderreq (reqdate, custid, custname, reqremarks) values (now(), @c, @n, 'LIMIT PLAFON')", "n", O(1), "c", O(5))
         Dim Again As String = ""
         UI.Run(Sub() Again = New FOrderAdd().CheckCanReq(O(5)))
         Assert.Equal("F", Again)
-        F = Open(Of FOrderApproveOrder)("NOrderApproveOrder", "ORDER - APPROVAL")
+        F = Office.Open(Of FOrderApproveOrder)(Main, "NOrderApproveOrder", "ORDER - APPROVAL")
         Assert.Equal({"Tolak Request Order?", "Request Ditolak"}, UI.Answer(Sub()
                                                                                 F.btnSearch.PerformClick()
                                                                                 Screens.ClickCell(F.DGV1, 0, "custname")

@@ -94,7 +94,7 @@ Public Class ReportTests
         Assert.Equal({Names(0), Names(0), Names(1)}, Col(R, "custname"))
         Assert.Equal({1500.0, 1500.0, 2000.0}, Col(R, "subtotal").Select(Function(x) Val(x)))
         Assert.Equal({"RepTitle", "Laporan Transaksi Detail"}, {R.ParameterValues(0).Key, R.ParameterValues(0).Value})
-        Assert.Equal(Type, R.GetParameterValue("CustType"))
+        Assert.Contains("CustType: " & Type, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
         Assert.Contains("Laporan Transaksi Detail", F.CRV1.Heading.Text)
 
         UI.Run(Sub()
@@ -173,7 +173,7 @@ Public Class ReportTests
         Assert.Equal({"Maksimal Rentang Tanggal 31 Hari", "Maksimal Rentang Tanggal 31 Hari", "Tidak ada Data"}, Texts)
         Dim R As ReportDocument = Shown(F.CRV1)
         Assert.Equal({Type}, Col(R, "custtypename"))
-        Assert.Equal(Format(Today, "dd / MM / yyyy") & "  -  " & Format(Today, "dd / MM / yyyy"), R.GetParameterValue("Periode"))
+        Assert.Contains("Periode: " & Format(Today, "dd / MM / yyyy") & "  -  " & Format(Today, "dd / MM / yyyy"), F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
     End Sub
 
     <Fact>
@@ -190,7 +190,7 @@ Public Class ReportTests
                End Sub)
         Dim R As ReportDocument = Shown(F.CRV1)
         Assert.Equal({A, B}, Col(R, "custname"))
-        Assert.Equal(Type, R.GetParameterValue("Kategori"))
+        Assert.Contains("Kategori: " & Type, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
         UI.Run(Sub() Assert.Equal(2, F.CRV1.Grid.Rows.Count))
     End Sub
 
@@ -209,7 +209,7 @@ Public Class ReportTests
         Assert.Equal({"SABUN", "PAKET"}, Col(R, "prodname"))
         Assert.Equal({"1000.00", "5000.00"}, Col(R, "defprice"))
         Assert.Equal({"AKTIF", "TIDAK AKTIF"}, Col(R, "isactive"))
-        Assert.Equal(PL, R.GetParameterValue("PriceList"))
+        Assert.Contains("PriceList: " & PL, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
     End Sub
 
     <Fact>
@@ -305,7 +305,7 @@ Public Class ReportTests
                End Sub)
         Dim R As ReportDocument = Shown(F.CRV1)
         Assert.Equal({"ADJUST", "CLAIM", "INVOICE"}, Col(R, "bptype").OrderBy(Function(x) x))
-        Assert.Equal(Category, R.GetParameterValue("Kategori"))
+        Assert.Contains("Kategori: " & Category, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
 
         UI.Run(Sub()
                    Pick(F.cbsearchcusttypec, Category)

@@ -1,8 +1,6 @@
 Public Class StockBudgetTests
-    ''' <summary>The screen of a menu key in a new office window of a user with all stock and budget rights.</summary>
-    Private Function Screen(Of T As Form)(ByVal Key As String, ByVal Caption As String, ParamArray Flags() As Integer) As T
-        Return Office.Open(Of T)(Office.Window(If(Flags.Length = 0, {61, 62, 63, 64, 71, 72}, Flags)), Key, Caption)
-    End Function
+    ''' <summary>All stock and budget rights.</summary>
+    Private ReadOnly All() As Integer = {61, 62, 63, 64, 71, 72}
 
     ''' <summary>A new product of a new category; gives its id.</summary>
     Private Function NewProduct(ByVal Name As String, Optional ByVal Category As String = "") As String
@@ -57,7 +55,7 @@ Public Class StockBudgetTests
     End Function
 
     Private Function OnHand(ByVal Product As String) As String
-        Dim F As FStockCheck = Screen(Of FStockCheck)("NStockCheck", "CHECK")
+        Dim F As FStockCheck = Office.Open(Of FStockCheck)("NStockCheck", "CHECK", All)
         Dim Qty As String = ""
         UI.Run(Sub()
                    F.tbsearch.Text = Product
@@ -72,7 +70,7 @@ Public Class StockBudgetTests
         Dim Product As String = Db.Unique("SABUN")
         Dim ProdID As String = NewProduct(Product)
         Dim Texts As New List(Of String)
-        Dim Doc As DataTable = SaveStock(Screen(Of FStockIN)("NStockIN", "STOCK - IN"), Product, "50", Texts)
+        Dim Doc As DataTable = SaveStock(Office.Open(Of FStockIN)("NStockIN", "STOCK - IN", All), Product, "50", Texts)
         Assert.Equal({"Pilih Produk"}, Texts)
         Assert.Equal(1, Doc.Rows.Count)
         Assert.Equal(Product, Doc.Rows(0)("prodname"))
@@ -92,7 +90,7 @@ Public Class StockBudgetTests
         Dim ProdID As String = NewProduct(Product)
         Db.Rows("insert into sx_stock (stockcode, stocktype, stockdate, status) values ('T', 'IN', now(), ''); insert into sx_stockdetail (stockid, prodid, qty, status) values (last_insert_id(), @p, 50, '')", "p", ProdID)
         Invoice("0", ProdID, "10", Product, "0", "0")
-        Dim F As FStockOUT = Screen(Of FStockOUT)("NStockOUT", "STOCK - OUT")
+        Dim F As FStockOUT = Office.Open(Of FStockOUT)("NStockOUT", "STOCK - OUT", All)
 
         Dim Texts As New List(Of String)
         Assert.Null(SaveStock(F, Product, "45", Texts))
@@ -117,10 +115,10 @@ Public Class StockBudgetTests
         Dim Product As String = Db.Unique("SAMPO")
         NewProduct(Product)
         Dim Texts As New List(Of String)
-        Dim Doc As DataTable = SaveStock(Screen(Of FStockIN)("NStockIN", "STOCK - IN"), Product, "50", Texts)
+        Dim Doc As DataTable = SaveStock(Office.Open(Of FStockIN)("NStockIN", "STOCK - IN", All), Product, "50", Texts)
         Dim Code As String = Doc.Rows(0)("stockcode")
 
-        Dim F As FStockInOutReprint = Screen(Of FStockInOutReprint)("NStockReprint", "STOCK - REPRINT")
+        Dim F As FStockInOutReprint = Office.Open(Of FStockInOutReprint)("NStockReprint", "STOCK - REPRINT", All)
         UI.Run(Sub()
                    F.cbtype.Text = "OUT"
                    F.btnSearch.PerformClick()
@@ -141,7 +139,7 @@ Public Class StockBudgetTests
         Dim CustID As String = Db.Value("insert into ax_customer (custname, custtypename, status) values (@n, 'RETAIL', ''); select last_insert_id()", "n", Customer)
         Invoice(CustID, NewProduct(Db.Unique("P"), Category), "1", Category, "1000000", "2")
         UI.Run(Sub() SyviLor.My.MyProject.Forms.FPromotionalBudget = Nothing)
-        Dim F As FPromotionalBudget = Screen(Of FPromotionalBudget)("NBPManage", "BUDGET PROMOSI")
+        Dim F As FPromotionalBudget = Office.Open(Of FPromotionalBudget)("NBPManage", "BUDGET PROMOSI", All)
 
         ' The customer is picked in FSearchCustomer, which hands it to the screen.
         UI.Run(Sub()
@@ -188,7 +186,7 @@ Public Class StockBudgetTests
     Public Sub EmptyLinesAreRefused()
         Dim Product As String = Db.Unique("SIKAT")
         NewProduct(Product)
-        Dim F As FStockIN = Screen(Of FStockIN)("NStockIN", "STOCK - IN")
+        Dim F As FStockIN = Office.Open(Of FStockIN)("NStockIN", "STOCK - IN", All)
         Dim Texts = UI.Answer(Sub()
                                   F.ClearData()
                                   F.BtnSave.PerformClick()
@@ -208,7 +206,7 @@ Public Class StockBudgetTests
         Dim Other As String = Db.Unique("LAIN")
         Invoice("0", NewProduct(Db.Unique("P"), Category), "1", Category, "100000", "10")
         NewProduct(Db.Unique("P"), Other)
-        Dim F As FPromotionalBudget = Screen(Of FPromotionalBudget)("NBPManage", "BUDGET PROMOSI", 71)
+        Dim F As FPromotionalBudget = Office.Open(Of FPromotionalBudget)("NBPManage", "BUDGET PROMOSI", 71)
         Dim Texts = UI.Answer(Sub()
                                   Assert.False(F.BtnAdjust.Visible)
                                   F.SetCustomerData("0", "TOKO", "RETAIL")

@@ -142,14 +142,19 @@ End Module
 
 ''' <summary>The program's windows as a user reaches them.</summary>
 Public Module Screens
-    ''' <summary>Inside a UI step: runs Open, which shows a modal T, and Drive on it (the newest T) once it shows.</summary>
+    ''' <summary>
+    ''' Inside a UI step: runs Open, which shows a modal T, and Drive on it (the newest T) once it
+    ''' shows; the dialog is closed if still open. Fails when no T was shown.
+    ''' </summary>
     Public Sub Dialog(Of T As Form)(ByVal Open As Action, ByVal Drive As Action(Of T))
         Dim Failure As Exception = Nothing
+        Dim Shown As Boolean = False
         Dim Tm As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler Tm.Tick, Sub()
                                 Dim D As T = Application.OpenForms.OfType(Of T)().LastOrDefault(Function(x) x.Visible)
                                 If D Is Nothing Then Exit Sub
                                 Tm.Stop()
+                                Shown = True
                                 Try
                                     Drive(D)
                                 Catch ex As Exception
@@ -161,6 +166,7 @@ Public Module Screens
         Open()
         Tm.Dispose()
         If Failure IsNot Nothing Then Throw Failure
+        Assert.True(Shown, GetType(T).Name & " was not shown")
     End Sub
 
     ''' <summary>Types the text into the box as the keyboard does: the box's CharacterCasing applies.</summary>
@@ -201,6 +207,13 @@ Public Module Screens
         Dim Col As Integer = Grid.Columns(ColumnName).Index
         Grid.CurrentCell = Grid.Rows(RowIndex).Cells(Col)
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Col, RowIndex)})
+    End Sub
+
+    ''' <summary>Clicks a cell's content as the mouse does: the cell becomes current and CellContentClick fires.</summary>
+    Public Sub ClickContent(ByVal Grid As DataGridView, ByVal RowIndex As Integer, ByVal ColumnName As String)
+        Dim Col As Integer = Grid.Columns(ColumnName).Index
+        Grid.CurrentCell = Grid.Rows(RowIndex).Cells(Col)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Grid, {New DataGridViewCellEventArgs(Col, RowIndex)})
     End Sub
 
     ''' <summary>Types the value into the cell's editor and ends the edit, as the user does.</summary>
@@ -252,6 +265,11 @@ Public Module Office
                    F = Screens.FormInPage(Main.PVMain.SelectedPage)
                End Sub)
         Return F
+    End Function
+
+    ''' <summary>The screen as the office window of a new user with these rights opens it.</summary>
+    Public Function Open(Of T As Form)(ByVal Key As String, ByVal Tag As String, ParamArray Flags() As Integer) As T
+        Return Open(Of T)(Window(Flags), Key, Tag)
     End Function
 
     ''' <summary>The tree as "GROUP: SCREEN, SCREEN" lines.</summary>

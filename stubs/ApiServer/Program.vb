@@ -47,7 +47,7 @@ Module Program
             Dim name As String = context.Request.Url.AbsolutePath.TrimEnd("/"c)
             name = name.Substring(name.LastIndexOf("/"c) + 1)
             If context.Request.HttpMethod = "GET" Then
-                answer = ServeFile(name, context.Request.HttpMethod)
+                answer = ServeFile(name)
                 contentType = "application/octet-stream"
                 If answer Is Nothing Then status = 404 : answer = Encoding.UTF8.GetBytes("not found")
             Else
@@ -75,7 +75,7 @@ Module Program
     End Sub
 
     ''' <summary>The launcher's files, from the patch folder.</summary>
-    Function ServeFile(ByVal name As String, ByVal method As String) As Byte()
+    Function ServeFile(ByVal name As String) As Byte()
         Dim folder As String = If(Environment.GetEnvironmentVariable("SYVILOR_PATCH"), Path.Combine(AppContext.BaseDirectory, "patch"))
         Dim file As String = Path.Combine(folder, Path.GetFileName(Uri.UnescapeDataString(name)))
         If Not IO.File.Exists(file) Then Return Nothing

@@ -11,15 +11,10 @@ Namespace CrystalDecisions.Shared
     End Interface
 
     Public Enum ExportDestinationType
-        NoDestination
         DiskFile
     End Enum
 
     Public Enum ExportFormatType
-        NoFormat
-        CrystalReport
-        RichText
-        WordForWindows
         Excel
         PortableDocFormat
     End Enum
@@ -92,7 +87,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Implements IParameterField
 
         Public Property Name As String Implements IParameterField.Name
-        Public Property CurrentValue As Object
     End Class
 
     Public Class DataDefinition
@@ -136,19 +130,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
             ParameterValues.Add(New KeyValuePair(Of String, Object)(name, value))
         End Sub
 
-        Public Function GetParameterValue(ByVal name As String) As Object
-            For Each p In ParameterValues
-                If String.Equals(p.Key, name, StringComparison.OrdinalIgnoreCase) Then Return p.Value
-            Next
-            Return Nothing
-        End Function
-
         Public Sub Export(ByVal options As ExportOptions)
-            ExportToDisk(options.ExportFormatType, CType(options.DestinationOptions, DiskFileDestinationOptions).DiskFileName)
-        End Sub
-
-        Public Sub ExportToDisk(ByVal format As ExportFormatType, ByVal fileName As String)
-            Using w As New StreamWriter(fileName, False)
+            Using w As New StreamWriter(CType(options.DestinationOptions, DiskFileDestinationOptions).DiskFileName, False)
                 For Each p In ParameterValues
                     w.WriteLine(p.Key & ": " & Convert.ToString(p.Value))
                 Next

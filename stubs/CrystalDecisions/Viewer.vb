@@ -5,8 +5,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Namespace CrystalDecisions.Windows.Forms
     Public Enum ToolPanelViewType
         None
-        GroupTree
-        ParameterPanel
     End Enum
 
     Public Class CrystalReportViewer
@@ -41,8 +39,6 @@ Namespace CrystalDecisions.Windows.Forms
         Public Property ShowRefreshButton As Boolean
         Public Property ShowTextSearchButton As Boolean
         Public Property ShowZoomButton As Boolean
-        Public Property ShowPrintButton As Boolean = True
-        Public Property ShowPageNavigateButtons As Boolean = True
         Public Property ToolPanelView As ToolPanelViewType
 
         Public Property ReportSource As Object

@@ -5,23 +5,19 @@ Namespace Telerik.WinControls
     Public Enum BorderBoxStyle
         SingleBorder
         FourBorders
-        OuterInnerBorders
     End Enum
 
+    ''' <summary>src/ sets a mode by number only.</summary>
     Public Enum BorderDrawModes
         RightOverTop = 0
-        TopOverRight = 1
     End Enum
 
     Public Enum ElementVisibility
         Visible
-        Hidden
-        Collapsed
     End Enum
 
     Public Enum GradientStyles
         Solid
-        Linear
     End Enum
 
     Public Class RadElement

@@ -38,22 +38,11 @@ Namespace Telerik.WinControls.UI
     Public Class TreeNodeFormattingEventArgs
         Inherits EventArgs
 
-        Public Sub New(ByVal node As RadTreeNode)
-            Me.Node = node
-        End Sub
-
-        Public ReadOnly Property Node As RadTreeNode
         Public ReadOnly Property NodeElement As New RadElement()
     End Class
 
     Public Class RadTreeViewEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal node As RadTreeNode)
-            Me.Node = node
-        End Sub
-
-        Public ReadOnly Property Node As RadTreeNode
     End Class
 
     Public Class RadTreeView
@@ -76,12 +65,12 @@ Namespace Telerik.WinControls.UI
             If e.Button <> MouseButtons.Left Then Exit Sub
             SelectedNode = e.Node
             If e.Node.Nodes.Count > 0 Then e.Node.Toggle()
-            RaiseEvent NodeMouseClick(Me, New RadTreeViewEventArgs(CType(e.Node, RadTreeNode)))
+            RaiseEvent NodeMouseClick(Me, New RadTreeViewEventArgs())
         End Sub
 
         Protected Overrides Sub OnDrawNode(ByVal e As DrawTreeNodeEventArgs)
             Dim node As RadTreeNode = CType(e.Node, RadTreeNode)
-            Dim args As New TreeNodeFormattingEventArgs(node)
+            Dim args As New TreeNodeFormattingEventArgs()
             RaiseEvent NodeFormatting(Me, args)
             Dim bounds As New Rectangle(e.Bounds.X, e.Bounds.Y, Width - e.Bounds.X, e.Bounds.Height)
             Dim back As Color = If((e.State And TreeNodeStates.Selected) <> 0, Color.LightSkyBlue, If(node.BackColor.IsEmpty, BackColor, node.BackColor))
