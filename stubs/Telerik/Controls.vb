@@ -32,6 +32,26 @@ Namespace Telerik.WinControls.UI
 
         Public Property AllowShowFocusCues As Boolean = True
 
+        ''' <summary>
+        ''' Flat face in BackColor, image at ImageAlignment, text on one line in the middle: Mono's own
+        ''' button drawing leaves the caption out on these low buttons with their large bold fonts.
+        ''' </summary>
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            Dim face As Color = If(BackColor.IsEmpty, SystemColors.Control, BackColor)
+            Using b As New SolidBrush(face)
+                e.Graphics.FillRectangle(b, ClientRectangle)
+            End Using
+            ControlPaint.DrawBorder(e.Graphics, ClientRectangle, ControlPaint.Dark(face), ButtonBorderStyle.Solid)
+            If Image IsNot Nothing Then
+                Dim x As Integer = (Width - Image.Width) \ 2
+                If ImageAlign = ContentAlignment.MiddleLeft OrElse ImageAlign = ContentAlignment.TopLeft OrElse ImageAlign = ContentAlignment.BottomLeft Then x = 4
+                If ImageAlign = ContentAlignment.MiddleRight OrElse ImageAlign = ContentAlignment.TopRight OrElse ImageAlign = ContentAlignment.BottomRight Then x = Width - Image.Width - 4
+                e.Graphics.DrawImage(Image, x, (Height - Image.Height) \ 2, Image.Width, Image.Height)
+            End If
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText),
+                                  TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine)
+        End Sub
+
         Protected Overrides ReadOnly Property ShowFocusCues As Boolean
             Get
                 Return AllowShowFocusCues AndAlso MyBase.ShowFocusCues
