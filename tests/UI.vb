@@ -32,6 +32,13 @@ Public Module UI
         T.SetApartmentState(ApartmentState.STA)
         T.IsBackground = True
         T.Start()
+        ' When the run ends, the windows close and the UI thread stops before the domain's objects are
+        ' finalized: libgdiplus frees a font badly while another thread draws (the test host then hangs).
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                             If Marshal Is Nothing Then Exit Sub
+                                                             Marshal.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+                                                             T.Join(10000)
+                                                         End Sub
         ' No display (DISPLAY unset, or no X server on it) fails the tests instead of waiting.
         If Not Ready.WaitOne(60000) OrElse Marshal Is Nothing Then Throw New Exception("No window on DISPLAY " & Environment.GetEnvironmentVariable("DISPLAY"), Unhandled)
         Run(Sub()
