@@ -36,19 +36,22 @@ Public Class FPromotionalBudget
         GetBudget()
     End Sub
 
-    ''' <summary>Fills the grid (one row per category, whole amounts) and the totals; gives the rows.</summary>
+    ''' <summary>Fills the grid (one row per category) and the totals; gives the rows.</summary>
     Function GetBudget() As DataTable
         Dim dt As New DataTable
-        MConnJSON.JsonSpecialPrm("select prodcategory, format(sum(earned), 0) earned, format(sum(claimed), 0) claimed, format(sum(adjusted), 0) adjusted, format(sum(earned - claimed + adjusted), 0) balance from (" &
+        MConnJSON.JsonSpecialPrm("select prodcategory, sum(earned) earned, sum(claimed) claimed, sum(adjusted) adjusted, sum(earned - claimed + adjusted) balance from (" &
             "select t.prodcategory, t.bpamount earned, 0 claimed, 0 adjusted from cy_transaction h join cy_transactiondetail t on t.transid = h.transid where h.custid = @custid and h.status = '' and t.status = '' and t.bpamount <> 0 " &
             "union all select prodcategory, 0, if(bptype = 'CLAIM', amount, 0), if(bptype = 'ADJUST', amount, 0) from bp_transaction where custid = @custid and status = '') x group by prodcategory order by prodcategory", dt, "custid", CustID)
 
         Dim Totals() As TextBox = {tbearned, tbclaimed, tbadjusted, tbbalance}
         Dim Sum(3) As Double
-        FillGrid(DGV1, dt)
+        DGV1.Rows.Clear()
         For i = 0 To dt.Rows.Count - 1
+            DGV1.Rows.Add()
+            DGV1.Rows(i).Cells("prodcategory").Value = dt.Rows(i)("prodcategory")
             For c = 0 To 3
-                Sum(c) += Val(FNout(dt.Rows(i)(c + 1), 0))
+                DGV1.Rows(i).Cells(c + 1).Value = FNin(dt.Rows(i)(c + 1), 0)
+                Sum(c) += Val(dt.Rows(i)(c + 1).ToString)
             Next
         Next
         For c = 0 To 3
@@ -74,7 +77,7 @@ Public Class FPromotionalBudget
         If VType = "CLAIM" Then
             Dim VBalance As Double = 0
             For Each R As DataRow In GetBudget().Rows
-                If R("prodcategory").ToString = cbcategory.Text Then VBalance = Val(FNout(R("balance"), 0))
+                If R("prodcategory").ToString = cbcategory.Text Then VBalance = Val(R("balance").ToString)
             Next
             If VAmount > VBalance Then
                 MCommon.SMessage("BUDGET TIDAK CUKUP" & vbCrLf & "Sisa " & cbcategory.Text & " : " & FNin(VBalance, 0))

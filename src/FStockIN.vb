@@ -39,10 +39,16 @@ Public Class FStockIN
 
     Public Sub ClearData()
         tbremarks.Text = ""
-        cbproduct.SelectedIndex = -1
-        cbproduct.SelectedIndex = -1 ' twice, as in BtnAddLine_Click
-        tbqty.Text = ""
+        ClearLine()
         DGV1.Rows.Clear()
+    End Sub
+
+    ''' <summary>Blanks the product and qty of the next line.</summary>
+    Sub ClearLine()
+        ' Twice: under Mono the first -1 of a data-bound box returns it to the list's first row.
+        cbproduct.SelectedIndex = -1
+        cbproduct.SelectedIndex = -1
+        tbqty.Text = ""
     End Sub
 
     ''' <summary>Shows a stock document through FPopUpPrint with CRStockInOut (also the reprint's print).</summary>
@@ -117,10 +123,7 @@ Public Class FStockIN
             tbqty.Focus()
         Else
             DGV1.Rows.Add(cbproduct.SelectedValue.ToString, cbproduct.Text, Val(tbqty.Text).ToString)
-            ' Once more: under Mono the first -1 of a data-bound box returns it to the list's first row.
-            cbproduct.SelectedIndex = -1
-            cbproduct.SelectedIndex = -1
-            tbqty.Text = ""
+            ClearLine()
         End If
     End Sub
 

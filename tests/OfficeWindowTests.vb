@@ -149,13 +149,18 @@ Public Class OfficeWindowTests
 
     ''' <summary>The processes running the program (pgrep).</summary>
     Private Function Pids(ByVal Exe As String) As String()
-        Return Xdo("-f """ & Exe & """", "pgrep").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Return Output("pgrep", "-f """ & Exe & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
-    Private Function Xdo(ByVal Args As String, Optional ByVal Tool As String = "xdotool") As String
+    Private Function Xdo(ByVal Args As String) As String
+        Return Output("xdotool", Args)
+    End Function
+
+    ''' <summary>What the tool prints to standard output.</summary>
+    Private Function Output(ByVal Tool As String, ByVal Args As String) As String
         Dim P As Process = Process.Start(New ProcessStartInfo(Tool, Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim Output As String = P.StandardOutput.ReadToEnd()
+        Dim Text As String = P.StandardOutput.ReadToEnd()
         P.WaitForExit()
-        Return Output
+        Return Text
     End Function
 End Class

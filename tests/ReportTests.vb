@@ -16,6 +16,11 @@ Public Class ReportTests
         Return R
     End Function
 
+    ''' <summary>The lines of the viewer's heading ("parameter: value").</summary>
+    Private Function HeadingLines(ByVal Viewer As CrystalDecisions.Windows.Forms.CrystalReportViewer) As String()
+        Return Viewer.Heading.Text.Split({vbCrLf}, StringSplitOptions.None)
+    End Function
+
     ''' <summary>A column of the report's rows, as text.</summary>
     Private Function Col(ByVal R As ReportDocument, ByVal Name As String) As String()
         Return R.Data.Rows.Cast(Of DataRow).Select(Function(x) Convert.ToString(x(Name))).ToArray()
@@ -94,7 +99,7 @@ Public Class ReportTests
         Assert.Equal({Names(0), Names(0), Names(1)}, Col(R, "custname"))
         Assert.Equal({1500.0, 1500.0, 2000.0}, Col(R, "subtotal").Select(Function(x) Val(x)))
         Assert.Equal({"RepTitle", "Laporan Transaksi Detail"}, {R.ParameterValues(0).Key, R.ParameterValues(0).Value})
-        Assert.Contains("CustType: " & Type, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
+        Assert.Contains("CustType: " & Type, HeadingLines(F.CRV1))
         Assert.Contains("Laporan Transaksi Detail", F.CRV1.Heading.Text)
 
         UI.Run(Sub()
@@ -173,7 +178,7 @@ Public Class ReportTests
         Assert.Equal({"Maksimal Rentang Tanggal 31 Hari", "Maksimal Rentang Tanggal 31 Hari", "Tidak ada Data"}, Texts)
         Dim R As ReportDocument = Shown(F.CRV1)
         Assert.Equal({Type}, Col(R, "custtypename"))
-        Assert.Contains("Periode: " & Format(Today, "dd / MM / yyyy") & "  -  " & Format(Today, "dd / MM / yyyy"), F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
+        Assert.Contains("Periode: " & Format(Today, "dd / MM / yyyy") & "  -  " & Format(Today, "dd / MM / yyyy"), HeadingLines(F.CRV1))
     End Sub
 
     <Fact>
@@ -190,7 +195,7 @@ Public Class ReportTests
                End Sub)
         Dim R As ReportDocument = Shown(F.CRV1)
         Assert.Equal({A, B}, Col(R, "custname"))
-        Assert.Contains("Kategori: " & Type, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
+        Assert.Contains("Kategori: " & Type, HeadingLines(F.CRV1))
         UI.Run(Sub() Assert.Equal(2, F.CRV1.Grid.Rows.Count))
     End Sub
 
@@ -209,7 +214,7 @@ Public Class ReportTests
         Assert.Equal({"SABUN", "PAKET"}, Col(R, "prodname"))
         Assert.Equal({"1000.00", "5000.00"}, Col(R, "defprice"))
         Assert.Equal({"AKTIF", "TIDAK AKTIF"}, Col(R, "isactive"))
-        Assert.Contains("PriceList: " & PL, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
+        Assert.Contains("PriceList: " & PL, HeadingLines(F.CRV1))
     End Sub
 
     <Fact>
@@ -305,7 +310,7 @@ Public Class ReportTests
                End Sub)
         Dim R As ReportDocument = Shown(F.CRV1)
         Assert.Equal({"ADJUST", "CLAIM", "INVOICE"}, Col(R, "bptype").OrderBy(Function(x) x))
-        Assert.Contains("Kategori: " & Category, F.CRV1.Heading.Text.Split({vbCrLf}, StringSplitOptions.None))
+        Assert.Contains("Kategori: " & Category, HeadingLines(F.CRV1))
 
         UI.Run(Sub()
                    Pick(F.cbsearchcusttypec, Category)
