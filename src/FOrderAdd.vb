@@ -381,7 +381,8 @@ Public Class FOrderAdd
             VID = DGV1.Rows(i).Cells("id").Value
             VProdId = DGV1.Rows(i).Cells("prodid").Value
             VProdType = DGV1.Rows(i).Cells("prodtype").Value
-            VQTy = DGV1.Rows(i).Cells("qty").Value
+            ' Kept in multiples of prodmultiplier, as LoadTemplate gives it back to AddProductData.
+            VQTy = DGV1.Rows(i).Cells("qty").Value / DGV1.Rows(i).Cells("prodmultiplier").Value
 
             ' The same TempVal2 array is overwritten for every row, so each QInstJSON result has
             ' to be stored before the next iteration runs.

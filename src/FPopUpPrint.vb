@@ -37,4 +37,9 @@ Public Class FPopUpPrint
         End If
 
     End Sub
+
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FPopUpPrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
+    End Sub
 End Class

@@ -11,8 +11,7 @@ Public Class FPriceListMasterEdit
         Dim dt As New DataTable
         ' Single quotes in the id are doubled so the value stays inside the SQL string literal.
         JsonSpecial("select * from ax_pricelist where plid = '" & Replace(VPLID, "'", "''") & "'", dt)
-        ' Zero or several rows show an error and leave SavedData(1) empty, so Edit would then post
-        ' an empty plid.
+        ' Zero or several rows show an error and leave SavedData(1) empty, so Edit posts nothing.
         If dt.Rows.Count <> 1 Then
             SMessage("Error")
             Exit Sub
@@ -37,6 +36,7 @@ Public Class FPriceListMasterEdit
     End Sub
 
     Private Sub BtnAdd_Click(sender As Object, e As EventArgs) Handles BtnAdd.Click
+        If SavedData(1) = "" Then Exit Sub
         Dim canedit As String = "F"
         If rbyes.Checked = True Then
             canedit = "T"

@@ -137,7 +137,7 @@ Public Class FPricelistSetPrice
     End Sub
 
     Sub RefreshData(ByVal VPlType As String, ByVal VProdid As String, ByVal VPLID As String)
-        Dim rownow As Integer
+        Dim rownow As Integer = -1
         For i = 0 To DGV1.Rows.Count - 1
             If (DGV1.Rows(i).Cells("prodid").Value = VProdid) And (DGV1.Rows(i).Cells("pltype").Value = VPlType) Then
                 rownow = i
@@ -149,18 +149,20 @@ Public Class FPricelistSetPrice
         If VPlType = "SET" Then
             QCri = "select 'SET' as `pltype`, " &
             " a.prodsetid as `prodid`, a.prodsetname as `prodname`, ifnull(a.id,'') as `id`, ifnull(a.plid,'') as `plid`, ifnull(a.plname,'') as `plname`, ifnull(a.defprice,'0') as `defprice`, ifnull(a.defdiscp,'0') as `defdiscp`, " &
-            "ifnull(a.defdiscn,'0') as `defdiscn`, if(a.isactive = 'F','TIDAK AKTIF','') as `isactive`, " &
+            "ifnull(a.defdiscn,'0') as `defdiscn`, if(a.isactive = 'F','TIDAK AKTIF',if(a.isactive = 'T','AKTIF','')) as `isactive`, " &
             "a.percentagebp, a.prodmultiplier from pl_pricelist a where  (a.plid = '" & EscSql(VPLID) & "') " &
             " and (a.pltype = 'SET') and (a.prodsetid = '" & EscSql(VProdid) & "' ) and (a.status = '') "
 
         ElseIf VPlType = "PRODUCT" Then
             QCri = "select 'PRODUCT' as `pltype`, " &
             " a.prodid as `prodid`, a.prodname as `prodname`, ifnull(a.id,'') as `id`, ifnull(a.plid,'') as `plid`, ifnull(a.plname,'') as `plname`, ifnull(a.defprice,'0') as `defprice`, ifnull(a.defdiscp,'0') as `defdiscp`, " &
-            "ifnull(a.defdiscn,'0') as `defdiscn`, if(a.isactive = 'F','TIDAK AKTIF','') as `isactive`, " &
+            "ifnull(a.defdiscn,'0') as `defdiscn`, if(a.isactive = 'F','TIDAK AKTIF',if(a.isactive = 'T','AKTIF','')) as `isactive`, " &
             "a.percentagebp, a.prodmultiplier from pl_pricelist a where  (a.plid = '" & EscSql(VPLID) & "') " &
             " and (a.pltype = 'PRODUCT') and (a.prodid = '" & EscSql(VProdid) & "' ) and (a.status = '') "
         End If
         MConnJSON.JsonSpecial(QCri, Dt)
+        ' The item may have left the grid with a new search: no row of the grid is changed then.
+        If rownow = -1 Or Dt.Rows.Count = 0 Then Exit Sub
         DGV1.Rows(rownow).Cells("defprice").Value = MCommon.FNin(Dt.Rows(0).Item("defprice"), 0)
         DGV1.Rows(rownow).Cells("defdiscp").Value = Dt.Rows(0).Item("defdiscp")
         DGV1.Rows(rownow).Cells("defdiscn").Value = MCommon.FNin(Dt.Rows(0).Item("defdiscn"), 0)
@@ -182,7 +184,7 @@ Public Class FPricelistSetPrice
 
 
         Dim VIsGetBP As String = "F"
-        If VTotalBP > 0 Then
+        If Val(VTotalBP) > 0 Then
             VIsGetBP = "T"
         End If
 

@@ -37,6 +37,7 @@ Public Class FReportBudgetPromosi
         CR.SetParameterValue("Kategori", Kategori)
         CR.SetParameterValue("Keyword", Keyword)
         CR.SetParameterValue("periode", titleDate)
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
         CRV1.ReportSource = CR
 
     End Sub
@@ -58,6 +59,7 @@ Public Class FReportBudgetPromosi
         CR.SetParameterValue("Kategori", Kategori)
         CR.SetParameterValue("Keyword", Keyword)
         CR.SetParameterValue("Periode", titleDate)
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
         CRV1.ReportSource = CR
     End Sub
 
@@ -89,6 +91,12 @@ Public Class FReportBudgetPromosi
         CR.SetParameterValue("RepTitle", "Laporan Sisa Saldo Budget Promosi")
         CR.SetParameterValue("Kategori", Kategori)
         CR.SetParameterValue("Keyword", Keyword)
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
         CRV1.ReportSource = CR
+    End Sub
+
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FReportBudgetPromosi_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
     End Sub
 End Class

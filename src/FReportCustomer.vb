@@ -28,7 +28,12 @@ Public Class FReportCustomer
         ' user picked and typed.
         repoC.SetParameterValue("Kategori", type)
         repoC.SetParameterValue("Keyword", keyword)
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
         CRV1.ReportSource = repoC
     End Sub
 
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FReportCustomer_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
+    End Sub
 End Class

@@ -37,7 +37,12 @@ Public Class FReportOrder
         rpt.SetParameterValue("CustType", cbcusttypea.Text)
         rpt.SetParameterValue("CustCategory", cbcustcata.Text)
         rpt.SetParameterValue("VKeyword", tbsearcha.Text)
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
         CRV1.ReportSource = rpt
     End Sub
 
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FReportOrder_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
+    End Sub
 End Class

@@ -16,7 +16,12 @@ Public Class FReportPerformance
         repoC.SetParameterValue("RepTitle", "Laporan Performance")
         repoC.SetParameterValue("Periode", Format(DTP1A.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2A.Value, "dd / MM / yyyy"))
         repoC.SetParameterValue("CustType", cbcusttypea.Text)
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
         CRV1.ReportSource = repoC
     End Sub
 
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FReportPerformance_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
+    End Sub
 End Class

@@ -13,7 +13,12 @@ Public Class FReportPricelist
         repoC.SetParameterValue("RepTitle", "Laporan Price List")
         repoC.SetParameterValue("PriceList", cbpricelista.Text)
         repoC.SetParameterValue("Keyword", tbsearcha.Text)
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
         CRV1.ReportSource = repoC
     End Sub
 
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FReportPricelist_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
+    End Sub
 End Class

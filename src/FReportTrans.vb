@@ -78,6 +78,7 @@ Public Class FReportTrans
             rpt.SetParameterValue("CustCategory", df4)
             rpt.SetParameterValue("VKeyword", df6)
             ' Each run replaces whatever report the viewer was showing.
+            If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
             CRV1.ReportSource = rpt
             Exit Sub
         End If
@@ -286,6 +287,7 @@ Public Class FReportTrans
             rpt.SetParameterValue("CustType", df5)
             rpt.SetParameterValue("CustCategory", df4)
             rpt.SetParameterValue("VKeyword", df6)
+            If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
             CRV1.ReportSource = rpt
             Exit Sub
         End If
@@ -418,6 +420,7 @@ Public Class FReportTrans
             rpt.SetDataSource(ds)
             rpt.SetParameterValue("RepTitle", "Rekap Transaksi")
             rpt.SetParameterValue("Periode", df3)
+            If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
             CRV1.ReportSource = rpt
             Exit Sub
         End If
@@ -507,5 +510,9 @@ Public Class FReportTrans
 
     Private Sub BtnCSVA_Click(sender As Object, e As EventArgs) Handles BtnCSVA.Click
         Call GetRekap("CSV-COMPLETE")
+    End Sub
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FReportTrans_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
     End Sub
 End Class

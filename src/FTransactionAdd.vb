@@ -228,7 +228,7 @@ Public Class FTransactionAdd
             Dim dtz As New DataTable
             JsonSpecial("select packingstatus, date_format(packingdate,'%d/%m/%y %H:%i') as `packingdate`, packingname from cy_orderstatus where orderid = '" & VOrderID & "' and status = ''", dtz)
             ' Anything other than exactly one active status row stops loading here, before the
-            ' customer, invoice and item fields are filled.
+            ' customer, invoice and item fields are filled, and clears the order chosen before.
             If dtz.Rows.Count = 1 Then
                 If dtz.Rows(0)("packingstatus") <> "DONE" Then
                     lbstatuspacking.Text = "Status Packing : BELUM DIPACKING"
@@ -248,6 +248,7 @@ Public Class FTransactionAdd
                 End If
             Else
                 SMessage("Data Error" & vbCrLf & " Hubungi Office ")
+                ClearData()
                 Exit Sub
             End If
 
@@ -266,6 +267,8 @@ Public Class FTransactionAdd
             Dim dtcust As New DataTable
             ' The invoice query uses the custid from the order row, not a value from the form.
             JsonSpecial("select custid, addrtoname, addrtoaddress, invtoname, invtoaddress, invtononpwp, invtonoktp from ax_customer where (custid = '" & SqlText(vcustid) & "') and  (status = '') ", dtcust)
+            ' A customer no longer active (or missing) leaves the delivery and invoice fields blank.
+            If dtcust.Rows.Count = 0 Then dtcust.Rows.Add(vcustid, "", "", "", "", "", "")
 
             tbaddrtoname.Text = dtcust.Rows(0)("addrtoname")
             tbaddrtoaddress.Text = dtcust.Rows(0)("addrtoaddress")

@@ -36,4 +36,8 @@ Public Class FTransactionInvoicePrint
     Private Sub FTransactionInvoicePrint_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Call Print()
     End Sub
+    ''' <summary>The report shown is released with the form, its print job and temporary files too.</summary>
+    Private Sub FTransactionInvoicePrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
+    End Sub
 End Class

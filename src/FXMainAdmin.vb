@@ -172,8 +172,8 @@ SkipCreate:
     End Sub
     Private Sub PVMain_PageRemoving(sender As Object, e As RadPageViewCancelEventArgs) Handles PVMain.PageRemoving
         ' A page named "PVInfo" is replaced by a new one at index 0, so an info tab always
-        ' remains. The check uses the selected page, not the page in the event args.
-        If Me.PVMain.SelectedPage.Name = "PVInfo" Then
+        ' remains. The check uses the page in the event args, the one being removed.
+        If e.Page.Name = "PVInfo" Then
             Dim PNext As RadPageViewPage
             PNext = New RadPageViewPage
             PNext.Name = "PVInfo"
@@ -185,7 +185,7 @@ SkipCreate:
                 Dim Ex As New System.Windows.Forms.Form
                 ' Keys without a Case return a new empty Form, so Close has nothing to affect.
                 ' Errors are ignored so that the tab still closes.
-                Ex = CloseForm(Me.PVMain.SelectedPage.Name)
+                Ex = CloseForm(e.Page.Name)
                 Ex.Close()
             Catch ex As Exception
 

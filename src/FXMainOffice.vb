@@ -705,11 +705,11 @@ PassCreateForm:
         vwPageViewStripElement.Items(0).BorderColor = Color.LightSkyBlue
     End Sub
     ''' <summary>
-    ''' Acts on the selected page, not on e.Page, and never sets e.Cancel. When the selected page is
-    ''' INFORMASI, a replacement INFORMASI page is inserted at index 0 and selected.
+    ''' Acts on the page being removed, e.Page, and never sets e.Cancel. When that page is INFORMASI,
+    ''' a replacement INFORMASI page is inserted at index 0 and selected.
     ''' </summary>
     Private Sub PVMain_PageRemoving(sender As Object, e As Telerik.WinControls.UI.RadPageViewCancelEventArgs) Handles PVMain.PageRemoving
-        If PVMain.SelectedPage.Name = "PVInfo" Then
+        If e.Page.Name = "PVInfo" Then
             Dim PVInfo As New Telerik.WinControls.UI.RadPageViewPage
             PVInfo.Name = "PVInfo"
             PVInfo.Text = "INFORMASI"
@@ -720,7 +720,7 @@ PassCreateForm:
             ' Any exception from closing the form is swallowed, so removing the tab goes ahead.
             Try
                 Dim Form As New Form
-                Form = CloseForm(PVMain.SelectedPage.Name)
+                Form = CloseForm(e.Page.Name)
 
                 Form.Close()
             Catch ex As Exception

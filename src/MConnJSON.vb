@@ -14,7 +14,7 @@ Module MConnJSON
         Dim QIsert As String = ""
 
         For cntr = 1 To cntrC
-            QIsert = QIsert + """" + ColPrm(cntr) + """ : """ + ValPrm(cntr).Replace("""", "\""") + """"
+            QIsert = QIsert + """" + ColPrm(cntr) + """ : """ + ValPrm(cntr).Replace("\", "\\").Replace("""", "\""") + """"
             If cntr <> cntrC Then
                 QIsert = QIsert + ","
             End If
@@ -89,7 +89,7 @@ Module MConnJSON
                 objStreamWriter.WriteLine(TQy)
                 objStreamWriter.Close()
             Catch ex As Exception
-
+                DValid = "Error"
             End Try
 
         Catch ex As Exception
@@ -251,7 +251,7 @@ Module MConnJSON
     End Sub
 
     Public Sub JsonSpecial(ByVal QJSON As String, ByRef dtJSON As DataTable)
-        JsonExecute("[{""query"":""" & QJSON & ";""}]", "POST", "special", dtJSON)
+        JsonExecute("[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]", "POST", "special", dtJSON)
         DropBlankRow(dtJSON)
     End Sub
     ''' <summary>The API answers "no rows" with one row of blank values; that row is dropped.</summary>
@@ -301,7 +301,7 @@ Module MConnJSON
             RdStatus = ""
             If QJSON <> "" Then
 
-                RdStatus = CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", If(PrmBody <> "", PrmBody, "[{""query"":""" & QJSON & ";""}]"))
+                RdStatus = CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", If(PrmBody <> "", PrmBody, "[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]"))
 
             End If
             RdStatus = RdStatus.ToString.Replace(vbLf, "")
@@ -370,7 +370,7 @@ EndProcess:
             cntfchar = ColValPrm(cntr).IndexOf("'")
             cnt2fchar = ColValPrm(cntr).LastIndexOf("'")
             For cntcek = cnt2fchar - 1 To cntfchar + 1 Step -1
-                If ColValPrm(cntr)(cntcek) = "'" Then
+                If ColValPrm(cntr)(cntcek) = "'" Or ColValPrm(cntr)(cntcek) = "\" Then
                     ColValPrm(cntr) = ColValPrm(cntr).Insert(cntcek, "\")
                 End If
             Next
@@ -398,7 +398,7 @@ EndProcess:
         For cntr = 1 To cntrC
             QIsert = QIsert + ColPrm(cntr)
             If ValPrm(cntr) <> "GETLASTINDEX" Then
-                Qvalue = Qvalue + "'" + ValPrm(cntr).Replace("'", "\'") + "'"
+                Qvalue = Qvalue + "'" + ValPrm(cntr).Replace("\", "\\").Replace("'", "\'") + "'"
             Else
                 Qvalue = Qvalue + "last_insert_id()"
             End If

@@ -46,7 +46,7 @@ Module MConnJSONHRD
         Dim i As Integer
         Dim Result As String = ""
         For i = 1 To LnCol
-            Result &= """" & ColPrm(i) & """ : """ & ValPrm(i).Replace("""", "\""") & """"
+            Result &= """" & ColPrm(i) & """ : """ & ValPrm(i).Replace("\", "\\").Replace("""", "\""") & """"
             If i <> LnCol Then Result += ","
         Next
         Result = StartArr & "{" & Result & "}" & EndArr
@@ -97,7 +97,7 @@ Module MConnJSONHRD
     End Function
 
     Public Sub JsonSpecial_HRD(ByVal QJSON As String, ByRef dtJSON As DataTable)
-        JsonExecute_HRD("[{""query"":""" & QJSON & ";""}]", "POST", "special", dtJSON)
+        JsonExecute_HRD("[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]", "POST", "special", dtJSON)
         Try
             If dtJSON.Rows.Count = 1 Then '--if result=1 row-->check is the value not null
                 Dim valid As Boolean = False
@@ -126,7 +126,7 @@ Module MConnJSONHRD
 
             Dim ScalarRes As String = ""
             If QJSON <> "" Then
-                ScalarRes = CLiUploadScalar_HRD.UploadString(JSONPATH_HRD & "specialscalar", "POST", "[{""query"":""" & QJSON & ";""}]")
+                ScalarRes = CLiUploadScalar_HRD.UploadString(JSONPATH_HRD & "specialscalar", "POST", "[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]")
             End If
             ScalarRes = ScalarRes.ToString.Replace(vbLf, "")
             ScalarRes = ScalarRes.ToString.Replace(vbCr, "")

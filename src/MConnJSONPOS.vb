@@ -12,7 +12,7 @@ Module MConnJSONPOS
         Dim maxcolumns As Integer = ColPrm.Length - 1
         Dim arr As String = ""
         For i As Integer = 1 To maxcolumns
-            arr &= """" & ColPrm(i) & """ : """ & ValPrm(i).Replace("""", "\""") & """"
+            arr &= """" & ColPrm(i) & """ : """ & ValPrm(i).Replace("\", "\\").Replace("""", "\""") & """"
             If Not (i = maxcolumns) Then
                 arr &= ","
             End If
@@ -70,7 +70,7 @@ Module MConnJSONPOS
     End Function
 
     Public Sub JsonSpecial_POS(ByVal QJSON As String, ByRef dtJSON As DataTable)
-        JsonExecute_POS("[{""query"":""" & QJSON & ";""}]", "POST", "special", dtJSON)
+        JsonExecute_POS("[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]", "POST", "special", dtJSON)
 
         Try
             If dtJSON.Rows.Count = 1 Then
@@ -106,7 +106,7 @@ Module MConnJSONPOS
 
             arr = ""
             If Not QJSON = "" Then
-                arr = CLiUploadScalar_POS.UploadString(JSONPATH_POS & "specialscalar", "POST", "[{""query"":""" & QJSON & ";""}]")
+                arr = CLiUploadScalar_POS.UploadString(JSONPATH_POS & "specialscalar", "POST", "[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]")
             End If
             arr = arr.ToString().Replace(vbLf, "")
             arr = arr.ToString().Replace(vbCr, "")

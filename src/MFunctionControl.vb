@@ -100,6 +100,7 @@ Module MFunctionControl
         F.InsertData(dt)
         F.Print()
         MReport.ExpRep(F.CRV1.ReportSource, 1, VFile)
+        F.CRV1.ReportSource.Dispose()
         F.Dispose()
         Dim dts As New DataTable
         MConnJSON.JsonSpecial("select smtphost, smtpport, smtpfrom from x_settings order by settingid limit 1", dts)

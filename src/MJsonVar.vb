@@ -16,6 +16,7 @@ Module MJsonVar
             Dim fs As IO.StreamReader
             fs = New IO.StreamReader(VttPath, False)
             Dim SQLTypes As String = fs.ReadLine
+            fs.Close()
 
             Dim varProgTypesss As String = SQLTypes
             Select Case varProgTypesss

@@ -5,26 +5,30 @@ Imports System.Windows.Forms
 
 Module MReport
     Public Sub CreateCSVfile(ByVal dt As DataTable, ByVal strCSVPath As String)
+        Dim SW As System.IO.StreamWriter = Nothing 'variable for write outPut data (csv file)
         Try
             Dim Dc As String = ""
-            Dim SW As System.IO.StreamWriter 'variable for write outPut data (csv file)
             SW = IO.File.CreateText(strCSVPath) 'create file in your path .... don't forget add extension .csv
 
             If System.IO.File.Exists(strCSVPath) = True Then
                 For i As Integer = 0 To dt.Rows.Count - 1
                     For j As Integer = 0 To dt.Columns.Count - 1
+                        ' A value holding a comma, a quote or a line break is quoted, its quotes doubled.
+                        Dim Value As String = dt.Rows(i)(j).ToString()
+                        If Value.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then Value = """" & Value.Replace("""", """""") & """"
                         If Not j = dt.Columns.Count - 1 Then
-                            SW.Write(dt.Rows(i)(j).ToString() + ",")  ' write a line of data
+                            SW.Write(Value + ",")  ' write a line of data
                         Else
-                            SW.Write(dt.Rows(i)(j).ToString() + Environment.NewLine)  ' write a line of data
+                            SW.Write(Value + Environment.NewLine)  ' write a line of data
                         End If
 
                     Next
                 Next
             End If
 
-            SW.Close()
         Catch ex As Exception
+        Finally
+            If SW IsNot Nothing Then SW.Close()
         End Try
 
     End Sub

@@ -58,7 +58,7 @@ Public Class MUpdateLauncher
             Dim lastversion As New Random
             LVersionOLD = wClient.DownloadString(PathVersionLauncherSource & "?" & lastversion.Next.ToString())
 
-            wClient.OpenRead(PathVersionLauncher)
+            wClient.OpenRead(PathVersionLauncher).Close()
             strFileSizeOLD = Convert.ToInt64(wClient.ResponseHeaders("Content-Length"))
         Catch ex As Exception
             strFileSizeOLD = ".."
@@ -67,7 +67,7 @@ Public Class MUpdateLauncher
         Try
             If Not LVersionSource = LVersionOLD Or Not strFileSize = strFileSizeOLD Then
                 For Each clsProcess As Process In Process.GetProcesses
-                    If clsProcess.ProcessName = UpdaterFile Then clsProcess.Kill()
+                    If clsProcess.ProcessName = Path.GetFileNameWithoutExtension(UpdaterFileName) Then clsProcess.Kill()
                 Next
                 Try
                     Dim dsfd As String = File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "/" & UpdaterFile)

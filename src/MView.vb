@@ -308,8 +308,9 @@ Module MView
 
             End If
 
+            ' A TreeView refuses a transparent back colour: it takes the form's, which that shows.
             If TypeOf ctl Is TreeView Then       '' TreeView Clr
-                ctl.BackColor = lbbcolor
+                ctl.BackColor = Frm.BackColor
                 ctl.ForeColor = lbfcolor
 
             End If
@@ -374,7 +375,7 @@ Module MView
             If TypeOf ctl Is Panel Then   ' Panel Clr 
                 For Each subc As Control In ctl.Controls
                     subc.ForeColor = lbfcolor
-                    subc.ForeColor = lbbcolor ' Back surfix need to stop 
+                    subc.BackColor = lbbcolor
 
                     ' A GroupBox found inside a Panel gets only its own colours. Its children are
                     ' not visited.

@@ -185,8 +185,6 @@ Module EndpointsOrder
     ''' <summary>
     ''' Body [{"templateheader": {tempnumber, username, custid, plid, createdname}, "templatedetail":
     ''' [{prodplid, prodtype, prodid, qty}, ...]}]: the slot's x_templateorder rows are replaced.
-    ''' qty is kept in multiples of the price list row's prodmultiplier, as AddProductData takes it
-    ''' back when the template is loaded.
     ''' </summary>
     Function TransOrderTemplate(ByVal request As JArray, ByVal conn As MySqlConnection) As String
         Dim h As JToken = request(0)("templateheader")
@@ -195,10 +193,9 @@ Module EndpointsOrder
             Exec(conn, tx, "delete from x_templateorder where tempnumber = @n and username = @u and custid = @c and plid = @p",
                  "n", Field(h, "tempnumber"), "u", Field(h, "username"), "c", Field(h, "custid"), "p", Field(h, "plid"))
             For Each l In If(d Is Nothing, New List(Of JToken), d.ToList())
-                Dim mult As Decimal = Num(Scalar(conn, tx, "select prodmultiplier from pl_pricelist where id = @i", "i", Field(l, "prodplid")))
                 Exec(conn, tx, "insert into x_templateorder (tempnumber, username, custid, plid, prodplid, prodtype, prodid, qty, createddate, createdname) values (@n, @u, @c, @p, @pp, @t, @pi, @q, now(), @cr)",
                      "n", Field(h, "tempnumber"), "u", Field(h, "username"), "c", Field(h, "custid"), "p", Field(h, "plid"), "pp", Field(l, "prodplid"),
-                     "t", Field(l, "prodtype"), "pi", Field(l, "prodid"), "q", Num(Field(l, "qty")) / If(mult > 0, mult, 1D), "cr", Field(h, "createdname"))
+                     "t", Field(l, "prodtype"), "pi", Field(l, "prodid"), "q", Num(Field(l, "qty")), "cr", Field(h, "createdname"))
             Next
             tx.Commit()
         End Using

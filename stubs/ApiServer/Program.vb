@@ -83,9 +83,7 @@ Module Program
     End Function
 
     Function Dispatch(ByVal name As String, ByVal body As String) As String
-        ' The client writes SQL into the JSON text as it is, so a quote that the SQL escapes as \'
-        ' is kept as such for the database instead of being read as a JSON escape.
-        Dim request As JArray = JArray.Parse(If(body.TrimStart().StartsWith("["), body, "[" & body & "]").Replace("\'", "\\'"))
+        Dim request As JArray = JArray.Parse(If(body.TrimStart().StartsWith("["), body, "[" & body & "]"))
         Using conn As New MySqlConnection(ConnectionString)
             conn.Open()
             Select Case name.ToLowerInvariant()
