@@ -145,6 +145,22 @@ Public Class InvoiceTests
                    Assert.Equal(-1, Screens.FindRow(F.DGV2, "orderidb", Credit(0)))
                    Assert.NotEqual(-1, Screens.FindRow(F.DGV2, "orderidb", Cash(0)))
                End Sub)
+
+        ' An order of a customer no longer active loads with blank delivery and invoice fields.
+        Dim Gone = NewOrder(Cust & "C", "CASH", False)
+        Db.Rows("update ax_customer set status = 'D' where custid = @c", "c", Gone(1))
+        UI.Run(Sub()
+                   Choose(F, Cust, Gone(0))
+                   Assert.Equal({"", "", Cust & "C"}, {F.tbaddrtoname.Text, F.tbaddrtoaddress.Text, F.tbinvoicetoname.Text})
+                   Assert.Equal(1, F.DGV1.Rows.Count)
+               End Sub)
+        ' An order with two status rows is refused, and the order loaded before is not saved for it.
+        Dim Twice = NewOrder(Cust & "D", "CASH", False)
+        Db.Rows("insert into cy_orderstatus (orderid, takeorderstatus) values (@o, 'DONE')", "o", Twice(0))
+        Assert.Equal({"Data Error" & vbCrLf & " Hubungi Office "}, UI.Answer(Sub() Choose(F, Cust, Twice(0))))
+        Dim Boxes As New List(Of String)
+        Assert.Empty(Invoices(Sub() F.BtnAdd.PerformClick(), Boxes))
+        Assert.Equal({"Order Belum Dipilih"}, Boxes)
     End Sub
 
     <Fact>

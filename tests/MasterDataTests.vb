@@ -254,7 +254,7 @@ Public Class MasterDataTests
         Dim U As String = Unique("")
         Dim PL As String = "GROSIR " & U
         Dim PLID As String = Insert("ax_pricelist", "plid", "plname", PL)
-        Dim KopiID As String = Insert("ax_product", "prodid", "prodname", "KOPI 200G " & U, "produnit", "PCS")
+        Dim KopiID As String = Insert("ax_product", "prodid", "prodname", "KOPI\200G " & U, "produnit", "PCS")
         Dim SetID As String = Insert("ax_productset", "prodsetid", "prodsetname", "PAKET KOPI " & U)
         Dim F As FPricelistSetPrice = Office.Open(Of FPricelistSetPrice)("NPriceListSetPrice", "PRICELIST - SET HARGA", 22)
         UI.Run(Sub()
@@ -269,28 +269,39 @@ Public Class MasterDataTests
                                                                                                  F.tbproddefprice.Text = Price
                                                                                                  F.tbproddiscp.Text = "5"
                                                                                                  F.tbmultiplier.Text = Multiplier
+                                                                                                 F.tbtotalbp.Text = ""
                                                                                                  If Unset Then F.BtnUnset.PerformClick() Else F.BtnAdd.PerformClick()
                                                                                              End Sub)
         ' An item without a price yet comes with an empty multiple, which is refused.
-        Assert.Equal({"Cek Data Keliapatan"}, SetPrice("KOPI 200G ", "25000", "", False))
-        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "25000", "2", False))
+        Assert.Equal({"Cek Data Keliapatan"}, SetPrice("KOPI\200G ", "25000", "", False))
+        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI\200G ", "25000", "2", False))
         Assert.Equal({"Data Disimpan"}, SetPrice("PAKET KOPI ", "48000", "2", False))
-        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "26000", "2", False))
+        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI\200G ", "26000", "2", False))
+        UI.Run(Sub() Assert.Equal({"AKTIF", "AKTIF"}, {"KOPI\200G ", "PAKET KOPI "}.Select(Function(x) F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", x & U)).Cells("isactive").Value)))
 
         Dim Row As String = "select concat_ws('|', pltype, prodid, prodname, prodsetid, prodsetname, plname, defprice, defdiscp, prodmultiplier, isactive) from pl_pricelist where plid = @pl and status = '' and pltype = @t"
         Assert.Equal("1", Db.Value("select count(*) from pl_pricelist where plid = @pl and pltype = 'PRODUCT'", "pl", PLID))
-        Assert.Equal("PRODUCT|" & KopiID & "|KOPI 200G " & U & "|0||" & PL & "|26000.00|5.00|2|T", Db.Value(Row, "pl", PLID, "t", "PRODUCT"))
+        Assert.Equal("PRODUCT|" & KopiID & "|KOPI\200G " & U & "|0||" & PL & "|26000.00|5.00|2|T", Db.Value(Row, "pl", PLID, "t", "PRODUCT"))
         Assert.Equal("SET|0||" & SetID & "|PAKET KOPI " & U & "|" & PL & "|48000.00|5.00|2|T", Db.Value(Row, "pl", PLID, "t", "SET"))
-        UI.Run(Sub() Assert.Equal("26,000", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI 200G " & U)).Cells("defprice").Value))
+        UI.Run(Sub() Assert.Equal("26,000", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI\200G " & U)).Cells("defprice").Value))
 
-        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI 200G ", "26000", "2", True))
+        Assert.Equal({"Data Disimpan"}, SetPrice("KOPI\200G ", "26000", "2", True))
         Assert.Equal("F", Db.Value("select isactive from pl_pricelist where plid = @pl and pltype = 'PRODUCT'", "pl", PLID))
         UI.Run(Sub()
-                   Assert.Equal("TIDAK AKTIF", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI 200G " & U)).Cells("isactive").Value)
+                   Assert.Equal("TIDAK AKTIF", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI\200G " & U)).Cells("isactive").Value)
                    F.BtnSearch.PerformClick()
-                   Assert.Equal("TIDAK AKTIF", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI 200G " & U)).Cells("isactive").Value)
+                   Assert.Equal("TIDAK AKTIF", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "KOPI\200G " & U)).Cells("isactive").Value)
                    Assert.Equal("AKTIF", F.DGV1.Rows(Screens.FindRow(F.DGV1, "prodname", "PAKET KOPI " & U)).Cells("isactive").Value)
                End Sub)
+
+        ' An item that a new search has left out is saved; the rows shown stay as they are.
+        Assert.Equal({"Data Disimpan"}, UI.Answer(Sub()
+                                                      Screens.ClickContent(F.DGV1, Screens.FindRow(F.DGV1, "prodname", "KOPI\200G " & U), "ColSel")
+                                                      F.tbsearch.Text = "PAKET KOPI " & U
+                                                      F.BtnSearch.PerformClick()
+                                                      F.BtnAdd.PerformClick()
+                                                  End Sub))
+        UI.Run(Sub() Assert.Equal({"PAKET KOPI " & U, "48,000", "2"}, {"prodname", "defprice", "prodmultiplier"}.Select(Function(c) CStr(F.DGV1.Rows(0).Cells(c).Value))))
     End Sub
 
     ''' <summary>Opens the add screens in one office window: screen key, tab caption.</summary>

@@ -26,6 +26,13 @@ Public Class OfficeWindowTests
                    Assert.IsType(Of FOrderAdd)(Second)
                    Assert.NotSame(First, Second)
 
+                   ' Closing a tab that is not the selected one closes its own screen.
+                   Main.CreatedForm("NOrderEdit", "ORDER - EDIT")
+                   Dim Edit As Form = Screens.FormInPage(Main.PVMain.SelectedPage)
+                   Main.PVMain.Pages.Remove(Main.PVMain.Pages(1))
+                   Assert.True(Second.IsDisposed)
+                   Assert.False(Edit.IsDisposed)
+
                    Main.PVMain.SelectedPage = Main.PVMain.Pages(0)
                    Main.PVMain.Pages.Remove(Main.PVMain.Pages(0))
                    Assert.Equal("INFORMASI", Main.PVMain.Pages(0).Text)

@@ -123,7 +123,9 @@ Public Class ReportTests
 
     <Fact>
     Public Sub TransactionCsvHasFiltersTitlesAndTotalsOncePerInvoice()
-        Dim Type As String = Db.Unique("TC")
+        ' A value with a comma is quoted; the rows' values have their commas made spaces.
+        Dim Type As String = Db.Unique("TC,")
+        Dim Plain As String = Type.Replace(",", " ")
         Dim Names = TwoInvoices(Type)
         Dim F As FReportTrans = Screen(Of FReportTrans)("NReportTransaction", "REPORT TRANSAKSI")
         Dim File As String = IO.Path.Combine(IO.Path.GetTempPath(), Type & ".csv")
@@ -136,19 +138,19 @@ Public Class ReportTests
         IO.File.Delete(File)
         Dim Periode As String = Format(New Date(Now.Year, Now.Month, 1), "dd / MM / yyyy") & "  -  " & Format(Now, "dd / MM / yyyy")
         Assert.Equal("PERIODE," & Periode & New String(","c, 17), Lines(0))
-        Assert.Equal("TIPE," & Type & New String(","c, 17), Lines(1))
+        Assert.Equal("TIPE,""" & Type & """" & New String(","c, 17), Lines(1))
         Assert.StartsWith("KATEGORI,", Lines(2))
         Assert.StartsWith("KEYWORD,", Lines(3))
         Assert.Equal("NO. INV,NEW ORDER,TANGGAL INV,CUSTOMER,TIPE,KATEGORI,PEMBAYARAN,KET. ORDER,KET. INVOICE,SUBTOTAL,ONGKIR,PPN,GRANDTOTAL,PRODUCT,QTY,UNIT,PRICE,DISC(%),SUBTOTAL ITEM", Lines(4))
         Assert.Equal(8, Lines.Length)
         Dim Cells = Lines.Skip(5).Select(Function(x) x.Split(","c)).ToList()
-        Assert.Equal({Type & "-1", Type & "-1", Type & "-2"}, Cells.Select(Function(x) x(0)))
+        Assert.Equal({Plain & "-1", Plain & "-1", Plain & "-2"}, Cells.Select(Function(x) x(0)))
         Assert.Equal({Names(0), Names(0), Names(1)}, Cells.Select(Function(x) x(3)))
         ' subtotal, ongkir, ppn and grandtotal on an invoice's first line only
         Assert.Equal({"1500.00", "10.00", "165.00", "1675.00"}, Cells(0).Skip(9).Take(4))
         Assert.Equal({"", "", "", ""}, Cells(1).Skip(9).Take(4))
         Assert.Equal({"2000.00", "10.00", "220.00", "2230.00"}, Cells(2).Skip(9).Take(4))
-        Assert.Equal({Type & "-1-1", "2.00", "PCS", "250.00", "0.00", "500.00"}, Cells(1).Skip(13))
+        Assert.Equal({Plain & "-1-1", "2.00", "PCS", "250.00", "0.00", "500.00"}, Cells(1).Skip(13))
     End Sub
 
     <Fact>

@@ -14,7 +14,7 @@ Public Class UserManageTests
                                      F.ClearData()
                                      Screens.Type(F.tbnama, Name)
                                      Screens.Type(F.tbpwd, "k1")
-                                     F.tbfirstname.Text = "Kasir"
+                                     F.tbfirstname.Text = "Kasir O'Neil \"
                                      F.cborderadd.Checked = True
                                      F.cbrepcustomer.Checked = True
                                      F.BtnAdd.PerformClick()
@@ -33,6 +33,7 @@ Public Class UserManageTests
         Assert.Equal(1, Row.Rows.Count)
         ' The boxes upper-case what is typed, the login's password box too.
         Assert.Equal(enkripsi.hash("K1"), Row.Rows(0)("userpwd"))
+        Assert.Equal("Kasir O'Neil \", Row.Rows(0)("userfirstname"))
         Assert.Empty(Screens.Login(Name.ToLower(), "k1"))
         Dim Right As String = Row.Rows(0)("userright")
         Assert.Equal(151, Right.Length)
@@ -67,17 +68,19 @@ Public Class UserManageTests
         Assert.Equal({"user SUDAH TERDAFTAR"}, Texts)
         Assert.Equal("1", Db.Value("select count(*) from u_user where username = @n and status = ''", "n", Name))
 
-        UI.Run(Sub()
-                   F.tbsearch.Text = Name
-                   F.btnSearch.PerformClick()
-                   Screens.ClickCell(F.DGV1, 0, "ColSel")
-                   F.cborderadd.Checked = False
-                   F.cbstockin.Checked = True
-                   F.BtnEdit.PerformClick()
-               End Sub)
+        Assert.Empty(UI.Answer(Sub()
+                                   F.tbsearch.Text = Name
+                                   F.btnSearch.PerformClick()
+                                   Screens.ClickCell(F.DGV1, 0, "ColSel")
+                                   F.cborderadd.Checked = False
+                                   F.cbstockin.Checked = True
+                                   F.cbcusttype.Text = "TOKO \"
+                                   F.BtnEdit.PerformClick()
+                               End Sub))
         Dim Right As String = Db.Value("select userright from u_user where username = @n and status = ''", "n", Name)
         Assert.Equal("0", Right(31))
         Assert.Equal("1", Right(62))
         Assert.Equal("1", Right(101))
+        Assert.Equal("TOKO \", Db.Value("select usertype from u_user where username = @n and status = ''", "n", Name))
     End Sub
 End Class
