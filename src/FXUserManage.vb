@@ -33,7 +33,7 @@ Public Class FXUserManage
 
     Sub GetUser(ByVal vkeyword As String)
         Dim dt As New DataTable
-        MConnJSON.JsonSpecial("select * from u_user where  (username like '%" & Replace(vkeyword, "'", "''") & "%')  and (status = '')", dt)
+        MConnJSON.JsonSpecial("select * from u_user where  (username like '%" & Replace(Replace(vkeyword, "\", "\\"), "'", "''") & "%')  and (status = '')", dt)
 
         DGV1.Rows.Clear()
 
@@ -312,7 +312,7 @@ Public Class FXUserManage
 
         Dim vcek As String
 
-        vcek = MConnJSON.JsonSpecialScalar("select count(*) from u_user U where username = '" & Replace(tbnama.Text, "'", "''") & "' and status = ''", False)
+        vcek = MConnJSON.JsonSpecialScalar("select count(*) from u_user U where username = '" & Replace(Replace(tbnama.Text, "\", "\\"), "'", "''") & "' and status = ''", False)
         If Val(vcek) > 0 Then
             MCommon.SMessage("user SUDAH TERDAFTAR")
             Exit Sub
@@ -379,7 +379,7 @@ Public Class FXUserManage
         MVariable.TempCol(3) = "lastmodname = '" & MVariable.VUserName & "'"
 
         ReDim MVariable.TempWHR(1)
-        MVariable.TempWHR(1) = "username = '" & Replace(VdelID, "'", "''") & "'"
+        MVariable.TempWHR(1) = "username = '" & Replace(Replace(VdelID, "\", "\\"), "'", "''") & "'"
 
 
         ReDim ListSQL(1)
@@ -408,12 +408,12 @@ Public Class FXUserManage
         ReDim MVariable.TempCol(4)
 
         MVariable.TempCol(1) = "userright = '" & VTYPE & "'"
-        MVariable.TempCol(2) = "usertype = '" & Replace(cbcusttype.Text, "'", "''") & "'"
+        MVariable.TempCol(2) = "usertype = '" & cbcusttype.Text & "'"
         MVariable.TempCol(3) = "lastmoddate = '" & VNOW & "'"
         MVariable.TempCol(4) = "lastmodname = '" & MVariable.VUserName & "'"
 
         ReDim MVariable.TempWHR(1)
-        MVariable.TempWHR(1) = "username = '" & Replace(EditID, "'", "''") & "'"
+        MVariable.TempWHR(1) = "username = '" & Replace(Replace(EditID, "\", "\\"), "'", "''") & "'"
 
         ReDim ListSQL(1)
         ListSQL(1) = MConnJSON.QUpdtStr("u_user", MVariable.TempCol, MVariable.TempWHR)
@@ -445,7 +445,7 @@ Public Class FXUserManage
         MVariable.TempCol(3) = "lastmodname = '" & MVariable.VUserName & "'"
 
         ReDim MVariable.TempWHR(1)
-        MVariable.TempWHR(1) = "username = '" & Replace(EditID, "'", "''") & "'"
+        MVariable.TempWHR(1) = "username = '" & Replace(Replace(EditID, "\", "\\"), "'", "''") & "'"
 
         ReDim ListSQL(1)
         ListSQL(1) = MConnJSON.QUpdtStr("u_user", MVariable.TempCol, MVariable.TempWHR)
@@ -523,7 +523,7 @@ Public Class FXUserManage
 
             dt = New DataTable
 
-            MConnJSON.JsonSpecial("select * from u_user  where username = '" & Replace(EditID, "'", "''") & "'", dt)
+            MConnJSON.JsonSpecial("select * from u_user  where username = '" & Replace(Replace(EditID, "\", "\\"), "'", "''") & "'", dt)
 
             If dt.Rows.Count = 1 Then
                 lbedit.Visible = True

@@ -61,7 +61,7 @@ Public Class UserManageTests
     <Fact>
     Public Sub DuplicateUserIsRefusedAndRightsCanBeEdited()
         Dim F As FXUserManage = UserScreen()
-        Dim Name As String = Db.Unique("DUP")
+        Dim Name As String = Db.Unique("DUP") & "\"
         Dim Texts As New List(Of String)
         AddUser(F, Name, Texts)
         AddUser(F, Name, Texts)
@@ -69,18 +69,18 @@ Public Class UserManageTests
         Assert.Equal("1", Db.Value("select count(*) from u_user where username = @n and status = ''", "n", Name))
 
         Assert.Empty(UI.Answer(Sub()
-                                   F.tbsearch.Text = Name
+                                   F.tbsearch.Text = Name.TrimEnd("\"c)
                                    F.btnSearch.PerformClick()
                                    Screens.ClickCell(F.DGV1, 0, "ColSel")
                                    F.cborderadd.Checked = False
                                    F.cbstockin.Checked = True
-                                   F.cbcusttype.Text = "TOKO \"
+                                   F.cbcusttype.Text = "TOKO'S \"
                                    F.BtnEdit.PerformClick()
                                End Sub))
         Dim Right As String = Db.Value("select userright from u_user where username = @n and status = ''", "n", Name)
         Assert.Equal("0", Right(31))
         Assert.Equal("1", Right(62))
         Assert.Equal("1", Right(101))
-        Assert.Equal("TOKO \", Db.Value("select usertype from u_user where username = @n and status = ''", "n", Name))
+        Assert.Equal("TOKO'S \", Db.Value("select usertype from u_user where username = @n and status = ''", "n", Name))
     End Sub
 End Class
