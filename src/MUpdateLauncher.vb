@@ -58,7 +58,7 @@ Public Class MUpdateLauncher
             Dim lastversion As New Random
             LVersionOLD = wClient.DownloadString(PathVersionLauncherSource & "?" & lastversion.Next.ToString())
 
-            wClient.OpenRead(PathVersionLauncher).Close()
+            wClient.OpenRead(PathVersionLauncher)
             strFileSizeOLD = Convert.ToInt64(wClient.ResponseHeaders("Content-Length"))
         Catch ex As Exception
             strFileSizeOLD = ".."
