@@ -1,4 +1,8 @@
 Public Class FXUserManage
+    ''' <summary>Doubles backslashes and single quotes for values placed inside single-quoted SQL literals.</summary>
+    Private Function SqlText(ByVal v As String) As String
+        Return Replace(Replace(v, "\", "\\"), "'", "''")
+    End Function
 
     Private EditID As String
 
@@ -33,7 +37,7 @@ Public Class FXUserManage
 
     Sub GetUser(ByVal vkeyword As String)
         Dim dt As New DataTable
-        MConnJSON.JsonSpecial("select * from u_user where  (username like '%" & Replace(Replace(vkeyword, "\", "\\"), "'", "''") & "%')  and (status = '')", dt)
+        MConnJSON.JsonSpecial("select * from u_user where  (username like '%" & SqlText(vkeyword) & "%')  and (status = '')", dt)
 
         DGV1.Rows.Clear()
 
@@ -312,7 +316,7 @@ Public Class FXUserManage
 
         Dim vcek As String
 
-        vcek = MConnJSON.JsonSpecialScalar("select count(*) from u_user U where username = '" & Replace(Replace(tbnama.Text, "\", "\\"), "'", "''") & "' and status = ''", False)
+        vcek = MConnJSON.JsonSpecialScalar("select count(*) from u_user U where username = '" & SqlText(tbnama.Text) & "' and status = ''", False)
         If Val(vcek) > 0 Then
             MCommon.SMessage("user SUDAH TERDAFTAR")
             Exit Sub
@@ -379,7 +383,7 @@ Public Class FXUserManage
         MVariable.TempCol(3) = "lastmodname = '" & MVariable.VUserName & "'"
 
         ReDim MVariable.TempWHR(1)
-        MVariable.TempWHR(1) = "username = '" & Replace(Replace(VdelID, "\", "\\"), "'", "''") & "'"
+        MVariable.TempWHR(1) = "username = '" & SqlText(VdelID) & "'"
 
 
         ReDim ListSQL(1)
@@ -413,7 +417,7 @@ Public Class FXUserManage
         MVariable.TempCol(4) = "lastmodname = '" & MVariable.VUserName & "'"
 
         ReDim MVariable.TempWHR(1)
-        MVariable.TempWHR(1) = "username = '" & Replace(Replace(EditID, "\", "\\"), "'", "''") & "'"
+        MVariable.TempWHR(1) = "username = '" & SqlText(EditID) & "'"
 
         ReDim ListSQL(1)
         ListSQL(1) = MConnJSON.QUpdtStr("u_user", MVariable.TempCol, MVariable.TempWHR)
@@ -445,7 +449,7 @@ Public Class FXUserManage
         MVariable.TempCol(3) = "lastmodname = '" & MVariable.VUserName & "'"
 
         ReDim MVariable.TempWHR(1)
-        MVariable.TempWHR(1) = "username = '" & Replace(Replace(EditID, "\", "\\"), "'", "''") & "'"
+        MVariable.TempWHR(1) = "username = '" & SqlText(EditID) & "'"
 
         ReDim ListSQL(1)
         ListSQL(1) = MConnJSON.QUpdtStr("u_user", MVariable.TempCol, MVariable.TempWHR)
@@ -523,7 +527,7 @@ Public Class FXUserManage
 
             dt = New DataTable
 
-            MConnJSON.JsonSpecial("select * from u_user  where username = '" & Replace(Replace(EditID, "\", "\\"), "'", "''") & "'", dt)
+            MConnJSON.JsonSpecial("select * from u_user  where username = '" & SqlText(EditID) & "'", dt)
 
             If dt.Rows.Count = 1 Then
                 lbedit.Visible = True

@@ -251,7 +251,7 @@ Module MConnJSON
     End Sub
 
     Public Sub JsonSpecial(ByVal QJSON As String, ByRef dtJSON As DataTable)
-        JsonExecute("[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]", "POST", "special", dtJSON)
+        JsonExecute(JsonParamBody(QJSON & ";", {}), "POST", "special", dtJSON)
         DropBlankRow(dtJSON)
     End Sub
     ''' <summary>The API answers "no rows" with one row of blank values; that row is dropped.</summary>
@@ -301,7 +301,7 @@ Module MConnJSON
             RdStatus = ""
             If QJSON <> "" Then
 
-                RdStatus = CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", If(PrmBody <> "", PrmBody, "[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]"))
+                RdStatus = CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", If(PrmBody <> "", PrmBody, JsonParamBody(QJSON & ";", {})))
 
             End If
             RdStatus = RdStatus.ToString.Replace(vbLf, "")

@@ -97,7 +97,7 @@ Module MConnJSONHRD
     End Function
 
     Public Sub JsonSpecial_HRD(ByVal QJSON As String, ByRef dtJSON As DataTable)
-        JsonExecute_HRD("[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]", "POST", "special", dtJSON)
+        JsonExecute_HRD(MConnJSON.JsonParamBody(QJSON & ";", {}), "POST", "special", dtJSON)
         Try
             If dtJSON.Rows.Count = 1 Then '--if result=1 row-->check is the value not null
                 Dim valid As Boolean = False
@@ -126,7 +126,7 @@ Module MConnJSONHRD
 
             Dim ScalarRes As String = ""
             If QJSON <> "" Then
-                ScalarRes = CLiUploadScalar_HRD.UploadString(JSONPATH_HRD & "specialscalar", "POST", "[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]")
+                ScalarRes = CLiUploadScalar_HRD.UploadString(JSONPATH_HRD & "specialscalar", "POST", MConnJSON.JsonParamBody(QJSON & ";", {}))
             End If
             ScalarRes = ScalarRes.ToString.Replace(vbLf, "")
             ScalarRes = ScalarRes.ToString.Replace(vbCr, "")

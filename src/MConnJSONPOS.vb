@@ -70,7 +70,7 @@ Module MConnJSONPOS
     End Function
 
     Public Sub JsonSpecial_POS(ByVal QJSON As String, ByRef dtJSON As DataTable)
-        JsonExecute_POS("[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]", "POST", "special", dtJSON)
+        JsonExecute_POS(MConnJSON.JsonParamBody(QJSON & ";", {}), "POST", "special", dtJSON)
 
         Try
             If dtJSON.Rows.Count = 1 Then
@@ -106,7 +106,7 @@ Module MConnJSONPOS
 
             arr = ""
             If Not QJSON = "" Then
-                arr = CLiUploadScalar_POS.UploadString(JSONPATH_POS & "specialscalar", "POST", "[{""query"":" & JsonConvert.ToString(QJSON & ";") & "}]")
+                arr = CLiUploadScalar_POS.UploadString(JSONPATH_POS & "specialscalar", "POST", MConnJSON.JsonParamBody(QJSON & ";", {}))
             End If
             arr = arr.ToString().Replace(vbLf, "")
             arr = arr.ToString().Replace(vbCr, "")
