@@ -2,9 +2,9 @@ Public Class FConfirmation
 
 
     ''' <summary>
-    ''' Handles BtnNo despite its name; "2" means no.
+    ''' "2" means no.
     ''' </summary>
-    Private Sub RadButton1_Click(sender As Object, e As EventArgs) Handles BtnNo.Click
+    Private Sub BtnNo_Click(sender As Object, e As EventArgs) Handles BtnNo.Click
         MVariable.ResConf = "2"
         Me.Close()
     End Sub

@@ -60,7 +60,7 @@ Public Class FCustomerTypeEdit
     ''' SetDataEdit must run before the form loads, because SavedData(3) picks the starting price
     ''' list. A match fires SelectedIndexChanged, which fills PLData.
     ''' </summary>
-    Private Sub FMasterCustomerTypeEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FCustomerTypeEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Global_GetPriceList(cbpricelist, "T")
         For zx As Integer = 0 To cbpricelist.Items.Count - 1
             Dim VR As DataRowView = cbpricelist.Items(zx)

@@ -260,7 +260,7 @@ Public Class FOrderAdd
     Sub PrintInvoice()
     End Sub
 
-    Private Sub FMasterCompany_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FOrderAdd_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DGVView(DGV1, DGV1, DGV1, DGV1)
 
         PreformatDGVA()
@@ -1264,7 +1264,7 @@ Public Class FOrderAdd
     ''' The S1 to S5 and L1 to L5 buttons pass slot numbers "1" to "5" together with the current
     ''' customer and pricelist ids.
     ''' </summary>
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles BtnSave01.Click
+    Private Sub BtnSave01_Click(sender As Object, e As EventArgs) Handles BtnSave01.Click
         SaveTemplate("1", CustData(1), PLData(1))
     End Sub
 

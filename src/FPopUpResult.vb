@@ -1,7 +1,7 @@
 Public Class FPopUpResult
     Dim Tick As Integer
 
-    Private Sub FConfirmation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FPopUpResult_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Timer1.Start()
     End Sub
 

@@ -31,7 +31,7 @@ Public Class FPriceListMasterEdit
         Close()
     End Sub
 
-    Private Sub FMasterCustomerTypeEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FPriceListMasterEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
 

@@ -288,7 +288,7 @@ Public Class FPricelistSetPrice
         lbprodpl.Text = PLData(2)
 
     End Sub
-    Private Sub FMasterCompany_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FPricelistSetPrice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         MView.DGVView(DGV1, DGV1, DGV1, DGV1)
         PreformatDGVA()
 

@@ -2,7 +2,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 
 Public Class FReportBudgetPromosi
 
-    Private Sub FReportStock_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FReportBudgetPromosi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DTP1B.Value = New Date(Now.Year, Now.Month, 1)
         Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypea, "F")
         Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypeb, "F")

@@ -1,6 +1,6 @@
 Public Class FReportTrans
 
-    Private Sub FMasterCompany_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FReportTrans_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Both start pickers default to the first of the current month. The end pickers keep their
         ' default value.
         DTP1A.Value = New Date(Now.Year, Now.Month, 1)

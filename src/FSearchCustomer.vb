@@ -23,7 +23,7 @@ Public Class FSearchCustomer
         DGV1.RowTemplate.MinimumHeight = 30
     End Sub
 
-    Private Sub FSearchProduct_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
+    Private Sub FSearchCustomer_KeyUp(sender As Object, e As KeyEventArgs) Handles MyBase.KeyUp
         If e.KeyCode = Keys.Escape Then
             Me.Close()
         End If
@@ -41,7 +41,7 @@ Public Class FSearchCustomer
     ''' The type list is filled before CheckCustType sets its text, and the columns must exist
     ''' before any search adds rows.
     ''' </summary>
-    Private Sub FConfirmation_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FSearchCustomer_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Call Global_GetCustomerType(cbsearchcusttype, "F")
         Call PreformatDGVA()
         Call CheckCustType()
@@ -110,7 +110,7 @@ Public Class FSearchCustomer
         End If
     End Sub
 
-    Private Sub Label1_Click(sender As Object, e As EventArgs) Handles lbexit.Click
+    Private Sub lbexit_Click(sender As Object, e As EventArgs) Handles lbexit.Click
         Me.Close()
     End Sub
 

@@ -326,7 +326,7 @@ Public Class FTransactionAdd
     ''' Customer types are loaded before CheckCustType, so the fixed type set there is not replaced
     ''' by the list.
     ''' </summary>
-    Private Sub FMasterCompany_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FTransactionAdd_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DGVView(DGV1, DGV2, DGV1, DGV1)
         PreformatDGVA()
         PreformatDGVB()
@@ -963,7 +963,7 @@ Public Class FTransactionAdd
     ''' <summary>
     ''' Typed characters are discarded, so the customer type can only be picked from the list.
     ''' </summary>
-    Private Sub cbsearchtype_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cbcusttype.KeyPress
+    Private Sub cbcusttype_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cbcusttype.KeyPress
         e.Handled = True
     End Sub
 End Class

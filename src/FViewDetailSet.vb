@@ -114,7 +114,7 @@ Public Class FViewDetailSet
         Me.Close()
     End Sub
 
-    Private Sub FMasterCustomerTypeEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FViewDetailSet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DGVView(DGV2, DGV2, DGV2, DGV2)
     End Sub
 

@@ -200,11 +200,11 @@ SkipCreate:
         End Select
         Return Ex
     End Function
-    Private Sub FXMainOffice_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub FXMainAdmin_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Ends the whole application, including the endless ping loop.
         Application.Exit()
     End Sub
-    Private Sub FXMainOffice_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub FXMainAdmin_Load(sender As Object, e As EventArgs) Handles Me.Load
         Try
             Call CreatedTreeView()
             Call CreatedPageView()

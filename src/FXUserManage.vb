@@ -569,7 +569,7 @@ Public Class FXUserManage
 
     End Sub
 
-    Private Sub RadButton1_Click(sender As Object, e As EventArgs) Handles BtnResetPWD.Click
+    Private Sub BtnResetPWD_Click(sender As Object, e As EventArgs) Handles BtnResetPWD.Click
         If EditID = "0" Or EditID = "" Then
             MCommon.SMessage("User Belum Dipilih")
             Exit Sub
