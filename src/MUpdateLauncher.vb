@@ -42,39 +42,33 @@ Public Class MUpdateLauncher
         Dim LVersionSource As String = ""
         Dim LVersionOLD As String = ""
 
-        Dim strFileSize As String = "0"
+        Dim strFileSizeSource As String = "0"
         Dim strFileSizeOLD As String = "0"
 
 
         Try
-            LVersionSource = File.ReadAllText(VersionLauncherFile)
+            LVersionOLD = File.ReadAllText(VersionLauncherFile)
             Dim fInfoOLD As New FileInfo(LauncherFile)
-            strFileSize = fInfoOLD.Length
+            strFileSizeOLD = fInfoOLD.Length
         Catch ex As Exception
-            strFileSize = "."
+            strFileSizeOLD = "."
         End Try
 
         Try
-            Dim lastversion As New Random
-            LVersionOLD = wClient.DownloadString(PathVersionLauncherSource & "?" & lastversion.Next.ToString())
+            Dim objRandom As New Random
+            LVersionSource = wClient.DownloadString(PathVersionLauncherSource & "?" & objRandom.Next.ToString())
 
             wClient.OpenRead(PathVersionLauncher)
-            strFileSizeOLD = Convert.ToInt64(wClient.ResponseHeaders("Content-Length"))
+            strFileSizeSource = Convert.ToInt64(wClient.ResponseHeaders("Content-Length"))
         Catch ex As Exception
-            strFileSizeOLD = ".."
+            strFileSizeSource = ".."
         End Try
 
         Try
-            If Not LVersionSource = LVersionOLD Or Not strFileSize = strFileSizeOLD Then
+            If Not LVersionSource = LVersionOLD Or Not strFileSizeSource = strFileSizeOLD Then
                 For Each clsProcess As Process In Process.GetProcesses
                     If clsProcess.ProcessName = Path.GetFileNameWithoutExtension(UpdaterFileName) Then clsProcess.Kill()
                 Next
-                Try
-                    Dim dsfd As String = File.ReadAllText(AppDomain.CurrentDomain.BaseDirectory & "/" & UpdaterFile)
-                Catch ex As Exception
-
-                End Try
-
                 Dim objRandom As New Random
                 wClient.DownloadFile(MyURLSource & UpdaterFile & "?" & objRandom.Next.ToString(), AppDomain.CurrentDomain.BaseDirectory & "/" & UpdaterFileName)
 
