@@ -28,7 +28,7 @@ Public Class FXMainAdmin
         Loop
     End Sub
     Private Sub lbserver_TextChanged(sender As Object, e As EventArgs) Handles lbserver.TextChanged
-        If Me.lbserver.Text.ToString.ToLower = "server online" Then
+        If Me.lbserver.Text.ToLower = "server online" Then
         Else
             Exit Sub
         End If
@@ -45,7 +45,7 @@ Public Class FXMainAdmin
     End Sub
     'END
     Private Sub lbkoneksi_TextChanged(sender As Object, e As EventArgs) Handles lbkoneksi.TextChanged
-        If Me.lbkoneksi.Text.ToString.ToLower = "internet online" Then
+        If Me.lbkoneksi.Text.ToLower = "internet online" Then
         Else
             Exit Sub
         End If
@@ -109,9 +109,7 @@ Public Class FXMainAdmin
                 Ada = False
                 For ig As Integer = 0 To Me.PVMain.Pages.Count - 1
                     If Me.PVMain.Pages.Item(ig).Text = PrmTag Then
-                        Dim PVT1 As New RadPageViewPage
-                        PVT1 = Me.PVMain.Pages.Item(ig)
-                        Me.PVMain.SelectedPage = PVT1
+                        Me.PVMain.SelectedPage = Me.PVMain.Pages.Item(ig)
                         Ada = True
                     End If
                 Next
@@ -143,8 +141,7 @@ Public Class FXMainAdmin
             ' through CloseForm.
             Me.PVMain.SelectedPage.Name = PrmForm
             'ubah warna menu tambahan
-            Dim pev As New Telerik.WinControls.UI.RadPageViewStripElement
-            pev = Me.PVMain.ViewElement
+            Dim pev As Telerik.WinControls.UI.RadPageViewStripElement = Me.PVMain.ViewElement
             ' Pages.Add appends, so the last strip item is the tab just created.
             pev.Items(pev.Items.Count - 1).NumberOfColors = 1
             pev.Items(pev.Items.Count - 1).BackColor = Color.LightSkyBlue
@@ -182,23 +179,21 @@ SkipCreate:
             Me.PVMain.SelectedPage = PNext
         Else
             Try
-                Dim Ex As New System.Windows.Forms.Form
                 ' Keys without a Case return a new empty Form, so Close has nothing to affect.
                 ' Errors are ignored so that the tab still closes.
-                Ex = CloseForm(e.Page.Name)
-                Ex.Close()
+                CloseForm(e.Page.Name).Close()
             Catch ex As Exception
 
             End Try
         End If
     End Sub
     Public Function CloseForm(ByVal PrmText As String) As System.Windows.Forms.Form
-        Dim Ex As New Form
+        Dim FX As New Form
         Select Case PrmText
             Case "NUser"
-                Ex = FXUserManage
+                FX = FXUserManage
         End Select
-        Return Ex
+        Return FX
     End Function
     Private Sub FXMainAdmin_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         ' Ends the whole application, including the endless ping loop.

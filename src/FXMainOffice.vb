@@ -29,7 +29,7 @@ Public Class FXMainoffice
     End Sub
 
     Private Sub lbserver_TextChanged(sender As Object, e As EventArgs) Handles lbserver.TextChanged
-        Select Case lbserver.Text.ToString.ToLower
+        Select Case lbserver.Text.ToLower
             Case "server online"
             Case Else
 
@@ -55,7 +55,7 @@ Public Class FXMainoffice
 
     End Sub
     Private Sub lbkoneksi_TextChanged(sender As Object, e As EventArgs) Handles lbkoneksi.TextChanged
-        Select Case lbkoneksi.Text.ToString.ToLower
+        Select Case lbkoneksi.Text.ToLower
             Case "internet online"
             Case Else
 
@@ -100,7 +100,7 @@ Public Class FXMainoffice
         RTV1.TreeViewElement.BorderRightColor = MainColor
         RTV1.TreeViewElement.BorderLeftColor = MainColor
         RTV1.TreeViewElement.BorderBottomColor = MainColor
-        RTV1.TreeViewElement.BorderWidth = CSng(50)
+        RTV1.TreeViewElement.BorderWidth = 50
         RTV1.TreeViewElement.Padding = New Padding(10, 0, 10, 0)
 
         '***** Change space between nodes in radTreeView1 *****
@@ -255,8 +255,6 @@ Public Class FXMainoffice
 
         Dim VCheck As Boolean
         Dim VRight As String = MVariable.VRight
-
-        VCheck = False
 
         VCheck = False
         ' A group header is added only when at least one flag in its range is "1", so a user with
@@ -614,9 +612,7 @@ Public Class FXMainoffice
                 VCheckAvailable = False
                 For Vi = 0 To PVMain.Pages.Count - 1
                     If PVMain.Pages(Vi).Text = PrmTag Then
-                        Dim Newpage As New Telerik.WinControls.UI.RadPageViewPage
-                        Newpage = PVMain.Pages(Vi)
-                        PVMain.SelectedPage = Newpage
+                        PVMain.SelectedPage = PVMain.Pages(Vi)
                         VCheckAvailable = True
                     End If
                 Next
@@ -632,19 +628,19 @@ Public Class FXMainoffice
             myPage.Text = PrmTag
             PVMain.Pages.Add(myPage)
             myPage.Item.ButtonsPanel.CloseButton.Visibility = Telerik.WinControls.ElementVisibility.Visible
-            Dim asd As New Panel
-            asd.BackColor = SubColorLight
-            asd.Dock = DockStyle.Fill
-            myPage.Controls.Add(asd)
+            Dim PBase As New Panel
+            PBase.BackColor = SubColorLight
+            PBase.Dock = DockStyle.Fill
+            myPage.Controls.Add(PBase)
             ' A form must stop being top level before it can be placed inside another control.
             ' WinForms throws ArgumentException when a top-level form is added to a Controls
             ' collection.
             Form.TopLevel = False
-            Form.Parent = asd
+            Form.Parent = PBase
             Form.WindowState = FormWindowState.Normal
             Form.Dock = DockStyle.Fill
             Form.Visible = True
-            asd.Controls.Add(Form)
+            PBase.Controls.Add(Form)
             Form.Show()
             Form.Activate()
             FormView(Form)
@@ -653,8 +649,7 @@ Public Class FXMainoffice
             ' the same keys as CreatedForm for closing a tab to close its form.
             PVMain.SelectedPage.Name = PrmForm
 
-            Dim vwPageViewStripElement As New Telerik.WinControls.UI.RadPageViewStripElement
-            vwPageViewStripElement = PVMain.ViewElement
+            Dim vwPageViewStripElement As Telerik.WinControls.UI.RadPageViewStripElement = PVMain.ViewElement
             ' Pages.Add appended the new page, so its strip item is the last one in Items.
             vwPageViewStripElement.Items(vwPageViewStripElement.Items.Count - 1).NumberOfColors = 1
             vwPageViewStripElement.Items(vwPageViewStripElement.Items.Count - 1).BackColor = Color.LightSkyBlue
@@ -670,8 +665,8 @@ PassCreateForm:
         e.NodeElement.BorderBottomColor = Color.Gray
         e.NodeElement.BorderTopColor = MainColor
 
-        e.NodeElement.BorderBottomWidth = CSng(1)
-        e.NodeElement.BorderTopWidth = CSng(0)
+        e.NodeElement.BorderBottomWidth = 1
+        e.NodeElement.BorderTopWidth = 0
         e.NodeElement.BorderGradientStyle = Telerik.WinControls.GradientStyles.Solid
 
     End Sub
@@ -696,8 +691,7 @@ PassCreateForm:
         PVMain.ViewElement.ContentArea.BorderBoxStyle = Telerik.WinControls.BorderBoxStyle.SingleBorder
 
         PVMain.ViewElement.ContentArea.BorderColor = MainColor
-        Dim vwPageViewStripElement As New Telerik.WinControls.UI.RadPageViewStripElement
-        vwPageViewStripElement = PVMain.ViewElement
+        Dim vwPageViewStripElement As Telerik.WinControls.UI.RadPageViewStripElement = PVMain.ViewElement
         vwPageViewStripElement.Items(0).NumberOfColors = 1
         vwPageViewStripElement.Items(0).BackColor = Color.LightSkyBlue
         vwPageViewStripElement.Items(0).ForeColor = Color.Black
@@ -719,10 +713,7 @@ PassCreateForm:
         Else
             ' Any exception from closing the form is swallowed, so removing the tab goes ahead.
             Try
-                Dim Form As New Form
-                Form = CloseForm(e.Page.Name)
-
-                Form.Close()
+                CloseForm(e.Page.Name).Close()
             Catch ex As Exception
 
             End Try
