@@ -154,16 +154,16 @@ Public Class FOrderAdd
     ''' shown. The totals are still recalculated.
     ''' </summary>
     Sub AddProductData(PLAutoID As String, VProdType As String, VProdId As String, VQTy As String)
-        Dim vcanadd As Boolean = False
+        Dim vexists As Boolean = False
         For i = 0 To DGV1.Rows.Count - 1
             ' And rather than AndAlso, so both cell comparisons always run.
             If DGV1.Rows(i).Cells.Item("prodtype").Value = VProdType _
                 And DGV1.Rows(i).Cells.Item("prodid").Value = VProdId Then
-                vcanadd = True
+                vexists = True
             End If
         Next
 
-        If vcanadd = False Then
+        If vexists = False Then
             Dim dt As New DataTable
 
             ' Only the types PRODUCT and SET are queried. Any other type leaves dt empty, so no

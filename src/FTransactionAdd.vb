@@ -363,9 +363,9 @@ Public Class FTransactionAdd
             ' The flag is refused when this query finds any active new-order transaction for the
             ' customer dated more than 14 days before the server time from GetNow. Transactions
             ' within the last 14 days are not counted by this condition.
-            Dim vAModelCount As String = JsonSpecialScalar("select   count(*) from cy_transaction where (isneworder = 'T') and (custid = '" & SqlText(CustData(1)) & "' ) and date(transdate) <   DATE_SUB('" & SqlText(VNow) & "', INTERVAL 14 DAY) and status = '';", False)
+            Dim vNewOrderCount As String = JsonSpecialScalar("select   count(*) from cy_transaction where (isneworder = 'T') and (custid = '" & SqlText(CustData(1)) & "' ) and date(transdate) <   DATE_SUB('" & SqlText(VNow) & "', INTERVAL 14 DAY) and status = '';", False)
 
-            If vAModelCount = 0 Then
+            If vNewOrderCount = 0 Then
                 vtrxtype = "T"
             Else
                 SMessage("New Order Sudah Pernah Diinput**")
@@ -376,8 +376,8 @@ Public Class FTransactionAdd
         Dim vdefDisc As String = "0"
 
         Dim vcount As Integer = 1
-        Dim QSqlx(vcount) As String
-        Dim EmData(1, 2) As String
+        Dim VJsonString(vcount) As String
+        Dim VParamSet(1, 2) As String
         ' TempCol/TempVal and TempCol2/TempVal2 are used from index 1. Each column name must stay
         ' at the same index as its value.
         ReDim TempCol(14)
@@ -429,15 +429,15 @@ Public Class FTransactionAdd
         TempCol2(11) = "prodbuywith"
         TempCol2(12) = "produnit"
 
-        ' The header must be QSqlx(1). The detail rows that follow form one JSON array under
+        ' The header must be VJsonString(1). The detail rows that follow form one JSON array under
         ' cy_addtransdetail.
-        QSqlx(vcount) = QInstJSON("cy_addtrans", TempCol, TempVal, "", "")
+        VJsonString(vcount) = QInstJSON("cy_addtrans", TempCol, TempVal, "", "")
 
         For i = 0 To DGV1.Rows.Count - 1
 
             vcount = vcount + 1
 
-            ReDim Preserve QSqlx(vcount)
+            ReDim Preserve VJsonString(vcount)
             Dim vProdTransType As String = DGV1.Rows(i).Cells("prodtype").Value
             Dim vProdID As String = DGV1.Rows(i).Cells("prodid").Value
             Dim vProdName As String = DGV1.Rows(i).Cells("prodname").Value
@@ -471,21 +471,21 @@ Public Class FTransactionAdd
             ' closes "]". A single row does both. Changing this breaks the bracket pairing in the
             ' request.
             If DGV1.Rows.Count = 1 Then
-                QSqlx(vcount) = QInstJSON("cy_addtransdetail", TempCol2, TempVal2, "[", "]")
+                VJsonString(vcount) = QInstJSON("cy_addtransdetail", TempCol2, TempVal2, "[", "]")
             ElseIf i = 0 Then
-                QSqlx(vcount) = QInstJSON("cy_addtransdetail", TempCol2, TempVal2, "[", "")
+                VJsonString(vcount) = QInstJSON("cy_addtransdetail", TempCol2, TempVal2, "[", "")
             ElseIf i = DGV1.Rows.Count - 1 Then
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
             Else
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
             End If
 
         Next
 
-        EmData(1, 1) = "POST"
-        EmData(1, 2) = "cy_addtransaction"
+        VParamSet(1, 1) = "POST"
+        VParamSet(1, 2) = "cy_addtransaction"
 
-        QExecuteJSON(QSqlx, EmData, dt, "{", "}")
+        QExecuteJSON(VJsonString, VParamSet, dt, "{", "}")
         ' An empty DValid is the only case treated as success. On any other value, nothing below
         ' runs and the form keeps its data.
         If DValid = "" Then
@@ -561,7 +561,6 @@ Public Class FTransactionAdd
         ' The outlet and transaction code are taken from the first row. Every row comes from the
         ' same transaction.
         Dim vOutID As String = dt.Rows(0)("legacyid")
-        Dim vOutCode As String = dt.Rows(0)("legacycode")
         Dim vOutName As String = dt.Rows(0)("legacyname")
         Dim vTransCode As String = dt.Rows(0)("transcode")
 
@@ -588,8 +587,8 @@ Public Class FTransactionAdd
         Next
 
         Dim vcount As Integer = 1
-        Dim QSqlx(vcount) As String
-        Dim EmData(1, 2) As String
+        Dim VJsonString(vcount) As String
+        Dim VParamSet(1, 2) As String
         ReDim TempCol(5)
         TempCol(1) = "orderid"
         TempCol(2) = "ordercode"
@@ -616,13 +615,13 @@ Public Class FTransactionAdd
         TempCol2(6) = "qty"
         'End Of Dtl Pesanan
 
-        QSqlx(vcount) = QInstJSON("bx_delivorder", TempCol, TempVal, "", "")
+        VJsonString(vcount) = QInstJSON("bx_delivorder", TempCol, TempVal, "", "")
 
         For i = 0 To dt1.Rows.Count - 1
 
             vcount = vcount + 1
 
-            ReDim Preserve QSqlx(vcount)
+            ReDim Preserve VJsonString(vcount)
 
             Dim vProdTransType As String = dt1.Rows(i)("prodtype")
             Dim vProdID As String = dt1.Rows(i)("prodid")
@@ -637,24 +636,24 @@ Public Class FTransactionAdd
             TempVal2(5) = ""
             TempVal2(6) = dt1.Rows(i)("qty")
             ' This uses the same bracket rule as the transaction details: the first element opens
-            ' the bdelivorderdetail array and the last closes it.
+            ' the bx_delivorderdetail array and the last closes it.
             If dt1.Rows.Count = 1 Then
-                QSqlx(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "]")
+                VJsonString(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "]")
             ElseIf i = 0 Then
-                QSqlx(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "")
+                VJsonString(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "")
             ElseIf i = dt1.Rows.Count - 1 Then
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
             Else
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
             End If
 
         Next
 
-        EmData(1, 1) = "POST"
-        EmData(1, 2) = "wh_warrantyadddigitalnew"
+        VParamSet(1, 1) = "POST"
+        VParamSet(1, 2) = "wh_warrantyadddigitalnew"
         ' This is sent through QExecuteJSON_POS rather than QExecuteJSON, and the result is
         ' written to MVariable.dt.
-        QExecuteJSON_POS(QSqlx, EmData, MVariable.dt, "{", "}")
+        QExecuteJSON_POS(VJsonString, VParamSet, MVariable.dt, "{", "}")
         If DValid = "" Then
         End If
 
@@ -669,7 +668,6 @@ Public Class FTransactionAdd
         ' product-only transactions.
         If dt.Rows.Count = 0 Then Exit Sub
         Dim vOutID As String = dt.Rows(0)("legacyid")
-        Dim vOutCode As String = dt.Rows(0)("legacycode")
         Dim vOutName As String = dt.Rows(0)("legacyname")
         Dim vTransCode As String = dt.Rows(0)("transcode")
 
@@ -702,8 +700,8 @@ Public Class FTransactionAdd
         Next
 
         Dim vcount As Integer = 1
-        Dim QSqlx(vcount) As String
-        Dim EmData(1, 2) As String
+        Dim VJsonString(vcount) As String
+        Dim VParamSet(1, 2) As String
         ReDim TempCol(5)
         TempCol(1) = "orderid"
         TempCol(2) = "ordercode"
@@ -731,13 +729,13 @@ Public Class FTransactionAdd
         TempCol2(6) = "qty"
         'End Of Dtl Pesanan
 
-        QSqlx(vcount) = QInstJSON("bx_delivorder", TempCol, TempVal, "", "")
+        VJsonString(vcount) = QInstJSON("bx_delivorder", TempCol, TempVal, "", "")
 
         For i = 0 To dt1.Rows.Count - 1
 
             vcount = vcount + 1
 
-            ReDim Preserve QSqlx(vcount)
+            ReDim Preserve VJsonString(vcount)
 
             Dim vProdTransType As String = dt1.Rows(i)("prodtype")
             Dim vProdID As String = dt1.Rows(i)("prodid")
@@ -752,20 +750,20 @@ Public Class FTransactionAdd
             TempVal2(5) = vProdName
             TempVal2(6) = dt1.Rows(i)("qty")
             If dt1.Rows.Count = 1 Then
-                QSqlx(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "]")
+                VJsonString(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "]")
             ElseIf i = 0 Then
-                QSqlx(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "")
+                VJsonString(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "")
             ElseIf i = dt1.Rows.Count - 1 Then
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
             Else
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
             End If
 
         Next
 
-        EmData(1, 1) = "POST"
-        EmData(1, 2) = "wh_warrantyadddigitalPaketnew"
-        QExecuteJSON_POS(QSqlx, EmData, MVariable.dt, "{", "}")
+        VParamSet(1, 1) = "POST"
+        VParamSet(1, 2) = "wh_warrantyadddigitalPaketnew"
+        QExecuteJSON_POS(VJsonString, VParamSet, MVariable.dt, "{", "}")
         If DValid = "" Then
         End If
     End Sub
@@ -775,7 +773,6 @@ Public Class FTransactionAdd
         JsonSpecial("select a.transcode, a.legacyid, a.legacycode, a.legacyname,b.prodtranstype as `prodtype`, a.transid, b.prodid, b.prodname, b.prodsetid, b.prodsetname, b.qtytrans as `qty` from cy_transaction a, cy_transactiondetail b where (a.transid = b.transid) and (a.transid = '" & SqlText(VTransID) & "') and (a.status = '') and (b.status = '')", dt)
 
         Dim VOutID As String = dt.Rows(0)("legacyid")
-        Dim Voutcode As String = dt.Rows(0)("legacycode")
         Dim VOutName As String = dt.Rows(0)("legacyname")
         Dim VTransCode As String = dt.Rows(0)("transcode")
 
@@ -819,8 +816,8 @@ Public Class FTransactionAdd
         Next
 
         Dim vcount As Integer = 1
-        Dim QSqlx(vcount) As String
-        Dim EmData(1, 2) As String
+        Dim VJsonString(vcount) As String
+        Dim VParamSet(1, 2) As String
         ReDim TempCol(5)
         TempCol(1) = "orderid"
         TempCol(2) = "ordercode"
@@ -848,13 +845,13 @@ Public Class FTransactionAdd
         TempCol2(6) = "qty"
         'End Of Dtl Pesanan
 
-        QSqlx(vcount) = QInstJSON("bx_delivorder", TempCol, TempVal, "", "")
+        VJsonString(vcount) = QInstJSON("bx_delivorder", TempCol, TempVal, "", "")
 
         For i = 0 To dt1.Rows.Count - 1
 
             vcount = vcount + 1
 
-            ReDim Preserve QSqlx(vcount)
+            ReDim Preserve VJsonString(vcount)
 
             Dim vProdTransType As String = dt1.Rows(i)("prodtype")
             Dim vProdID As String = dt1.Rows(i)("prodid")
@@ -867,19 +864,19 @@ Public Class FTransactionAdd
             TempVal2(5) = ""
             TempVal2(6) = dt1.Rows(i)("qty")
             If dt1.Rows.Count = 1 Then
-                QSqlx(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "]")
+                VJsonString(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "]")
             ElseIf i = 0 Then
-                QSqlx(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "")
+                VJsonString(vcount) = QInstJSON("bx_delivorderdetail", TempCol2, TempVal2, "[", "")
             ElseIf i = dt1.Rows.Count - 1 Then
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "]")
             Else
-                QSqlx(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
+                VJsonString(vcount) = QInstJSON("", TempCol2, TempVal2, "", "")
             End If
 
         Next
-        EmData(1, 1) = "POST"
-        EmData(1, 2) = "wh_warrantyadddigitalnew"
-        QExecuteJSON_POS(QSqlx, EmData, MVariable.dt, "{", "}")
+        VParamSet(1, 1) = "POST"
+        VParamSet(1, 2) = "wh_warrantyadddigitalnew"
+        QExecuteJSON_POS(VJsonString, VParamSet, MVariable.dt, "{", "}")
         If DValid = "" Then
         End If
     End Sub
