@@ -62,10 +62,10 @@ Public Class FCustomerTypeEdit
     ''' </summary>
     Private Sub FCustomerTypeEdit_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Global_GetPriceList(cbpricelist, "T")
-        For zx As Integer = 0 To cbpricelist.Items.Count - 1
-            Dim VR As DataRowView = cbpricelist.Items(zx)
+        For i As Integer = 0 To cbpricelist.Items.Count - 1
+            Dim VR As DataRowView = cbpricelist.Items(i)
             If VR.Row.Item("plname").ToString = SavedData(3) Then
-                cbpricelist.SelectedIndex = zx
+                cbpricelist.SelectedIndex = i
             End If
         Next
     End Sub
@@ -87,11 +87,10 @@ Public Class FCustomerTypeEdit
         ' text.
         TempVal(1) = SavedData(1) : TempVal(2) = PLData(1) : TempVal(3) = PLData(2) : TempVal(4) = cbpaymenttype.Text : TempVal(5) = FNout(tbplafon.Text, 0) : TempVal(6) = VUserName
 
-        Dim oIsi(1) As String, oQ(1, 2) As String
-        oIsi(1) = QInstJSON("", TempCol, TempVal, "", "") : oQ(1, 1) = "POST" : oQ(1, 2) = "ax_editcustomertype"
+        Dim VJsonString(1) As String, VParamSet(1, 2) As String
+        VJsonString(1) = QInstJSON("", TempCol, TempVal, "", "") : VParamSet(1, 1) = "POST" : VParamSet(1, 2) = "ax_editcustomertype"
 
-        oIsi(1) = QInstJSON("", TempCol, TempVal, "", "")
-        QExecuteJSON(oIsi, oQ, dtResultJson, "", "")
+        QExecuteJSON(VJsonString, VParamSet, dtResultJson, "", "")
 
         If DValid = "" Then
             Close()

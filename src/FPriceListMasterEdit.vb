@@ -50,13 +50,12 @@ Public Class FPriceListMasterEdit
         TempVal(1) = SavedData(1)
         TempVal(2) = canedit
         TempVal(3) = VUserName
-        Dim QQuery(1) As String
-        Dim QParam(1, 2) As String
-        QQuery(1) = CStr(QInstJSON("", TempCol, TempVal, "", ""))
-        QParam(1, 1) = "POST"
-        QParam(1, 2) = "ax_editpricelist"
-        QQuery(1) = CStr(QInstJSON("", TempCol, TempVal, "", ""))
-        QExecuteJSON(QQuery, QParam, dtResultJson, "", "")
+        Dim VJsonString(1) As String
+        Dim VParamSet(1, 2) As String
+        VJsonString(1) = QInstJSON("", TempCol, TempVal, "", "")
+        VParamSet(1, 1) = "POST"
+        VParamSet(1, 2) = "ax_editpricelist"
+        QExecuteJSON(VJsonString, VParamSet, dtResultJson, "", "")
         If DValid = "" Then Close()
     End Sub
 

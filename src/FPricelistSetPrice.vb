@@ -81,7 +81,7 @@ Public Class FPricelistSetPrice
         End If
     End Sub
 
-    Private Function EscSql(ByVal VValue As String) As String
+    Private Function SqlText(ByVal VValue As String) As String
         Return Replace(Replace(VValue, "\", "\\"), "'", "''")
     End Function
 
@@ -93,8 +93,8 @@ Public Class FPricelistSetPrice
                     " a.prodid, a.prodname, ifnull(b.id,'') as `id`, ifnull(b.plid,'') as `plid`, ifnull(b.plname,'') as `plname`, ifnull(b.defprice,'0') as `defprice`, ifnull(b.defdiscp,'0') as `defdiscp`," &
                     "ifnull(b.defdiscn,'0') as `defdiscn`, ifnull(if(b.isactive = 'F','TIDAK AKTIF',if(b.isactive = 'T','AKTIF','')),'BELUM AKTIF') as `isactive` , " &
                     " ifnull(b.percentagebp,'0')  as `percentagebp`, prodmultiplier " &
-                    " from ax_product a left join pl_pricelist b on (a.prodid = b.prodid) and (a.status = '') and (b.status = '') and (b.plid = '" & EscSql(VPLid) & "') where " &
-                    " (a.prodname like '%" & EscSql(VKeyword) & "%') and (a.status = '') "
+                    " from ax_product a left join pl_pricelist b on (a.prodid = b.prodid) and (a.status = '') and (b.status = '') and (b.plid = '" & SqlText(VPLid) & "') where " &
+                    " (a.prodname like '%" & SqlText(VKeyword) & "%') and (a.status = '') "
 
             QCri = QCri & " UNION "
 
@@ -102,8 +102,8 @@ Public Class FPricelistSetPrice
                 " a.prodsetid as `prodid`, a.prodsetname as `prodname`, ifnull(b.id,'') as `id`, ifnull(b.plid,'') as `plid`, ifnull(b.plname,'') as `plname`, ifnull(b.defprice,'0') as `defprice`, ifnull(b.defdiscp,'0') as `defdiscp`," &
                 "ifnull(b.defdiscn,'0') as `defdiscn`, ifnull(if(b.isactive = 'F','TIDAK AKTIF',if(b.isactive = 'T','AKTIF','')),'BELUM AKTIF') as `isactive`, " &
                 "ifnull(b.percentagebp,'0')  as `percentagebp`,prodmultiplier " &
-                "from ax_productset a left join pl_pricelist b on (a.prodsetid = b.prodsetid) and (a.status = '') and (b.status = '') and (b.plid = '" & EscSql(VPLid) & "') where " &
-                " (a.prodsetname like '%" & EscSql(VKeyword) & "%') and (a.status = '') "
+                "from ax_productset a left join pl_pricelist b on (a.prodsetid = b.prodsetid) and (a.status = '') and (b.status = '') and (b.plid = '" & SqlText(VPLid) & "') where " &
+                " (a.prodsetname like '%" & SqlText(VKeyword) & "%') and (a.status = '') "
 
             MConnJSON.JsonSpecial(QCri, Dt)
             DGV1.Rows.Clear()
@@ -150,15 +150,15 @@ Public Class FPricelistSetPrice
             QCri = "select 'SET' as `pltype`, " &
             " a.prodsetid as `prodid`, a.prodsetname as `prodname`, ifnull(a.id,'') as `id`, ifnull(a.plid,'') as `plid`, ifnull(a.plname,'') as `plname`, ifnull(a.defprice,'0') as `defprice`, ifnull(a.defdiscp,'0') as `defdiscp`, " &
             "ifnull(a.defdiscn,'0') as `defdiscn`, if(a.isactive = 'F','TIDAK AKTIF',if(a.isactive = 'T','AKTIF','')) as `isactive`, " &
-            "a.percentagebp, a.prodmultiplier from pl_pricelist a where  (a.plid = '" & EscSql(VPLID) & "') " &
-            " and (a.pltype = 'SET') and (a.prodsetid = '" & EscSql(VProdid) & "' ) and (a.status = '') "
+            "a.percentagebp, a.prodmultiplier from pl_pricelist a where  (a.plid = '" & SqlText(VPLID) & "') " &
+            " and (a.pltype = 'SET') and (a.prodsetid = '" & SqlText(VProdid) & "' ) and (a.status = '') "
 
         ElseIf VPlType = "PRODUCT" Then
             QCri = "select 'PRODUCT' as `pltype`, " &
             " a.prodid as `prodid`, a.prodname as `prodname`, ifnull(a.id,'') as `id`, ifnull(a.plid,'') as `plid`, ifnull(a.plname,'') as `plname`, ifnull(a.defprice,'0') as `defprice`, ifnull(a.defdiscp,'0') as `defdiscp`, " &
             "ifnull(a.defdiscn,'0') as `defdiscn`, if(a.isactive = 'F','TIDAK AKTIF',if(a.isactive = 'T','AKTIF','')) as `isactive`, " &
-            "a.percentagebp, a.prodmultiplier from pl_pricelist a where  (a.plid = '" & EscSql(VPLID) & "') " &
-            " and (a.pltype = 'PRODUCT') and (a.prodid = '" & EscSql(VProdid) & "' ) and (a.status = '') "
+            "a.percentagebp, a.prodmultiplier from pl_pricelist a where  (a.plid = '" & SqlText(VPLID) & "') " &
+            " and (a.pltype = 'PRODUCT') and (a.prodid = '" & SqlText(VProdid) & "' ) and (a.status = '') "
         End If
         MConnJSON.JsonSpecial(QCri, Dt)
         ' The item may have left the grid with a new search: no row of the grid is changed then.
@@ -222,17 +222,17 @@ Public Class FPricelistSetPrice
         TempVal(13) = VTotalBP
         TempVal(14) = VProdMultiplier
 
-        Dim Qinput(1) As String
-        Dim QCri(1, 2) As String
+        Dim VJsonString(1) As String
+        Dim VParamSet(1, 2) As String
 
 
-        Qinput(1) = MConnJSON.QInstJSON("", TempCol, TempVal, "", "")
+        VJsonString(1) = MConnJSON.QInstJSON("", TempCol, TempVal, "", "")
 
 
-        QCri(1, 1) = "POST"
-        QCri(1, 2) = "pl_priceproduct"
+        VParamSet(1, 1) = "POST"
+        VParamSet(1, 2) = "pl_priceproduct"
 
-        MConnJSON.QExecuteJSON(Qinput, QCri, MVariable.dtResultJson, "", "")
+        MConnJSON.QExecuteJSON(VJsonString, VParamSet, MVariable.dtResultJson, "", "")
 
         If DValid = "" Then
             ShowPopUpResult(Color.Green, "Data Disimpan")

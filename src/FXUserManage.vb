@@ -312,7 +312,7 @@ Public Class FXUserManage
         Dim ListSQL() As String
 
         Dim VNOW As String
-        Dim VTYPE As String
+        Dim VUserRight As String
 
         Dim vcek As String
 
@@ -323,7 +323,7 @@ Public Class FXUserManage
         End If
 
         VNOW = MCommon.GetNow()
-        VTYPE = UserRightALL()
+        VUserRight = UserRightALL()
 
         ReDim MVariable.TempCol(10)
         ReDim MVariable.TempVal(10)
@@ -342,7 +342,7 @@ Public Class FXUserManage
         MVariable.TempVal(1) = MCommon.MQ(tbnama.Text)
         MVariable.TempVal(2) = enkripsi.hash(MCommon.MQ(tbpwd.Text))
         MVariable.TempVal(3) = MCommon.MQ(tbfirstname.Text)
-        MVariable.TempVal(4) = VTYPE
+        MVariable.TempVal(4) = VUserRight
         MVariable.TempVal(5) = cbcusttype.Text
         MVariable.TempVal(6) = ""
         MVariable.TempVal(7) = VNOW
@@ -367,13 +367,10 @@ Public Class FXUserManage
     Sub SaveJSONDel(ByVal VdelID As String)
         Dim ListSQL() As String
 
-        Dim Vticks As String
-
         Dim VNOW As String
 
 
         VNOW = MCommon.GetNow()
-        Vticks = Format(CDate(VNOW), "yyyyMMddHHmmss")
 
 
         ReDim MVariable.TempCol(3)
@@ -403,15 +400,15 @@ Public Class FXUserManage
 
     Sub SaveJSONEdit(ByVal VEditID As String)
         Dim ListSQL() As String
-        Dim VTYPE As String
+        Dim VUserRight As String
         Dim VNOW As String
 
-        VTYPE = UserRightALL()
+        VUserRight = UserRightALL()
         VNOW = MCommon.GetNow()
 
         ReDim MVariable.TempCol(4)
 
-        MVariable.TempCol(1) = "userright = '" & VTYPE & "'"
+        MVariable.TempCol(1) = "userright = '" & VUserRight & "'"
         MVariable.TempCol(2) = "usertype = '" & cbcusttype.Text & "'"
         MVariable.TempCol(3) = "lastmoddate = '" & VNOW & "'"
         MVariable.TempCol(4) = "lastmodname = '" & MVariable.VUserName & "'"
