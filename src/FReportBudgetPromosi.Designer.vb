@@ -27,13 +27,13 @@ Partial Class FReportBudgetPromosi
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.BtnProsesC = New System.Windows.Forms.Button()
-        Me.cbsearchcusttypec = New System.Windows.Forms.ComboBox()
+        Me.cbprodcatc = New System.Windows.Forms.ComboBox()
         Me.tbsearchc = New System.Windows.Forms.TextBox()
         Me.Label11 = New System.Windows.Forms.Label()
         Me.Label12 = New System.Windows.Forms.Label()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.cbsearchcusttypeb = New System.Windows.Forms.ComboBox()
+        Me.cbprodcatb = New System.Windows.Forms.ComboBox()
         Me.BtnProsesB = New System.Windows.Forms.Button()
         Me.DTP1B = New System.Windows.Forms.DateTimePicker()
         Me.tbsearchb = New System.Windows.Forms.TextBox()
@@ -45,7 +45,7 @@ Partial Class FReportBudgetPromosi
         Me.DTP1A = New System.Windows.Forms.DateTimePicker()
         Me.DTP2A = New System.Windows.Forms.DateTimePicker()
         Me.Label7 = New System.Windows.Forms.Label()
-        Me.cbsearchcusttypea = New System.Windows.Forms.ComboBox()
+        Me.cbprodcata = New System.Windows.Forms.ComboBox()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.tbsearcha = New System.Windows.Forms.TextBox()
         Me.Label6 = New System.Windows.Forms.Label()
@@ -103,7 +103,7 @@ Partial Class FReportBudgetPromosi
         'GroupBox1
         '
         Me.GroupBox1.Controls.Add(Me.BtnProsesC)
-        Me.GroupBox1.Controls.Add(Me.cbsearchcusttypec)
+        Me.GroupBox1.Controls.Add(Me.cbprodcatc)
         Me.GroupBox1.Controls.Add(Me.tbsearchc)
         Me.GroupBox1.Controls.Add(Me.Label11)
         Me.GroupBox1.Controls.Add(Me.Label12)
@@ -124,14 +124,14 @@ Partial Class FReportBudgetPromosi
         Me.BtnProsesC.Text = "Proses"
         Me.BtnProsesC.UseVisualStyleBackColor = True
         '
-        'cbsearchcusttypec
+        'cbprodcatc
         '
-        Me.cbsearchcusttypec.Font = New System.Drawing.Font("Segoe UI", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbsearchcusttypec.FormattingEnabled = True
-        Me.cbsearchcusttypec.Location = New System.Drawing.Point(6, 44)
-        Me.cbsearchcusttypec.Name = "cbsearchcusttypec"
-        Me.cbsearchcusttypec.Size = New System.Drawing.Size(170, 25)
-        Me.cbsearchcusttypec.TabIndex = 1
+        Me.cbprodcatc.Font = New System.Drawing.Font("Segoe UI", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cbprodcatc.FormattingEnabled = True
+        Me.cbprodcatc.Location = New System.Drawing.Point(6, 44)
+        Me.cbprodcatc.Name = "cbprodcatc"
+        Me.cbprodcatc.Size = New System.Drawing.Size(170, 25)
+        Me.cbprodcatc.TabIndex = 1
         '
         'tbsearchc
         '
@@ -164,7 +164,7 @@ Partial Class FReportBudgetPromosi
         'GroupBox2
         '
         Me.GroupBox2.Controls.Add(Me.Label2)
-        Me.GroupBox2.Controls.Add(Me.cbsearchcusttypeb)
+        Me.GroupBox2.Controls.Add(Me.cbprodcatb)
         Me.GroupBox2.Controls.Add(Me.BtnProsesB)
         Me.GroupBox2.Controls.Add(Me.DTP1B)
         Me.GroupBox2.Controls.Add(Me.tbsearchb)
@@ -188,14 +188,14 @@ Partial Class FReportBudgetPromosi
         Me.Label2.TabIndex = 6
         Me.Label2.Text = "Keyword"
         '
-        'cbsearchcusttypeb
+        'cbprodcatb
         '
-        Me.cbsearchcusttypeb.Font = New System.Drawing.Font("Segoe UI", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbsearchcusttypeb.FormattingEnabled = True
-        Me.cbsearchcusttypeb.Location = New System.Drawing.Point(10, 118)
-        Me.cbsearchcusttypeb.Name = "cbsearchcusttypeb"
-        Me.cbsearchcusttypeb.Size = New System.Drawing.Size(170, 25)
-        Me.cbsearchcusttypeb.TabIndex = 5
+        Me.cbprodcatb.Font = New System.Drawing.Font("Segoe UI", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cbprodcatb.FormattingEnabled = True
+        Me.cbprodcatb.Location = New System.Drawing.Point(10, 118)
+        Me.cbprodcatb.Name = "cbprodcatb"
+        Me.cbprodcatb.Size = New System.Drawing.Size(170, 25)
+        Me.cbprodcatb.TabIndex = 5
         '
         'BtnProsesB
         '
@@ -270,7 +270,7 @@ Partial Class FReportBudgetPromosi
         Me.GroupBox3.Controls.Add(Me.DTP2A)
         Me.GroupBox3.Controls.Add(Me.BtnProsesA)
         Me.GroupBox3.Controls.Add(Me.Label7)
-        Me.GroupBox3.Controls.Add(Me.cbsearchcusttypea)
+        Me.GroupBox3.Controls.Add(Me.cbprodcata)
         Me.GroupBox3.Controls.Add(Me.Label8)
         Me.GroupBox3.Controls.Add(Me.tbsearcha)
         Me.GroupBox3.Controls.Add(Me.Label6)
@@ -311,14 +311,14 @@ Partial Class FReportBudgetPromosi
         Me.Label7.TabIndex = 9
         Me.Label7.Text = "Start"
         '
-        'cbsearchcusttypea
+        'cbprodcata
         '
-        Me.cbsearchcusttypea.Font = New System.Drawing.Font("Segoe UI", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cbsearchcusttypea.FormattingEnabled = True
-        Me.cbsearchcusttypea.Location = New System.Drawing.Point(10, 115)
-        Me.cbsearchcusttypea.Name = "cbsearchcusttypea"
-        Me.cbsearchcusttypea.Size = New System.Drawing.Size(170, 25)
-        Me.cbsearchcusttypea.TabIndex = 1
+        Me.cbprodcata.Font = New System.Drawing.Font("Segoe UI", 7.8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cbprodcata.FormattingEnabled = True
+        Me.cbprodcata.Location = New System.Drawing.Point(10, 115)
+        Me.cbprodcata.Name = "cbprodcata"
+        Me.cbprodcata.Size = New System.Drawing.Size(170, 25)
+        Me.cbprodcata.TabIndex = 1
         '
         'Label8
         '
@@ -392,8 +392,8 @@ Partial Class FReportBudgetPromosi
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents Label6 As System.Windows.Forms.Label
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
-    Friend WithEvents cbsearchcusttypea As System.Windows.Forms.ComboBox
-    Friend WithEvents cbsearchcusttypeb As System.Windows.Forms.ComboBox
+    Friend WithEvents cbprodcata As System.Windows.Forms.ComboBox
+    Friend WithEvents cbprodcatb As System.Windows.Forms.ComboBox
     Friend WithEvents tbsearchb As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
@@ -405,7 +405,7 @@ Partial Class FReportBudgetPromosi
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents BtnProsesC As System.Windows.Forms.Button
-    Friend WithEvents cbsearchcusttypec As System.Windows.Forms.ComboBox
+    Friend WithEvents cbprodcatc As System.Windows.Forms.ComboBox
     Friend WithEvents tbsearchc As System.Windows.Forms.TextBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label

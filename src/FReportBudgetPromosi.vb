@@ -4,9 +4,9 @@ Public Class FReportBudgetPromosi
 
     Private Sub FReportBudgetPromosi_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         DTP1B.Value = New Date(Now.Year, Now.Month, 1)
-        Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypea, "F")
-        Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypeb, "F")
-        Call MFunctionControl.Global_GetProdCategory(Me.cbsearchcusttypec, "F")
+        Call MFunctionControl.Global_GetProdCategory(Me.cbprodcata, "F")
+        Call MFunctionControl.Global_GetProdCategory(Me.cbprodcatb, "F")
+        Call MFunctionControl.Global_GetProdCategory(Me.cbprodcatc, "F")
     End Sub
 
     Private Shared Function SqlText(value As String) As String
@@ -22,7 +22,7 @@ Public Class FReportBudgetPromosi
         ' the first day from midnight.
         Dim date_to As String = Format(DTP2A.Value, "yyyy-MM-dd 23:59:59")
         Dim titleDate As String = Format(DTP1A.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2A.Value, "dd / MM / yyyy")
-        Dim Kategori As String = cbsearchcusttypea.Text
+        Dim Kategori As String = cbprodcata.Text
         Dim Keyword As String = tbsearcha.Text
 
         Dim DS As New DataTable
@@ -46,7 +46,7 @@ Public Class FReportBudgetPromosi
         Dim date_from As String = Format(DTP1B.Value, "yyyy-MM-dd 00:00:00")
         Dim date_to As String = Format(DTP2B.Value, "yyyy-MM-dd 23:59:59")
         Dim titleDate As String = Format(DTP1B.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2B.Value, "dd / MM / yyyy")
-        Dim Kategori As String = cbsearchcusttypeb.Text
+        Dim Kategori As String = cbprodcatb.Text
         Dim Keyword As String = tbsearchb.Text
 
         Dim DS As New DataTable
@@ -67,17 +67,17 @@ Public Class FReportBudgetPromosi
 
     End Sub
 
-    Private Sub cbsearchcusttypec_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cbsearchcusttypec.KeyPress
+    Private Sub cbprodcatc_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cbprodcatc.KeyPress
         ' Typed characters are discarded, so this category can only be picked from the list.
         e.Handled = True
     End Sub
 
-    Private Sub cbsearchcusttypec_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbsearchcusttypec.SelectedIndexChanged
+    Private Sub cbprodcatc_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbprodcatc.SelectedIndexChanged
 
     End Sub
 
     Private Sub BtnProsesC_Click(sender As Object, e As EventArgs) Handles BtnProsesC.Click
-        Dim Kategori As String = cbsearchcusttypec.Text
+        Dim Kategori As String = cbprodcatc.Text
         Dim Keyword As String = tbsearchc.Text
 
         Dim DS As New DataTable

@@ -15,14 +15,14 @@ Public Class FReportCustomer
         '====================================
         '--- Data Query
         Dim query As String
-        Dim dataArray As New DataTable
+        Dim dt As New DataTable
         ' Each value has backslashes and single quotes doubled so that it stays inside its quoted
         ' literal in the call text.
         query = "call report_customer ('" & type.Replace("\", "\\").Replace("'", "''") & "','" & keyword.Replace("\", "\\").Replace("'", "''") & "')"
-        MConnJSON.JsonSpecial(query, dataArray)
+        MConnJSON.JsonSpecial(query, dt)
         '--- Report Crystal
         Dim repoC As New CRRepCustomer
-        repoC.SetDataSource(dataArray)
+        repoC.SetDataSource(dt)
         repoC.SetParameterValue("RepTitle", "Laporan Customer")
         ' The parameters get the unescaped text, so the printed heading shows exactly what the
         ' user picked and typed.

@@ -8,11 +8,11 @@ Public Class FReportPerformance
     End Sub
 
     Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
-        Dim dataArray As New DataTable
-        MConnJSON.JsonSpecialPrm("call report_performance (@custtype, @datefrom, @dateto)", dataArray, "custtype", cbcusttypea.Text,
+        Dim dt As New DataTable
+        MConnJSON.JsonSpecialPrm("call report_performance (@custtype, @datefrom, @dateto)", dt, "custtype", cbcusttypea.Text,
             "datefrom", Format(DTP1A.Value, "yyyy-MM-dd 00:00:00"), "dateto", Format(DTP2A.Value, "yyyy-MM-dd 23:59:59"))
         Dim repoC As New CRRepPerformance
-        repoC.SetDataSource(dataArray)
+        repoC.SetDataSource(dt)
         repoC.SetParameterValue("RepTitle", "Laporan Performance")
         repoC.SetParameterValue("Periode", Format(DTP1A.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2A.Value, "dd / MM / yyyy"))
         repoC.SetParameterValue("CustType", cbcusttypea.Text)

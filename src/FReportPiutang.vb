@@ -7,10 +7,10 @@ Public Class FReportPiutang
     End Sub
 
     Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
-        Dim dataArray As New DataTable
-        MConnJSON.JsonSpecialPrm("call report_piutang (@custtype, @keyword)", dataArray, "custtype", cbcusttypea.Text, "keyword", tbsearcha.Text)
+        Dim dt As New DataTable
+        MConnJSON.JsonSpecialPrm("call report_piutang (@custtype, @keyword)", dt, "custtype", cbcusttypea.Text, "keyword", tbsearcha.Text)
         Dim repoC As New CRRepPiutang
-        repoC.SetDataSource(dataArray)
+        repoC.SetDataSource(dt)
         repoC.SetParameterValue("RepTitle", "Laporan Piutang")
         repoC.SetParameterValue("CustType", cbcusttypea.Text)
         repoC.SetParameterValue("Keyword", tbsearcha.Text)

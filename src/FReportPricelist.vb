@@ -6,10 +6,10 @@ Public Class FReportPricelist
     End Sub
 
     Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
-        Dim dataArray As New DataTable
-        MConnJSON.JsonSpecialPrm("call report_pricelist (@plname, @keyword)", dataArray, "plname", cbpricelista.Text, "keyword", tbsearcha.Text)
+        Dim dt As New DataTable
+        MConnJSON.JsonSpecialPrm("call report_pricelist (@plname, @keyword)", dt, "plname", cbpricelista.Text, "keyword", tbsearcha.Text)
         Dim repoC As New CRRepPricelist
-        repoC.SetDataSource(dataArray)
+        repoC.SetDataSource(dt)
         repoC.SetParameterValue("RepTitle", "Laporan Price List")
         repoC.SetParameterValue("PriceList", cbpricelista.Text)
         repoC.SetParameterValue("Keyword", tbsearcha.Text)

@@ -7,11 +7,11 @@ Public Class FReportStock
     End Sub
 
     Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
-        Dim dataArray As New DataTable
-        MConnJSON.JsonSpecialPrm("call report_stock (@category, @keyword, @datefrom, @dateto)", dataArray, "category", cbcategorya.Text, "keyword", tbsearcha.Text,
+        Dim dt As New DataTable
+        MConnJSON.JsonSpecialPrm("call report_stock (@category, @keyword, @datefrom, @dateto)", dt, "category", cbcategorya.Text, "keyword", tbsearcha.Text,
             "datefrom", Format(DTP1A.Value, "yyyy-MM-dd 00:00:00"), "dateto", Format(DTP2A.Value, "yyyy-MM-dd 23:59:59"))
         Dim repoC As New CRRepStock
-        repoC.SetDataSource(dataArray)
+        repoC.SetDataSource(dt)
         repoC.SetParameterValue("RepTitle", "Laporan Stock")
         repoC.SetParameterValue("Periode", Format(DTP1A.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2A.Value, "dd / MM / yyyy"))
         repoC.SetParameterValue("Kategori", cbcategorya.Text)

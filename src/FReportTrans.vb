@@ -27,12 +27,12 @@ Public Class FReportTrans
     ''' </summary>
     Sub GetDetail(VRepType As String)
         Dim dd As Integer
-        Dim query, df1, df2, df3, df4, df5, df6 As String
+        Dim query, date_from, date_to, titleDate, custcategory, custtype, keyword As String
         Dim ds As New DataTable
         Dim rpt As CRRepTransDetail
         Dim RepDT As DataTable
         Dim index As Object
-        Dim filepath, mydocfolder As String
+        Dim filename, filepath As String
 
         ' Days counts whole days and drops any time of day. For example, the 1st to the 1st of the
         ' next 31-day month gives 31 and passes. That covers 32 calendar days, because the end
@@ -49,17 +49,17 @@ Public Class FReportTrans
         End If
 
         ' These bounds include the whole of the first and last day.
-        df1 = Format(DTP1B.Value, "yyyy-MM-dd 00:00:00")
-        df2 = Format(DTP2B.Value, "yyyy-MM-dd 23:59:59")
-        df3 = Format(DTP1B.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2B.Value, "dd / MM / yyyy")
+        date_from = Format(DTP1B.Value, "yyyy-MM-dd 00:00:00")
+        date_to = Format(DTP2B.Value, "yyyy-MM-dd 23:59:59")
+        titleDate = Format(DTP1B.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2B.Value, "dd / MM / yyyy")
 
-        df4 = cbcustcatb.Text
-        df5 = cbcusttypeb.Text
-        df6 = tbsearchb.Text
+        custcategory = cbcustcatb.Text
+        custtype = cbcusttypeb.Text
+        keyword = tbsearchb.Text
 
         ' The argument order is type, category, keyword, start, end. The date strings come from
         ' Format and are not passed through SqlText.
-        query = "call report_trans ('DETAIL' , '" + SqlText(df5) + "','" + SqlText(df4) + "','" + SqlText(df6) + "','" + df1 + "','" + df2 + "')"
+        query = "call report_trans ('DETAIL' , '" + SqlText(custtype) + "','" + SqlText(custcategory) + "','" + SqlText(keyword) + "','" + date_from + "','" + date_to + "')"
         JsonSpecial(query, ds)
         ' An empty result stops here, before any viewer or file work.
         If ds.Rows.Count = 0 Then
@@ -73,10 +73,10 @@ Public Class FReportTrans
             rpt = New CRRepTransDetail
             rpt.SetDataSource(ds)
             rpt.SetParameterValue("RepTitle", "Laporan Transaksi Detail")
-            rpt.SetParameterValue("Periode", df3)
-            rpt.SetParameterValue("CustType", df5)
-            rpt.SetParameterValue("CustCategory", df4)
-            rpt.SetParameterValue("VKeyword", df6)
+            rpt.SetParameterValue("Periode", titleDate)
+            rpt.SetParameterValue("CustType", custtype)
+            rpt.SetParameterValue("CustCategory", custcategory)
+            rpt.SetParameterValue("VKeyword", keyword)
             ' Each run replaces whatever report the viewer was showing.
             If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
             CRV1.ReportSource = rpt
@@ -85,7 +85,7 @@ Public Class FReportTrans
 
         If VRepType = "CSV-COMPLETE" Then
             RepDT = New DataTable
-            filepath = Format(Now, "yyyyMMddHHmmss") & " _LAPORAN TRANSAKSI DETAIL"
+            filename = Format(Now, "yyyyMMddHHmmss") & " _LAPORAN TRANSAKSI DETAIL"
 
             RepDT.Columns.Add("transcode")
             RepDT.Columns.Add("isneworder")
@@ -116,22 +116,22 @@ Public Class FReportTrans
             ' the value in the second, whatever those columns are named.
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "PERIODE"
-            RepDT.Rows(index)(1) = df3
+            RepDT.Rows(index)(1) = titleDate
 
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "TIPE"
-            RepDT.Rows(index)(1) = df5
+            RepDT.Rows(index)(1) = custtype
 
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "KATEGORI"
-            RepDT.Rows(index)(1) = df4
+            RepDT.Rows(index)(1) = custcategory
 
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "KEYWORD"
-            RepDT.Rows(index)(1) = df6
+            RepDT.Rows(index)(1) = keyword
 
             '----------------------------------------------------------------------------------------
 
@@ -226,12 +226,12 @@ Public Class FReportTrans
             ' The suggested name starts with a 14-digit yyyyMMddHHmmss stamp, so saved files sort
             ' by creation time. Cancelling discards the built table and writes nothing.
             SFD1.Filter = "CSV Files (*.csv)|*.csv"
-            SFD1.FileName = filepath
+            SFD1.FileName = filename
             If SFD1.ShowDialog = DialogResult.Cancel Then
                 Exit Sub
             End If
-            mydocfolder = SFD1.FileName
-            Call CreateCSVfile(RepDT, mydocfolder)
+            filepath = SFD1.FileName
+            Call CreateCSVfile(RepDT, filepath)
 
             SMessage("CSV Disimpan")
 
@@ -247,12 +247,12 @@ Public Class FReportTrans
     ''' </summary>
     Sub GetSummary(VRepType As String)
         Dim dd As Integer
-        Dim query, df1, df2, df3, df4, df5, df6 As String
+        Dim query, date_from, date_to, titleDate, custcategory, custtype, keyword As String
         Dim ds As New DataTable
         Dim rpt As CRRepTransSummary
         Dim RepDT As DataTable
         Dim index As Object
-        Dim filepath, mydocfolder As String
+        Dim filename, filepath As String
 
         dd = (DTP2B.Value - DTP1B.Value).Days
         If dd > 31 Then
@@ -263,15 +263,15 @@ Public Class FReportTrans
             DTP2B.Value = DTP1B.Value
         End If
 
-        df1 = Format(DTP1B.Value, "yyyy-MM-dd 00:00:00")
-        df2 = Format(DTP2B.Value, "yyyy-MM-dd 23:59:59")
-        df3 = Format(DTP1B.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2B.Value, "dd / MM / yyyy")
+        date_from = Format(DTP1B.Value, "yyyy-MM-dd 00:00:00")
+        date_to = Format(DTP2B.Value, "yyyy-MM-dd 23:59:59")
+        titleDate = Format(DTP1B.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2B.Value, "dd / MM / yyyy")
 
-        df4 = cbcustcatb.Text
-        df5 = cbcusttypeb.Text
-        df6 = tbsearchb.Text
+        custcategory = cbcustcatb.Text
+        custtype = cbcusttypeb.Text
+        keyword = tbsearchb.Text
 
-        query = "call report_trans ('SUMMARY' , '" + SqlText(df5) + "','" + SqlText(df4) + "','" + SqlText(df6) + "','" + df1 + "','" + df2 + "')"
+        query = "call report_trans ('SUMMARY' , '" + SqlText(custtype) + "','" + SqlText(custcategory) + "','" + SqlText(keyword) + "','" + date_from + "','" + date_to + "')"
         JsonSpecial(query, ds)
         If ds.Rows.Count = 0 Then
             SMessage("Tidak ada Data")
@@ -283,10 +283,10 @@ Public Class FReportTrans
             rpt = New CRRepTransSummary
             rpt.SetDataSource(ds)
             rpt.SetParameterValue("RepTitle", "Laporan Transaksi Summary")
-            rpt.SetParameterValue("Periode", df3)
-            rpt.SetParameterValue("CustType", df5)
-            rpt.SetParameterValue("CustCategory", df4)
-            rpt.SetParameterValue("VKeyword", df6)
+            rpt.SetParameterValue("Periode", titleDate)
+            rpt.SetParameterValue("CustType", custtype)
+            rpt.SetParameterValue("CustCategory", custcategory)
+            rpt.SetParameterValue("VKeyword", keyword)
             If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
             CRV1.ReportSource = rpt
             Exit Sub
@@ -295,7 +295,7 @@ Public Class FReportTrans
         If VRepType = "CSV-COMPLETE" Then
 
             RepDT = New DataTable
-            filepath = Format(Now, "yyyyMMddHHmmss") & " _LAPORAN TRANSAKSI SUMMARY"
+            filename = Format(Now, "yyyyMMddHHmmss") & " _LAPORAN TRANSAKSI SUMMARY"
 
             RepDT.Columns.Add("custname")
             RepDT.Columns.Add("custtypename")
@@ -311,22 +311,22 @@ Public Class FReportTrans
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "PERIODE"
-            RepDT.Rows(index)(1) = df3
+            RepDT.Rows(index)(1) = titleDate
 
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "TIPE"
-            RepDT.Rows(index)(1) = df5
+            RepDT.Rows(index)(1) = custtype
 
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "KATEGORI"
-            RepDT.Rows(index)(1) = df4
+            RepDT.Rows(index)(1) = custcategory
 
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "KEYWORD"
-            RepDT.Rows(index)(1) = df6
+            RepDT.Rows(index)(1) = keyword
 
             '----------------------------------------------------------------------------------------
 
@@ -369,12 +369,12 @@ Public Class FReportTrans
 
 
             SFD1.Filter = "CSV Files (*.csv)|*.csv"
-            SFD1.FileName = filepath
+            SFD1.FileName = filename
             If SFD1.ShowDialog = DialogResult.Cancel Then
                 Exit Sub
             End If
-            mydocfolder = SFD1.FileName
-            Call CreateCSVfile(RepDT, mydocfolder)
+            filepath = SFD1.FileName
+            Call CreateCSVfile(RepDT, filepath)
 
             SMessage("CSV Disimpan")
 
@@ -391,12 +391,12 @@ Public Class FReportTrans
     ''' </summary>
     Sub GetRekap(VRepType As String)
         Dim dd As Integer
-        Dim query, df1, df2, df3 As String
+        Dim query, date_from, date_to, titleDate As String
         Dim ds As New DataTable
         Dim rpt As CRRepTransRekap
         Dim RepDT As DataTable
         Dim index As Object
-        Dim filepath, mydocfolder As String
+        Dim filename, filepath As String
 
         dd = (DTP2A.Value - DTP1A.Value).Days
         If dd > 31 Then
@@ -407,11 +407,11 @@ Public Class FReportTrans
             DTP2A.Value = DTP1A.Value
         End If
 
-        df1 = Format(DTP1A.Value, "yyyy-MM-dd 00:00:00")
-        df2 = Format(DTP2A.Value, "yyyy-MM-dd 23:59:59")
-        df3 = Format(DTP1A.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2A.Value, "dd / MM / yyyy")
+        date_from = Format(DTP1A.Value, "yyyy-MM-dd 00:00:00")
+        date_to = Format(DTP2A.Value, "yyyy-MM-dd 23:59:59")
+        titleDate = Format(DTP1A.Value, "dd / MM / yyyy") + "  -  " + Format(DTP2A.Value, "dd / MM / yyyy")
 
-        query = "call report_trans_rekap ('" + df1 + "','" + df2 + "')"
+        query = "call report_trans_rekap ('" + date_from + "','" + date_to + "')"
         ' GetRekap has no empty-result check, so an empty result still produces a report or a CSV
         ' holding only the period rows.
         JsonSpecial(query, ds)
@@ -419,7 +419,7 @@ Public Class FReportTrans
             rpt = New CRRepTransRekap
             rpt.SetDataSource(ds)
             rpt.SetParameterValue("RepTitle", "Rekap Transaksi")
-            rpt.SetParameterValue("Periode", df3)
+            rpt.SetParameterValue("Periode", titleDate)
             If CRV1.ReportSource IsNot Nothing Then CRV1.ReportSource.Dispose()
             CRV1.ReportSource = rpt
             Exit Sub
@@ -427,7 +427,7 @@ Public Class FReportTrans
 
         If VRepType = "CSV-COMPLETE" Then
             RepDT = New DataTable
-            filepath = Format(Now, "yyyyMMddHHmmss") & " _REKAP TRANSAKSI"
+            filename = Format(Now, "yyyyMMddHHmmss") & " _REKAP TRANSAKSI"
 
             RepDT.Columns.Add("category")
             RepDT.Columns.Add("total")
@@ -438,7 +438,7 @@ Public Class FReportTrans
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
             RepDT.Rows(index)(0) = "PERIODE"
-            RepDT.Rows(index)(1) = df3
+            RepDT.Rows(index)(1) = titleDate
 
             RepDT.Rows.Add()
             index = RepDT.Rows.Count - 1
@@ -471,12 +471,12 @@ Public Class FReportTrans
 
 
             SFD1.Filter = "CSV Files (*.csv)|*.csv"
-            SFD1.FileName = filepath
+            SFD1.FileName = filename
             If SFD1.ShowDialog = DialogResult.Cancel Then
                 Exit Sub
             End If
-            mydocfolder = SFD1.FileName
-            Call CreateCSVfile(RepDT, mydocfolder)
+            filepath = SFD1.FileName
+            Call CreateCSVfile(RepDT, filepath)
 
             SMessage("CSV Disimpan")
 

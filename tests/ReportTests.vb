@@ -299,14 +299,14 @@ Public Class ReportTests
         Dim F As FReportBudgetPromosi = Screen(Of FReportBudgetPromosi)("NReportBudgetPromosi", "Rep. BP")
         Dim Figures = Function(Rep As ReportDocument) {"earned", "claimed", "adjusted", "balance"}.Select(Function(c) Val(Col(Rep, c)(0))).ToArray()
         UI.Run(Sub()
-                   Pick(F.cbsearchcusttypea, Category)
+                   Pick(F.cbprodcata, Category)
                    F.tbsearcha.Text = Name
                    F.BtnProsesA.PerformClick()
                End Sub)
         Assert.Equal({2000.0, 500.0, 100.0, 1600.0}, Figures(Shown(F.CRV1)))
 
         UI.Run(Sub()
-                   Pick(F.cbsearchcusttypeb, Category)
+                   Pick(F.cbprodcatb, Category)
                    F.tbsearchb.Text = Name
                    F.BtnProsesB.PerformClick()
                End Sub)
@@ -315,7 +315,7 @@ Public Class ReportTests
         Assert.Contains("Kategori: " & Category, HeadingLines(F.CRV1))
 
         UI.Run(Sub()
-                   Pick(F.cbsearchcusttypec, Category)
+                   Pick(F.cbprodcatc, Category)
                    F.tbsearchc.Text = Name
                    F.BtnProsesC.PerformClick()
                End Sub)
