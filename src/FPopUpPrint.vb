@@ -6,7 +6,6 @@ Public Class FPopUpPrint
         VarPopUpPrint = VarPopUp
     End Sub
     Public Sub InsertData(Dtx As DataTable)
-        dtPrint = New DataTable
         ' Copy keeps later changes to the caller's table out of the report.
         dtPrint = Dtx.Copy
 

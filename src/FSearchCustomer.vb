@@ -83,17 +83,17 @@ Public Class FSearchCustomer
     End Sub
 
     ''' <summary>
-    ''' VTemp names the form that opened the dialog; any other value selects nothing and leaves the
+    ''' VOpener names the form that opened the dialog; any other value selects nothing and leaves the
     ''' dialog open.
     ''' </summary>
-    Sub SetCustomerData(ByVal indx As Integer, ByVal VTemp As String)
-        If VTemp = "FTransactionAddOrder" Then
+    Sub SetCustomerData(ByVal indx As Integer, ByVal VOpener As String)
+        If VOpener = "FTransactionAddOrder" Then
             FOrderAdd.SetCustomerData(DGV1.Rows(indx).Cells("custid").Value.ToString)
             Me.Close()
         End If
 
 
-        If VTemp = "FPromotionalBudget" Then
+        If VOpener = "FPromotionalBudget" Then
             FPromotionalBudget.SetCustomerData(DGV1.Rows(indx).Cells("custid").Value.ToString, DGV1.Rows(indx).Cells("custname").Value.ToString, DGV1.Rows(indx).Cells("custtype").Value.ToString)
             Me.Close()
         End If

@@ -80,14 +80,14 @@ Public Class FSearchProductPriceList
 
     ''' <summary>
     ''' Gives the picked row with the qty box (in multiples of prodmultiplier) to the form that
-    ''' VTemp names and closes; any other value adds nothing.
+    ''' VOpener names and closes; any other value adds nothing.
     ''' </summary>
-    Sub AddProductData(ByVal indx As Integer, ByVal VTemp As String)
+    Sub AddProductData(ByVal indx As Integer, ByVal VOpener As String)
         If Val(tbqty.Text) < 1 Then
             SMessage("Qty Belum Diisi")
             Exit Sub
         End If
-        If VTemp = "FTransactionAddOrder" Then
+        If VOpener = "FTransactionAddOrder" Then
             FOrderAdd.AddProductData(DGV1.Rows(indx).Cells("id").Value, DGV1.Rows(indx).Cells("pltype").Value, DGV1.Rows(indx).Cells("prodid").Value, CInt(Val(tbqty.Text)).ToString)
             Me.Close()
         End If

@@ -1,7 +1,6 @@
 Public Class FTransactionInvoicePrint
     Dim dtPrint As DataTable = New DataTable
     Public Sub InsertData(ByVal Dtx As DataTable)
-        dtPrint = New DataTable
         ' Copying keeps later edits to the caller's table out of the report.
         dtPrint = Dtx.Copy
     End Sub

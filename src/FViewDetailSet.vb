@@ -12,13 +12,6 @@ Public Class FViewDetailSet
     ''' </summary>
     Sub PreformatDGVB()
         With DGV2
-            Dim ColDelbox As New DataGridViewImageColumn
-            ColDelbox.HeaderText = "DEL"
-            ColDelbox.Name = "ColDelb"
-            ColDelbox.Image = My.Resources.delete_16_gray
-
-            ColDelbox.ImageLayout = DataGridViewImageCellLayout.NotSet
-
             .Columns.Add("typeb", "Typeb")
             .Columns.Add("prodidb", "ID")
             .Columns.Add("prodnameb", "Product")
@@ -56,29 +49,29 @@ Public Class FViewDetailSet
     Sub ViewDataFromMaster(ByVal VProdSetID As String)
         PreformatDGVB()
 
-        Dim CbDt As New DataTable
+        Dim dtset As New DataTable
 
-        JsonSpecial("select * from ax_productset a, ax_productset_detail b where (a.prodsetid = b.prodsetid) and (a.prodsetid = '" & SqlText(VProdSetID) & "') and (b.status = '')", CbDt)
+        JsonSpecial("select * from ax_productset a, ax_productset_detail b where (a.prodsetid = b.prodsetid) and (a.prodsetid = '" & SqlText(VProdSetID) & "') and (b.status = '')", dtset)
 
 
         ' With no rows, only the message shows; the name box and grid rows are left untouched.
-        If CbDt.Rows.Count = 0 Then
+        If dtset.Rows.Count = 0 Then
             SMessage("Error")
         Else
 
             ' The join keeps one set ID, so the first row's set name holds for all rows.
-            tbprodsetname.Text = CbDt.Rows(0).Item("prodsetname").ToString
+            tbprodsetname.Text = dtset.Rows(0).Item("prodsetname").ToString
 
-            ' Clearing first keeps grid row Ab aligned with DataTable row Ab as rows are appended.
+            ' Clearing first keeps grid row i aligned with DataTable row i as rows are appended.
             DGV2.Rows.Clear()
-            For Ab = 0 To CbDt.Rows.Count - 1 Step 1
+            For i = 0 To dtset.Rows.Count - 1 Step 1
 
                 DGV2.Rows.Add()
                 ' Every row loaded here is tagged OLD in the hidden typeb column.
-                DGV2.Rows(Ab).Cells("typeb").Value = "OLD"
-                DGV2.Rows(Ab).Cells("prodidb").Value = CbDt.Rows(Ab).Item("prodid")
-                DGV2.Rows(Ab).Cells("prodnameb").Value = CbDt.Rows(Ab).Item("prodname")
-                DGV2.Rows(Ab).Cells("qtyb").Value = CbDt.Rows(Ab).Item("qty")
+                DGV2.Rows(i).Cells("typeb").Value = "OLD"
+                DGV2.Rows(i).Cells("prodidb").Value = dtset.Rows(i).Item("prodid")
+                DGV2.Rows(i).Cells("prodnameb").Value = dtset.Rows(i).Item("prodname")
+                DGV2.Rows(i).Cells("qtyb").Value = dtset.Rows(i).Item("qty")
 
             Next
         End If
@@ -87,23 +80,23 @@ Public Class FViewDetailSet
     Sub ViewDataFromOrder(ByVal VOrderID As String, ByVal VProdSetID As String)
         PreformatDGVB()
 
-        Dim CbDt As New DataTable
-        JsonSpecial("select * from ax_productset a, ax_productset_detail b where (a.prodsetid = b.prodsetid) and (a.prodsetid = '" & SqlText(VProdSetID) & "') and (b.status = '')", CbDt)
+        Dim dtset As New DataTable
+        JsonSpecial("select * from ax_productset a, ax_productset_detail b where (a.prodsetid = b.prodsetid) and (a.prodsetid = '" & SqlText(VProdSetID) & "') and (b.status = '')", dtset)
 
-        If CbDt.Rows.Count = 0 Then
+        If dtset.Rows.Count = 0 Then
             SMessage("Error")
         Else
 
-            tbprodsetname.Text = CbDt.Rows(0).Item("prodsetname").ToString
+            tbprodsetname.Text = dtset.Rows(0).Item("prodsetname").ToString
 
             DGV2.Rows.Clear()
-            For Ab = 0 To CbDt.Rows.Count - 1 Step 1
+            For i = 0 To dtset.Rows.Count - 1 Step 1
 
                 DGV2.Rows.Add()
-                DGV2.Rows(Ab).Cells("typeb").Value = "OLD"
-                DGV2.Rows(Ab).Cells("prodidb").Value = CbDt.Rows(Ab).Item("prodid")
-                DGV2.Rows(Ab).Cells("prodnameb").Value = CbDt.Rows(Ab).Item("prodname")
-                DGV2.Rows(Ab).Cells("qtyb").Value = CbDt.Rows(Ab).Item("qty")
+                DGV2.Rows(i).Cells("typeb").Value = "OLD"
+                DGV2.Rows(i).Cells("prodidb").Value = dtset.Rows(i).Item("prodid")
+                DGV2.Rows(i).Cells("prodnameb").Value = dtset.Rows(i).Item("prodname")
+                DGV2.Rows(i).Cells("qtyb").Value = dtset.Rows(i).Item("qty")
 
             Next
         End If
