@@ -304,8 +304,8 @@ Module MConnJSON
                 RdStatus = CLiUploadScalar.UploadString(JSONPATH & "specialscalar", "POST", If(PrmBody <> "", PrmBody, JsonParamBody(QJSON & ";", {})))
 
             End If
-            RdStatus = RdStatus.ToString.Replace(vbLf, "")
-            RdStatus = RdStatus.ToString.Replace(vbCr, "")
+            RdStatus = RdStatus.Replace(vbLf, "")
+            RdStatus = RdStatus.Replace(vbCr, "")
 
             If NumericResult Then
                 If RdStatus = "" Then
@@ -409,7 +409,7 @@ EndProcess:
 
         Next
 
-        Query = "Insert into " & TablePrm.ToString & " (" + QIsert + ") VALUES (" + Qvalue + ");"
+        Query = "Insert into " & TablePrm & " (" + QIsert + ") VALUES (" + Qvalue + ");"
 
         Return Query
     End Function

@@ -128,8 +128,8 @@ Module MConnJSONHRD
             If QJSON <> "" Then
                 ScalarRes = CLiUploadScalar_HRD.UploadString(JSONPATH_HRD & "specialscalar", "POST", MConnJSON.JsonParamBody(QJSON & ";", {}))
             End If
-            ScalarRes = ScalarRes.ToString.Replace(vbLf, "")
-            ScalarRes = ScalarRes.ToString.Replace(vbCr, "")
+            ScalarRes = ScalarRes.Replace(vbLf, "")
+            ScalarRes = ScalarRes.Replace(vbCr, "")
             If NumericResult Then
                 If ScalarRes = "" Then ScalarRes = 0
             End If
@@ -223,13 +223,13 @@ Module MConnJSONHRD
 
     Public Sub saveJsontoText_HRD(ByVal JsonType As String, ByVal JsonName As String, ByVal Content As String)
         JsonName = JsonName.Replace("\", "#").Replace("/", "#")
-        Dim x As IO.StreamWriter
+        Dim objWriter As IO.StreamWriter
         Dim jsonFile As String
         Dim tstamp As String = Format(Now, "yyyyMMddHHmmss")
         jsonFile = Application.StartupPath & "/jsonquery/" & JsonType & "_" & JsonName & "_" & tstamp & ".txt"
-        x = My.Computer.FileSystem.OpenTextFileWriter(jsonFile, True)
-        x.WriteLine(Content)
-        x.Close()
+        objWriter = My.Computer.FileSystem.OpenTextFileWriter(jsonFile, True)
+        objWriter.WriteLine(Content)
+        objWriter.Close()
     End Sub
 
 End Module

@@ -10,19 +10,19 @@ Module MConnJSONPOS
     Dim CLiUploadScalar_POS As New Net.WebClient
     Public Function QInstJSON_POS(ByVal TablePrm As String, ByVal ColPrm() As String, ByVal ValPrm() As String, Optional ByVal StartArr As String = "", Optional ByVal EndArr As String = "")
         Dim maxcolumns As Integer = ColPrm.Length - 1
-        Dim arr As String = ""
+        Dim Result As String = ""
         For i As Integer = 1 To maxcolumns
-            arr &= """" & ColPrm(i) & """ : """ & ValPrm(i).Replace("\", "\\").Replace("""", "\""") & """"
+            Result &= """" & ColPrm(i) & """ : """ & ValPrm(i).Replace("\", "\\").Replace("""", "\""") & """"
             If Not (i = maxcolumns) Then
-                arr &= ","
+                Result &= ","
             End If
         Next
-        arr = StartArr & "{" & arr & "}" & EndArr
+        Result = StartArr & "{" & Result & "}" & EndArr
         If Not TablePrm = "" Then
-            arr = """" & TablePrm & """" & ":" & arr
+            Result = """" & TablePrm & """" & ":" & Result
         End If
 
-        Return arr
+        Return Result
 
 
     End Function
@@ -30,26 +30,26 @@ Module MConnJSONPOS
     Public Sub QExecuteJSON_POS(ByVal TQ() As String, ByVal TQJSON(,) As String, ByRef dtx As DataTable, Optional ByVal varbracketstart As String = "", Optional ByVal varbracketend As String = "")
         dtx = New DataTable
         DValid = ""
-        Dim varpending As String = ""
+        Dim TStr As String = ""
         Try
             For i As Integer = 1 To TQ.Length - 1
                 If i = TQ.Length - 1 Then
-                    varpending &= " " & TQ(i).Replace(vbCr, "\n").Replace(vbLf, "\n") & ""
+                    TStr &= " " & TQ(i).Replace(vbCr, "\n").Replace(vbLf, "\n") & ""
                 Else
-                    varpending &= " " & TQ(i).Replace(vbCr, "\n").Replace(vbLf, "\n") & ","
+                    TStr &= " " & TQ(i).Replace(vbCr, "\n").Replace(vbLf, "\n") & ","
                 End If
             Next
 
-            varpending = "[" & varbracketstart & varpending & varbracketend & "]"
+            TStr = "[" & varbracketstart & TStr & varbracketend & "]"
 
 
             Try
-                saveJsontoText_POS(TQJSON(1, 1), TQJSON(1, 2), varpending)
+                saveJsontoText_POS(TQJSON(1, 1), TQJSON(1, 2), TStr)
             Catch ex As Exception
 
             End Try
 
-            JsonExecute_POS(varpending, TQJSON(1, 1), TQJSON(1, 2), dtx)
+            JsonExecute_POS(TStr, TQJSON(1, 1), TQJSON(1, 2), dtx)
             If TQJSON(1, 1) = "POST" Then
                 If dtx.Rows(0)("status") = "1" Then
                     DValid = ""
@@ -74,13 +74,13 @@ Module MConnJSONPOS
 
         Try
             If dtJSON.Rows.Count = 1 Then
-                Dim validsp As Boolean = False
+                Dim valid As Boolean = False
                 For i As Integer = 0 To dtJSON.Columns.Count - 1
                     If Not dtJSON.Rows(0)(i).ToString = "" Then
-                        validsp = True
+                        valid = True
                     End If
                 Next
-                If Not validsp Then
+                If Not valid Then
                     dtJSON.Rows.RemoveAt(0)
                 End If
             End If
@@ -97,33 +97,33 @@ Module MConnJSONPOS
     End Sub
 
     Public Function JsonSpecialScalar_POS(ByVal QJSON As String, Optional ByVal NumericResult As Boolean = False) As String
-        Dim arr As String
+        Dim ScalarRes As String
         Try
             Net.ServicePointManager.Expect100Continue = True
             Net.ServicePointManager.SecurityProtocol = Net.SecurityProtocolType.Tls12
             CLiUploadScalar_POS.Headers(Net.HttpRequestHeader.ContentType) = "application/json"
             CLiUploadScalar_POS.Encoding = System.Text.Encoding.UTF8
 
-            arr = ""
+            ScalarRes = ""
             If Not QJSON = "" Then
-                arr = CLiUploadScalar_POS.UploadString(JSONPATH_POS & "specialscalar", "POST", MConnJSON.JsonParamBody(QJSON & ";", {}))
+                ScalarRes = CLiUploadScalar_POS.UploadString(JSONPATH_POS & "specialscalar", "POST", MConnJSON.JsonParamBody(QJSON & ";", {}))
             End If
-            arr = arr.ToString().Replace(vbLf, "")
-            arr = arr.ToString().Replace(vbCr, "")
+            ScalarRes = ScalarRes.Replace(vbLf, "")
+            ScalarRes = ScalarRes.Replace(vbCr, "")
             If NumericResult Then
-                If arr = "" Then
-                    arr = 0
+                If ScalarRes = "" Then
+                    ScalarRes = 0
                 End If
             End If
         Catch ex As Exception
             MsgBox(ShowError(Err.Description))
             Exit Function
         End Try
-        Return arr
+        Return ScalarRes
     End Function
 
     Public Sub JsonExecute_POS(ByVal QJSON As String, ByVal Method As String, ByVal AddressJSON As String, ByRef dtJSON As DataTable)
-        Dim arr As String
+        Dim valueJson As String
         Try
             dtJSON = New DataTable
 
@@ -137,22 +137,22 @@ Module MConnJSONPOS
 
             AddressJSON = JSONPATH_POS & AddressJSON
             If Method = "GET" Then
-                arr = CLiDownload_POS.DownloadString(AddressJSON)
-                dtJSON = jsonToDataTable(arr)
+                valueJson = CLiDownload_POS.DownloadString(AddressJSON)
+                dtJSON = jsonToDataTable(valueJson)
             ElseIf Method = "POST" Then
                 If Not QJSON = "" Then
-                    arr = CLiUpload_POS.UploadString(AddressJSON, "POST", QJSON)
-                    dtJSON = jsonToDataTable(arr)
+                    valueJson = CLiUpload_POS.UploadString(AddressJSON, "POST", QJSON)
+                    dtJSON = jsonToDataTable(valueJson)
                 End If
             ElseIf Method = "PUT" Then
                 If Not AddressJSON = "" Then
-                    arr = CLiUpload_POS.UploadString(AddressJSON, "PUT", QJSON)
-                    dtJSON = jsonToDataTable(arr)
+                    valueJson = CLiUpload_POS.UploadString(AddressJSON, "PUT", QJSON)
+                    dtJSON = jsonToDataTable(valueJson)
                 End If
             ElseIf Method = "DELETE" Then
                 If Not AddressJSON = "" Then
-                    arr = CLiUpload_POS.UploadString(AddressJSON, "DELETE", QJSON)
-                    dtJSON = jsonToDataTable(arr)
+                    valueJson = CLiUpload_POS.UploadString(AddressJSON, "DELETE", QJSON)
+                    dtJSON = jsonToDataTable(valueJson)
                 End If
             Else
                 MsgBox("GET/POST not selected")
@@ -174,7 +174,7 @@ Module MConnJSONPOS
     End Sub
 
     Public Sub JsonExecuteSecond_POS(ByVal QJSON As String, ByVal Method As String, ByVal AddressJSON As String, ByRef dtJSON As DataTable)
-        Dim arr As String
+        Dim valueJson As String
         Try
             dtJSON = New DataTable
 
@@ -187,22 +187,22 @@ Module MConnJSONPOS
 
 
             If Method = "GET" Then
-                arr = CLiDownloadSecond_POS.DownloadString(AddressJSON)
-                dtJSON = jsonToDataTable(arr)
+                valueJson = CLiDownloadSecond_POS.DownloadString(AddressJSON)
+                dtJSON = jsonToDataTable(valueJson)
             ElseIf Method = "POST" Then
                 If Not QJSON = "" Then
-                    arr = CLiUploadSecond_POS.UploadString(AddressJSON, "POST", QJSON)
-                    dtJSON = jsonToDataTable(arr)
+                    valueJson = CLiUploadSecond_POS.UploadString(AddressJSON, "POST", QJSON)
+                    dtJSON = jsonToDataTable(valueJson)
                 End If
             ElseIf Method = "PUT" Then
                 If Not AddressJSON = "" Then
-                    arr = CLiUploadSecond_POS.UploadString(AddressJSON, "PUT", QJSON)
-                    dtJSON = jsonToDataTable(arr)
+                    valueJson = CLiUploadSecond_POS.UploadString(AddressJSON, "PUT", QJSON)
+                    dtJSON = jsonToDataTable(valueJson)
                 End If
             ElseIf Method = "DELETE" Then
                 If Not AddressJSON = "" Then
-                    arr = CLiUploadSecond_POS.UploadString(AddressJSON, "DELETE", QJSON)
-                    dtJSON = jsonToDataTable(arr)
+                    valueJson = CLiUploadSecond_POS.UploadString(AddressJSON, "DELETE", QJSON)
+                    dtJSON = jsonToDataTable(valueJson)
                 End If
             Else
                 MsgBox("GET/POST not selected")
@@ -220,9 +220,9 @@ Module MConnJSONPOS
     Public Sub saveJsontoText_POS(JsonType As String, JsonName As String, Content As String)
         JsonName = JsonName.Replace("\", "#").Replace("/", "#")
         Dim objWriter As System.IO.StreamWriter
-        Dim timecat As String = Format(Now, "yyyyMMddHHmmss")
-        Dim filecat As String = Application.StartupPath & "/jsonquery/" & JsonType & "_" & JsonName & "_" & timecat & ".txt"
-        objWriter = My.Computer.FileSystem.OpenTextFileWriter(filecat, True)
+        Dim tstamp As String = Format(Now, "yyyyMMddHHmmss")
+        Dim jsonFile As String = Application.StartupPath & "/jsonquery/" & JsonType & "_" & JsonName & "_" & tstamp & ".txt"
+        objWriter = My.Computer.FileSystem.OpenTextFileWriter(jsonFile, True)
         objWriter.WriteLine(Content)
         objWriter.Close()
 

@@ -15,11 +15,10 @@ Module MJsonVar
             End If
             Dim fs As IO.StreamReader
             fs = New IO.StreamReader(VttPath, False)
-            Dim SQLTypes As String = fs.ReadLine
+            Dim varProgType As String = fs.ReadLine
             fs.Close()
 
-            Dim varProgTypesss As String = SQLTypes
-            Select Case varProgTypesss
+            Select Case varProgType
                 Case ""
 
                 Case "SCO"
@@ -45,7 +44,7 @@ SetProgramTypes:
 
 
                 Case "SCPSANDBOX", "SCOSANDBOX", "SMISANDBOX"
-                    SetProgramType_switchtosandbox(varProgTypesss)
+                    SetProgramType_switchtosandbox(varProgType)
 
                 Case Else
                     GoTo SetProgramTypes

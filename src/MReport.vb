@@ -7,7 +7,6 @@ Module MReport
     Public Sub CreateCSVfile(ByVal dt As DataTable, ByVal strCSVPath As String)
         Dim SW As System.IO.StreamWriter = Nothing 'variable for write outPut data (csv file)
         Try
-            Dim Dc As String = ""
             SW = IO.File.CreateText(strCSVPath) 'create file in your path .... don't forget add extension .csv
 
             If System.IO.File.Exists(strCSVPath) = True Then

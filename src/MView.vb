@@ -183,14 +183,14 @@ Module MView
     Public Sub DGVStyle(D1 As DataGridView, ColNm As String())
         '''  For Specific Cell Background and Selection  Color  '''
         For j = 0 To ColNm.Length - 1
-            D1.Columns(ColNm(j).ToString()).HeaderCell.Style.BackColor = Color.PapayaWhip
+            D1.Columns(ColNm(j)).HeaderCell.Style.BackColor = Color.PapayaWhip
             ' CellTemplate styles reach only cells created afterwards, so call this before rows
             ' are added or bound.
-            D1.Columns(ColNm(j).ToString()).CellTemplate.Style.BackColor = Color.PapayaWhip
+            D1.Columns(ColNm(j)).CellTemplate.Style.BackColor = Color.PapayaWhip
             ' The selection back colour equals the normal back colour, so a selected cell in these
             ' columns shows only through its red text.
-            D1.Columns(ColNm(j).ToString()).CellTemplate.Style.SelectionBackColor = Color.PapayaWhip
-            D1.Columns(ColNm(j).ToString()).CellTemplate.Style.SelectionForeColor = Color.Red
+            D1.Columns(ColNm(j)).CellTemplate.Style.SelectionBackColor = Color.PapayaWhip
+            D1.Columns(ColNm(j)).CellTemplate.Style.SelectionForeColor = Color.Red
 
         Next
 
