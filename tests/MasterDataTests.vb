@@ -1,4 +1,4 @@
-''' <summary>Issue 4: customer types, customers, POS link, customer code, products, sets, price lists.</summary>
+''' <summary>Master data: customer types, customers, POS link, customer code, products, sets, price lists.</summary>
 Public Class MasterDataTests
     Private Shared Seq As Integer
 
