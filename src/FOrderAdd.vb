@@ -12,14 +12,6 @@ Public Class FOrderAdd
     Private CustData(8) As String
 
     ''' <summary>
-    ''' Doubles backslashes and single quotes for values placed inside single-quoted SQL literals.
-    ''' Example: O'Neil becomes O''Neil.
-    ''' </summary>
-    Private Function SqlText(v As String) As String
-        Return Replace(Replace(v, "\", "\\"), "'", "''")
-    End Function
-
-    ''' <summary>
     ''' The column names set here are the keys used by every other method, so renaming one means
     ''' changing all of them. At first only qty can be edited; SetPLData may unlock price and
     ''' discount later.

@@ -81,10 +81,6 @@ Public Class FPricelistSetPrice
         End If
     End Sub
 
-    Private Function SqlText(ByVal VValue As String) As String
-        Return Replace(Replace(VValue, "\", "\\"), "'", "''")
-    End Function
-
     Sub GetSaveData(ByVal VPLid As String, ByVal VKeyword As String)
         If (VPLid <> "") And (VPLid <> "0") Then
             Dim Dt As New DataTable

@@ -9,13 +9,6 @@ Public Class FReportBudgetPromosi
         Call MFunctionControl.Global_GetProdCategory(Me.cbprodcatc, "F")
     End Sub
 
-    Private Shared Function SqlText(value As String) As String
-        If value Is Nothing Then Return value
-        ' Doubling backslashes and quotes keeps each value inside its single-quoted argument, so
-        ' O'Neil is sent as O''Neil; Nothing passes through unchanged.
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Sub BtnProsesA_Click(sender As Object, e As EventArgs) Handles BtnProsesA.Click
         Dim date_from As String = Format(DTP1A.Value, "yyyy-MM-dd 00:00:00")
         ' The end time of 23:59:59 includes the whole last day, while the start of 00:00:00 covers

@@ -16,9 +16,7 @@ Public Class FReportCustomer
         '--- Data Query
         Dim query As String
         Dim dt As New DataTable
-        ' Each value has backslashes and single quotes doubled so that it stays inside its quoted
-        ' literal in the call text.
-        query = "call report_customer ('" & type.Replace("\", "\\").Replace("'", "''") & "','" & keyword.Replace("\", "\\").Replace("'", "''") & "')"
+        query = "call report_customer ('" & SqlText(type) & "','" & SqlText(keyword) & "')"
         MConnJSON.JsonSpecial(query, dt)
         '--- Report Crystal
         Dim repoC As New CRRepCustomer

@@ -14,14 +14,6 @@ Public Class FReportTrans
     End Sub
 
     ''' <summary>
-    ''' Backslashes and single quotes are doubled so the text stays inside its quoted argument, for
-    ''' example X'Y becomes X''Y.
-    ''' </summary>
-    Private Function SqlText(VText As String) As String
-        Return VText.Replace("\", "\\").Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Runs the detail report with the date range, type, category and keyword from the second
     ''' group. It either shows the report in CRV1 or saves it as CSV.
     ''' </summary>

@@ -47,15 +47,6 @@ Public Class FSearchCustomer
         Call CheckCustType()
     End Sub
 
-    Private Function SqlText(ByVal vValue As String) As String
-        If vValue Is Nothing Then
-            Return ""
-        End If
-        ' Backslashes and single quotes are doubled so the value stays inside its quoted SQL
-        ' literal; Nothing becomes an empty string.
-        Return vValue.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Sub SearchCustomer(ByVal vCustType As String, ByVal vkeyword As String)
         Dim dt As New DataTable
 

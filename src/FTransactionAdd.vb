@@ -5,15 +5,6 @@ Public Class FTransactionAdd
     Dim CustData(1) As String
 
     ''' <summary>
-    ''' Doubles backslashes and single quotes so the value can sit inside a quoted literal in the
-    ''' query text. Nothing becomes an empty string, so callers never get Nothing back.
-    ''' </summary>
-    Private Function SqlText(ByVal v As String) As String
-        If v Is Nothing Then Return ""
-        Return v.Replace("\", "\\").Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' The hidden columns carry ids, the price list and BP data that AddNewTransaction reads when
     ''' saving. Removing them breaks the save, even though they are not shown.
     ''' </summary>

@@ -38,14 +38,6 @@ Public Class FViewDetailSet
         DGVAutoSize(DGV2)
     End Sub
 
-    ''' <summary>
-    ''' Escapes a value for a single-quoted SQL literal: each backslash and each quote is doubled,
-    ''' so O'Neil\A becomes O''Neil\\A.
-    ''' </summary>
-    Private Function SqlText(ByVal Value As String) As String
-        Return Replace(Replace(Value, "\", "\\"), "'", "''")
-    End Function
-
     Sub ViewDataFromMaster(ByVal VProdSetID As String)
         PreformatDGVB()
 

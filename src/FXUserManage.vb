@@ -1,8 +1,4 @@
 Public Class FXUserManage
-    ''' <summary>Doubles backslashes and single quotes for values placed inside single-quoted SQL literals.</summary>
-    Private Function SqlText(ByVal v As String) As String
-        Return Replace(Replace(v, "\", "\\"), "'", "''")
-    End Function
 
     Private EditID As String
 

@@ -3,7 +3,7 @@ Imports System.Globalization
 ''' <summary>
 ''' The shared boxes and helpers the screens call: messages and confirmations through
 ''' FConfirmation, results through FPopUpResult, number formatting for the grids and text boxes,
-''' key filters for number fields and the database's clock.
+''' key filters for number fields, the escape of values in query text and the database's clock.
 ''' </summary>
 Module MCommon
     ''' <summary>Shows VText with a single OK button and waits until it is closed.</summary>
@@ -62,6 +62,14 @@ Module MCommon
     ''' <summary>A typed value made ready for a query: the surrounding spaces removed.</summary>
     Public Function MQ(ByVal VText As String) As String
         Return ES(VText).Trim()
+    End Function
+
+    ''' <summary>
+    ''' A value for a single-quoted literal in the query text: backslashes and single quotes doubled,
+    ''' so O'Neil\A becomes O''Neil\\A; Nothing becomes an empty string.
+    ''' </summary>
+    Public Function SqlText(ByVal VText As String) As String
+        Return ES(VText).Replace("\", "\\").Replace("'", "''")
     End Function
 
     ''' <summary>Nothing and DBNull as an empty string, any other value as its text.</summary>

@@ -217,12 +217,6 @@ Module MConnJSON
 
         End Try
     End Sub
-    Private Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then
-            Return ""
-        End If
-        Return value.Replace("\", "\\").Replace("'", "\'")
-    End Function
     Private Function JsonText(ByVal value As String) As String
         Dim quoted As String = JsonConvert.ToString(value)
         Return quoted.Substring(1, quoted.Length - 2)
