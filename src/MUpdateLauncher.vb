@@ -66,8 +66,8 @@ Public Class MUpdateLauncher
 
         Try
             If Not LVersionSource = LVersionOLD Or Not strFileSizeSource = strFileSizeOLD Then
-                For Each clsProcess As Process In Process.GetProcesses
-                    If clsProcess.ProcessName = Path.GetFileNameWithoutExtension(UpdaterFileName) Then clsProcess.Kill()
+                For Each clsProcess As Process In Process.GetProcessesByName(Path.GetFileNameWithoutExtension(UpdaterFileName))
+                    clsProcess.Kill()
                 Next
                 Dim objRandom As New Random
                 wClient.DownloadFile(MyURLSource & UpdaterFile & "?" & objRandom.Next.ToString(), AppDomain.CurrentDomain.BaseDirectory & "/" & UpdaterFileName)
