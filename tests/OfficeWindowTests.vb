@@ -117,11 +117,14 @@ Public Class OfficeWindowTests
             Xdo("type --delay 20 pw")
             Xdo("key Return")
             Dim Main As String = WaitWindow("SYVILOR - WH")
-            Dim Geometry As String = Xdo("getwindowgeometry --shell " & Main)
-            Dim Width As Integer = CInt(Geometry.Split({vbLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("WIDTH=")).Substring(6))
-            ' LOG OUT is the last item of the menu anchored at the top right of the window.
-            Xdo("mousemove --window " & Main & " " & (Width - 140) & " 50 click 1")
-            P.WaitForExit(20000)
+            ' LOG OUT is the last item of the menu anchored at the top right of the window. A window
+            ' that is still laying itself out after maximising misses the click, so it is tried again.
+            For i = 1 To 5
+                Dim Geometry As String = Xdo("getwindowgeometry --shell " & Main)
+                Dim Width As Integer = CInt(Geometry.Split({vbLf}, StringSplitOptions.None).First(Function(l) l.StartsWith("WIDTH=")).Substring(6))
+                Xdo("mousemove --window " & Main & " " & (Width - 140) & " 50 click 1")
+                If P.WaitForExit(4000) Then Exit For
+            Next
             Assert.True(P.HasExited)
             WaitWindow("SYVILOR - LOGIN")
             ' The login window is back in the program that LOG OUT started anew.
@@ -136,8 +139,9 @@ Public Class OfficeWindowTests
     End Sub
 
     ''' <summary>
-    ''' A window of that title that was not there before the program started (the tests' own
-    ''' windows were). A new process may reuse the window ids of one that has ended.
+    ''' A shown window of that title, so it takes keys, that was not there before the program
+    ''' started (the tests' own windows were). A new process may reuse the window ids of one that
+    ''' has ended.
     ''' </summary>
     Private Function WaitWindow(ByVal Title As String) As String
         For i = 1 To 100
@@ -151,7 +155,7 @@ Public Class OfficeWindowTests
     Private Before As HashSet(Of String)
 
     Private Function Windows(ByVal Title As String) As String()
-        Return Xdo("search --name """ & Title & "$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Return Xdo("search --onlyvisible --name """ & Title & "$""").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
 
     ''' <summary>The processes running the program (pgrep).</summary>

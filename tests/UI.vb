@@ -73,9 +73,10 @@ Public Module UI
     Public Function Answer(ByVal StepAction As Action, ParamArray Answers() As String) As List(Of String)
         Dim Texts As New List(Of String)
         Dim Queue As New Queue(Of String)(Answers)
+        Dim Answered As New HashSet(Of Form)
         Run(Sub()
                 Dim Tm As New Windows.Forms.Timer With {.Interval = 50}
-                AddHandler Tm.Tick, Sub() AnswerOpenBox(Texts, Queue)
+                AddHandler Tm.Tick, Sub() AnswerOpenBox(Texts, Queue, Answered)
                 Tm.Start()
                 Try
                     StepAction()
@@ -87,9 +88,10 @@ Public Module UI
         Return Texts
     End Function
 
-    Private Sub AnswerOpenBox(ByVal Texts As List(Of String), ByVal Queue As Queue(Of String))
+    ''' <summary>A box stays visible until its modal loop ends, so one already answered is skipped.</summary>
+    Private Sub AnswerOpenBox(ByVal Texts As List(Of String), ByVal Queue As Queue(Of String), ByVal Answered As HashSet(Of Form))
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not F.Visible Then Continue For
+            If Not F.Visible OrElse Not Answered.Add(F) Then Continue For
             If TypeOf F Is FConfirmation Then
                 Dim C As FConfirmation = F
                 Texts.Add(C.lbconf.Text)
